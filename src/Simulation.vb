@@ -873,9 +873,9 @@ L0:
 
                         ToteDiffusionMasse = (Ca(gIsol1) - Ca(gIsol1 - 1)) * gDeltaT / (gDeltaX) ^ 2 * gKbw(k) / gKh * gDa_eff(k) / gRa(k)
                         CtotTemp(gIsol1) = CtotTemp(gIsol1) - ToteDiffusionMasse
-                        k = WhichLayer(gIsol2)
+                        ii = WhichLayer(gIsol2)
 
-                        ToteDiffusionMasse2 = (Ca(gIsol2) - Ca(gIsol2 + 1)) * gDeltaT / (gDeltaX) ^ 2 * gKbw(k) / gKh * gDa_eff(k) / gRa(k)
+                        ToteDiffusionMasse2 = (Ca(gIsol2) - Ca(gIsol2 + 1)) * gDeltaT / (gDeltaX) ^ 2 * gKbw(ii) / gKh * gDa_eff(ii) / gRa(ii)
                         CtotTemp(gIsol2) = CtotTemp(gIsol2) - ToteDiffusionMasse2
 
                         If CtotTemp(gIsol1) / gKbw(k) < gCsolubility Then
@@ -885,8 +885,8 @@ L0:
                                 gIsol1 = SimulationData.gNx + 1
                             End If
                         End If
-                        If CtotTemp(gIsol2) / gKbw(k) < gCsolubility Then
-                            CLx(gIsol2) = CtotTemp(gIsol2) * gKh / gKbw(k) 'Ca = CSW
+                        If CtotTemp(gIsol2) / gKbw(ii) < gCsolubility Then
+                            CLx(gIsol2) = CtotTemp(gIsol2) * gKh / gKbw(ii) 'Ca = CSW
                             gIsol2 = gIsol2 - 1
                             If gIsol1 > gIsol2 Then
                                 gIsol1 = SimulationData.gNx + 1
@@ -900,9 +900,9 @@ L0:
 
                 Loop
 
-                ' The two-node interface update applies only on an exact layer bottom that is not
-                ' the pure-phase front and not the profile bottom.
-                If i <> SimulationData.gNx And i = gDepth(k) / gDeltaX And i <> gIsol1 Then
+                ' The two-node interface update applies at the last node of layer k, reached without
+                ' a pure-phase jump, unless it is the pure-phase front or the profile bottom.
+                If i <> SimulationData.gNx And i < dblTemp And i <> gIsol1 Then
                     'This is a breakthrough condition!
                     DiffFactor1 = gDa_eff(k) / gRa(k) * gDeltaT / (gDeltaX) ^ 2
                     DiffFactor2 = gDa_eff(k + 1) / gRa(k + 1) * gDeltaT / (gDeltaX) ^ 2
@@ -927,9 +927,9 @@ L0:
 
                     ToteDiffusionMasse = (Ca(gIsol1) - Ca(gIsol1 - 1)) * gDeltaT / (gDeltaX) ^ 2 * gKbw(k) / gKh * gDa_eff(k) / gRa(k)
                     CtotTemp(gIsol1) = CtotTemp(gIsol1) - ToteDiffusionMasse
-                    k = WhichLayer(gIsol2)
+                    ii = WhichLayer(gIsol2)
 
-                    ToteDiffusionMasse2 = (Ca(gIsol2) - Ca(gIsol2 + 1)) * gDeltaT / (gDeltaX) ^ 2 * gKbw(k) / gKh * gDa_eff(k) / gRa(k)
+                    ToteDiffusionMasse2 = (Ca(gIsol2) - Ca(gIsol2 + 1)) * gDeltaT / (gDeltaX) ^ 2 * gKbw(ii) / gKh * gDa_eff(ii) / gRa(ii)
                     CtotTemp(gIsol2) = CtotTemp(gIsol2) - ToteDiffusionMasse2
 
                     If CtotTemp(gIsol1) / gKbw(k) < gCsolubility Then
@@ -939,8 +939,8 @@ L0:
                             gIsol1 = SimulationData.gNx + 1
                         End If
                     End If
-                    If CtotTemp(gIsol2) / gKbw(k) < gCsolubility Then
-                        CLx(gIsol2) = CtotTemp(gIsol2) * gKh / gKbw(k) 'Ca = CSW
+                    If CtotTemp(gIsol2) / gKbw(ii) < gCsolubility Then
+                        CLx(gIsol2) = CtotTemp(gIsol2) * gKh / gKbw(ii) 'Ca = CSW
                         gIsol2 = gIsol2 - 1
                         If gIsol1 > gIsol2 Then
                             gIsol1 = SimulationData.gNx + 1
@@ -1255,7 +1255,7 @@ L0:
                 myCsaturatedFlux = gFluxInfiltrationRate * gDeltaT * gC_Rainfall
 
                 ToteDiffusionMasse1 = gInfiltrationRate * gDeltaT * CurrentC(0)
-                ToteDiffusionMasse2 = gInfiltrationRate * gDeltaT * CurrentCFlux(0)
+                ToteDiffusionMasse2 = gFluxInfiltrationRate * gDeltaT * CurrentCFlux(0)
 
                 IntFactor1 = gDx(0) / gRw(0) * gDeltaT / (gDeltaX) ^ 2 * (CurrentC(0) - CurrentC(1))
                 FluxFactor1 = gFluxDx / gFluxRw * gDeltaT / (gDeltaX) ^ 2 * (CurrentCFlux(0) - CurrentCFlux(1))
@@ -2427,7 +2427,7 @@ L0:
                 If gCs(intX, intT) / gKd(i) <= gCsolubility Then
                     gCtot(intX, intT) = gKbw(i) / gKd(i) * gCs(intX, intT)
                     gCw(intX, intT) = gCs(intX, intT) / gKd(i)
-                    gCa(intX, intT) = gKh / gKd(i) * gCw(intX, intT)
+                    gCa(intX, intT) = gKh * gCw(intX, intT)
                 Else
                     ExceedSolubility = True
                     gCw(intX, intT) = gCsolubility

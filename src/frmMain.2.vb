@@ -19,6 +19,8 @@ Partial Public Class frmMain
 
     Private deleting As Boolean = False
 
+    Private myFileLoadedAtStart As Boolean = False
+
     Private myModelData As New TransSimModel
 
     Private mySimulationData As New SimulationData

@@ -527,6 +527,27 @@ Français: Pollution au Per sur un site de nettoyage chimique
         dgvSoil.Columns("TiefeVon").DefaultCellStyle.BackColor = Color.LightSkyBlue
     End Sub
 
+    ''' <summary>
+    ''' The hydraulic gradient follows from the velocity (m/d) and the aquifer's soil type by the
+    ''' relation of Simulation.GrundwasserParameters: pore velocity = GWI * PERMEABILI / POROSITY.
+    ''' </summary>
+    Private Sub Recalc_Gradient() Handles GWvTextBox.TextChanged, IDSoilTypeComboBox.SelectedIndexChanged
+        Dim soilRow As TransSimDataSet.tblSoilTypeRow = TransSimDataSet.tblSoilType.FindByID(CInt(IDSoilTypeComboBox.SelectedValue))
+        If IsNumeric(GWvTextBox.Text) AndAlso soilRow IsNot Nothing Then
+            GWi.Text = CStr(CDbl(GWvTextBox.Text) / (24 * 3600) * soilRow.POROSITY / soilRow.PERMEABILI)
+        End If
+    End Sub
+
+    Private Sub TabContamination_Paint(sender As Object, e As PaintEventArgs) Handles tabContamination.Paint
+        dgvContaminationIDModel.Visible = False
+        dgvContaminationID.Visible = False
+    End Sub
+
+    Private Sub TabCalculation_Paint(sender As Object, e As PaintEventArgs) Handles tabCalculation.Paint
+        ' The button shows the simulate image, or the stop image while a run goes on.
+        cmdSimulate.ImageIndex = If(simulating, 12, 10)
+    End Sub
+
     Private Sub TabSoil_Validated(sender As Object, e As EventArgs) Handles tabSoil.Validated
         TblLayerBindingSource.EndEdit()
         TblGroundwaterBindingSource.EndEdit()
@@ -570,9 +591,128 @@ Français: Pollution au Per sur un site de nettoyage chimique
         End If
     End Sub
 
-    Private Sub DgvSoil_UserDeletingRow(sender As Object, e As DataGridViewRowCancelEventArgs) Handles dgvSoil.UserDeletingRow
+    Private Sub TabContamination_Validated(sender As Object, e As EventArgs) Handles tabContamination.Validated
+        TblContaminationBindingSource.EndEdit()
+        TblContaminationLayersBindingSource.EndEdit()
+        Dim myContaminationTable As DataTable = TransSimDataSet.tblContamination.GetChanges
+        Dim myLayerTable As DataTable = TransSimDataSet.tblContaminationLayers.GetChanges
+        If IsNothing(myContaminationTable) And IsNothing(myLayerTable) Then
+            'Nothing
+        Else
+            If MsgBox(myRM.GetString("strChangePollutant"), MsgBoxStyle.YesNo, My.Application.Info.Title) = MsgBoxResult.Yes Then
+                If Not IsNothing(myContaminationTable) Then
+                    TblContaminationTableAdapter.Update(myContaminationTable)
+                    TransSimDataSet.tblContamination.AcceptChanges()
+                    TblContaminationTableAdapter.Fill(TransSimDataSet.tblContamination)
+                End If
+                If Not IsNothing(myLayerTable) Then
+                    TblContaminationLayersTableAdapter.Update(myLayerTable)
+                    TransSimDataSet.tblContaminationLayers.AcceptChanges()
+                    TblContaminationLayersTableAdapter.Fill(TransSimDataSet.tblContaminationLayers)
+                End If
+            Else
+                TransSimDataSet.tblContamination.RejectChanges()
+                TransSimDataSet.tblContaminationLayers.RejectChanges()
+            End If
+        End If
+        ToolStripMenuItem1.Enabled = True
+    End Sub
+
+    Private Sub TabScenario_Validated(sender As Object, e As EventArgs) Handles tabScenario.Validated
+        TblScenarioBindingSource.EndEdit()
+        Dim myScenarioTable As DataTable = TransSimDataSet.tblScenario.GetChanges
+        If Not IsNothing(myScenarioTable) Then
+            If MsgBox(myRM.GetString("strChangeScenario"), MsgBoxStyle.YesNo, My.Application.Info.Title) = MsgBoxResult.Yes Then
+                TblScenarioTableAdapter.Update(myScenarioTable)
+                TransSimDataSet.tblScenario.AcceptChanges()
+                TblScenarioTableAdapter.Fill(TransSimDataSet.tblScenario)
+            Else
+                TransSimDataSet.tblScenario.RejectChanges()
+            End If
+        End If
+        ToolStripMenuItem1.Enabled = True
+    End Sub
+
+    Private Sub DgvContamination_UserAddedRow(sender As Object, e As DataGridViewRowEventArgs) Handles dgvContamination.UserAddedRow
+        If e.Row.Index > 0 Then
+            dgvContamination.Rows(e.Row.Index - 1).Cells("dgvContaminationIDModel").Value = dgvContamination.Rows(e.Row.Index - 2).Cells("dgvContaminationIDModel").Value
+            dgvContamination.Rows(e.Row.Index - 1).Cells("dgvContaminationID").Value = getMaxContLayerID()
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Numbers only, not negative, foc at most 1, and depths in order: a layer ends below the
+    ''' layer above it and above the layer below it, a contamination ends below its start.
+    ''' </summary>
+    Private Sub Gridview_CellValidating(sender As Object, e As DataGridViewCellValidatingEventArgs) Handles dgvSoil.CellValidating, dgvContamination.CellValidating
+        Dim dgv As DataGridView = CType(sender, DataGridView)
+        Dim myColumn As DataGridViewColumn = dgv.Columns(e.ColumnIndex)
+        If dgv.Rows(e.RowIndex).IsNewRow Or myColumn.ReadOnly Or Not myColumn.Visible Or TypeOf myColumn Is DataGridViewComboBoxColumn Then Exit Sub
+        Dim myError As String = ""
+        If Not IsNumeric(e.FormattedValue) Then
+            myError = myRM.GetString(CStr(IIf(dgv Is dgvSoil, "strTooltipDGVSoil", "strMissingValue")))
+        ElseIf CDbl(e.FormattedValue) < 0 Then
+            myError = myRM.GetString("strValueGreaterEqual0")
+        Else
+            Dim myValue As Double = CDbl(e.FormattedValue)
+            Dim myRow As DataGridViewRow = dgv.Rows(e.RowIndex)
+            Select Case myColumn.Name
+                Case "TiefeBis"
+                    If e.RowIndex > 0 AndAlso IsNumeric(dgv.Rows(e.RowIndex - 1).Cells("TiefeBis").Value) AndAlso myValue <= CDbl(dgv.Rows(e.RowIndex - 1).Cells("TiefeBis").Value) Then
+                        myError = myRM.GetString("strValueTooSmall")
+                    ElseIf e.RowIndex < dgv.Rows.Count - 1 AndAlso IsNumeric(dgv.Rows(e.RowIndex + 1).Cells("TiefeBis").Value) AndAlso myValue >= CDbl(dgv.Rows(e.RowIndex + 1).Cells("TiefeBis").Value) Then
+                        myError = myRM.GetString("strValueTooBig")
+                    ElseIf myValue = 0 Then
+                        myError = myRM.GetString("strValueGreater0")
+                    End If
+                Case "Foc"
+                    If myValue > 1 Then myError = myRM.GetString("strValueBetween0And1")
+                Case "ContTo"
+                    If IsNumeric(myRow.Cells("ContFrom").Value) AndAlso myValue <= CDbl(myRow.Cells("ContFrom").Value) Then myError = myRM.GetString("strValueTooSmall")
+                Case "ContFrom"
+                    If IsNumeric(myRow.Cells("ContTo").Value) AndAlso myValue >= CDbl(myRow.Cells("ContTo").Value) Then myError = myRM.GetString("strValueTooBig")
+            End Select
+        End If
+        ' The error sits on the grid itself, where CheckDataGridView and RowValidating read it.
+        myErrProvider.SetError(dgv, myError)
+        If myError = "" Then
+            dgv.Rows(e.RowIndex).Cells(e.ColumnIndex).Style.BackColor = SystemColors.Window
+        Else
+            dgv.Rows(e.RowIndex).Cells(e.ColumnIndex).Style.BackColor = Color.Tomato
+            e.Cancel = True
+        End If
+    End Sub
+
+    Private Sub DgvSoil_UserDeletingRow(sender As Object, e As DataGridViewRowCancelEventArgs) Handles dgvSoil.UserDeletingRow, dgvContamination.UserDeletingRow
         ' The first grid row can never be deleted by the user.
         If e.Row.Index = 0 Then e.Cancel = True
+    End Sub
+
+    'TAB SCENARIO===========================================================================================
+    Private Sub PrecipitationComboBox_SelectedIndexChanged(sender As Object, e As EventArgs) Handles PrecipitationComboBox.SelectedIndexChanged
+        ' Only a site the user picks sets the precipitation; the binding's own moves between models
+        ' leave the model's value alone.
+        If PrecipitationComboBox.Focused AndAlso PrecipitationComboBox.SelectedIndex >= 0 Then
+            ScePrecipitationTextBox.Text = CType(PrecipitationComboBox.SelectedItem, DataRowView)("Precipitation").ToString
+        End If
+    End Sub
+
+    Private Sub ScePrecipitationTextBox_TextChanged(sender As Object, e As EventArgs) Handles ScePrecipitationTextBox.TextChanged
+        ' A precipitation typed by hand that differs from the chosen site's belongs to no site.
+        If ScePrecipitationTextBox.Focused AndAlso PrecipitationComboBox.SelectedIndex >= 0 Then
+            If CType(PrecipitationComboBox.SelectedItem, DataRowView)("Precipitation").ToString <> ScePrecipitationTextBox.Text Then
+                PrecipitationComboBox.SelectedIndex = -1
+            End If
+        End If
+    End Sub
+
+    Private Sub SceTypeComboBox_SelectedIndexChanged(sender As Object, e As EventArgs) Handles SceTypeComboBox.SelectedIndexChanged, ScePreferentialFluxCheckBox.CheckedChanged
+        ' Upward diffusion belongs to the diffusion scenario (1), preferential flow to the
+        ' infiltration scenario (0); its fields are open only while it is switched on.
+        Dim mySceType As Integer = CInt(SceTypeComboBox.SelectedValue)
+        SceDiffusionUpwardsCheckBox.Enabled = (mySceType = 1)
+        ScePreferentialFluxCheckBox.Enabled = (mySceType = 0)
+        GroupBox1.Enabled = (mySceType = 0) And ScePreferentialFluxCheckBox.Checked
     End Sub
 
 End Class

@@ -157,4 +157,44 @@ Partial Public Class frmMain
 
     End Sub
 
+    ''' <summary>
+    ''' Starts a run of the selected model, or stops the run that goes on (Simulation checks
+    ''' calculationStop), then shows the results window with that run.
+    ''' </summary>
+    Private Sub CmdSimulate_Click(sender As Object, e As EventArgs) Handles cmdSimulate.Click
+        If simulating Then
+            calculationStop = True
+            Exit Sub
+        End If
+        simulating = True
+        calculationStop = False
+        cmdSimulate.ImageIndex = 13
+        myModelData = New TransSimModel
+        myModelData.initializeLayers(TransSimDataSet.tblLayer.Select("IDModel=" & selectedModel).Length)
+        myModelData.InitializeContamination(TransSimDataSet.tblContaminationLayers.Select("IDModel=" & selectedModel).Length)
+        GetParameters(myModelData, selectedModel)
+        myModelData.ModelID = selectedModel
+        mySimulationData = New SimulationData
+        Try
+            Simulation.Simulate(myModelData, TransSimDataSet.tblPollutant, TransSimDataSet.tblSoilType, myProgressBar, myStatusLabel, mySimulationData)
+        Finally
+            simulating = False
+            cmdSimulate.ImageIndex = 10
+        End Try
+        If Not calculationStop Then
+            frmGraph.Close()
+            frmGraph.myModelData = myModelData
+            frmGraph.mySimulationData = mySimulationData
+            frmGraph.Show()
+        End If
+    End Sub
+
+    Private Sub CmdSimulate_MouseMove(sender As Object, e As MouseEventArgs) Handles cmdSimulate.MouseMove
+        cmdSimulate.ImageIndex = If(simulating, 13, 11)
+    End Sub
+
+    Private Sub CmdSimulate_MouseLeave(sender As Object, e As EventArgs) Handles cmdSimulate.MouseLeave
+        cmdSimulate.ImageIndex = If(simulating, 12, 10)
+    End Sub
+
 End Class
