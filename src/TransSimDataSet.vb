@@ -138,6 +138,23 @@ Partial Public Class TransSimDataSet
         MyBase.Tables.Add(Me.tabletblScenarioType)
         Me.tabletblPrecipitation = New tblPrecipitationDataTable()
         MyBase.Tables.Add(Me.tabletblPrecipitation)
+        For Each table As Global.System.Data.DataTable In MyBase.Tables
+            AddHandler table.RowChanged, AddressOf RowChangedBackToOriginal
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' Mono's bindings write a bound control's value back to its row whenever the control loses
+    ''' the focus, edited or not. A row whose values all equal its original ones again counts as
+    ''' unchanged, so only real edits ask to be saved.
+    ''' </summary>
+    Private Sub RowChangedBackToOriginal(ByVal sender As Object, ByVal e As Global.System.Data.DataRowChangeEventArgs)
+        If e.Action = Global.System.Data.DataRowAction.Change AndAlso e.Row.HasVersion(Global.System.Data.DataRowVersion.Original) Then
+            For Each column As Global.System.Data.DataColumn In e.Row.Table.Columns
+                If Not Object.Equals(e.Row(column, Global.System.Data.DataRowVersion.Original), e.Row(column)) Then Return
+            Next
+            e.Row.AcceptChanges()
+        End If
     End Sub
 
     ' After Clone the tables are new objects; the fields are looked up again by name.

@@ -335,7 +335,6 @@ Partial Class frmDatabase
         Me.TblPollutantBindingSource.DataMember = "tblPollutant"
         Me.TblPollutantBindingSource.DataSource = Me.TransSimDataSet
         Me.TblPollutantBindingSource.Filter = "ID>=0"
-        Me.TblPollutantBindingSource.Sort = "ID"
         '
         'TransSimDataSet
         '
@@ -583,7 +582,6 @@ Partial Class frmDatabase
         Me.tblPrecipitationBindingSource.DataMember = "tblPrecipitation"
         Me.tblPrecipitationBindingSource.DataSource = Me.TransSimDataSet
         Me.tblPrecipitationBindingSource.Filter = "ID<>13"
-        Me.tblPrecipitationBindingSource.Sort = "PostCode"
         '
         'BindingNavigatorCountItem
         '
@@ -765,6 +763,9 @@ Partial Class frmDatabase
         CType(Me.dgvSites, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.TblPollutantNameBindingSource, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.myErrProvider, System.ComponentModel.ISupportInitialize).EndInit()
+        ' Mono's BindingSource takes a sort order only once EndInit has bound it to its table.
+        Me.TblPollutantBindingSource.Sort = "ID"
+        Me.tblPrecipitationBindingSource.Sort = "PostCode"
         Me.ResumeLayout(False)
 
     End Sub

@@ -504,6 +504,8 @@ Français: Pollution au Per sur un site de nettoyage chimique
                 UpdateNameinTree()
             Else
                 TransSimDataSet.tblModel.RejectChanges()
+                ' Mono's bound controls show the old values again only after a reset.
+                TblModelBindingSource.ResetBindings(False)
             End If
         End If
         ' This is re-enabled whether the edits were kept or discarded.
@@ -576,6 +578,8 @@ Français: Pollution au Per sur un site de nettoyage chimique
                 ' No reverts both tables, including one that had no changes.
                 TransSimDataSet.tblLayer.RejectChanges()
                 TransSimDataSet.tblGroundwater.RejectChanges()
+                TblLayerBindingSource.ResetBindings(False)
+                TblGroundwaterBindingSource.ResetBindings(False)
             End If
         End If
         ToolStripMenuItem1.Enabled = True
@@ -613,6 +617,8 @@ Français: Pollution au Per sur un site de nettoyage chimique
             Else
                 TransSimDataSet.tblContamination.RejectChanges()
                 TransSimDataSet.tblContaminationLayers.RejectChanges()
+                TblContaminationBindingSource.ResetBindings(False)
+                TblContaminationLayersBindingSource.ResetBindings(False)
             End If
         End If
         ToolStripMenuItem1.Enabled = True
@@ -628,6 +634,7 @@ Français: Pollution au Per sur un site de nettoyage chimique
                 TblScenarioTableAdapter.Fill(TransSimDataSet.tblScenario)
             Else
                 TransSimDataSet.tblScenario.RejectChanges()
+                TblScenarioBindingSource.ResetBindings(False)
             End If
         End If
         ToolStripMenuItem1.Enabled = True
@@ -692,8 +699,10 @@ Français: Pollution au Per sur un site de nettoyage chimique
     Private Sub PrecipitationComboBox_SelectedIndexChanged(sender As Object, e As EventArgs) Handles PrecipitationComboBox.SelectedIndexChanged
         ' Only a site the user picks sets the precipitation; the binding's own moves between models
         ' leave the model's value alone.
+        ' A site without a precipitation of its own (the hand-entered one) leaves the value as it is.
         If PrecipitationComboBox.Focused AndAlso PrecipitationComboBox.SelectedIndex >= 0 Then
-            ScePrecipitationTextBox.Text = CType(PrecipitationComboBox.SelectedItem, DataRowView)("Precipitation").ToString
+            Dim myPrecipitation As String = CType(PrecipitationComboBox.SelectedItem, DataRowView)("Precipitation").ToString
+            If myPrecipitation <> "" Then ScePrecipitationTextBox.Text = myPrecipitation
         End If
     End Sub
 

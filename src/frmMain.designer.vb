@@ -443,7 +443,6 @@ Partial Class frmMain
         'TblModelBindingSource
         Me.TblModelBindingSource.DataMember = "tblModel"
         Me.TblModelBindingSource.DataSource = Me.TransSimDataSet
-        Me.TblModelBindingSource.Sort = "ID"
         'TransSimDataSet
         Me.TransSimDataSet.DataSetName = "TransSimDataSet"
         Me.TransSimDataSet.SchemaSerializationMode = System.Data.SchemaSerializationMode.IncludeSchema
@@ -712,7 +711,6 @@ Partial Class frmMain
         'TblLayerBindingSource
         Me.TblLayerBindingSource.DataMember = "tblLayer"
         Me.TblLayerBindingSource.DataSource = Me.TransSimDataSet
-        Me.TblLayerBindingSource.Sort = "LayerDepth"
         'btnHelp_kAbbau
         resources.ApplyResources(Me.btnHelp_kAbbau, "btnHelp_kAbbau")
         Me.btnHelp_kAbbau.BackColor = System.Drawing.Color.Transparent
@@ -993,7 +991,6 @@ Partial Class frmMain
         'TblPollutantBindingSource
         Me.TblPollutantBindingSource.DataMember = "tblPollutant"
         Me.TblPollutantBindingSource.DataSource = Me.TransSimDataSet
-        Me.TblPollutantBindingSource.Sort = "ID"
         'tabScenario
         Me.tabScenario.BackColor = System.Drawing.Color.LightSkyBlue
         Me.tabScenario.Controls.Add(Label23)
@@ -1641,6 +1638,10 @@ Partial Class frmMain
         Me.myMenuStrip.ResumeLayout(False)
         Me.myMenuStrip.PerformLayout()
         CType(Me.myErrProvider, System.ComponentModel.ISupportInitialize).EndInit()
+        ' Mono's BindingSource takes a sort order only once EndInit has bound it to its table.
+        Me.TblModelBindingSource.Sort = "ID"
+        Me.TblLayerBindingSource.Sort = "LayerDepth"
+        Me.TblPollutantBindingSource.Sort = "ID"
         Me.ResumeLayout(False)
         Me.PerformLayout()
 
