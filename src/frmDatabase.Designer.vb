@@ -765,7 +765,7 @@ Partial Class frmDatabase
         CType(Me.myErrProvider, System.ComponentModel.ISupportInitialize).EndInit()
         ' Mono's BindingSource takes a sort order only once EndInit has bound it to its table.
         Me.TblPollutantBindingSource.Sort = "ID"
-        Me.tblPrecipitationBindingSource.Sort = "PostCode"
+        Me.tblPrecipitationBindingSource.Sort = "Postcode"
         Me.ResumeLayout(False)
 
     End Sub

@@ -35,6 +35,9 @@ Public Class frmDatabase
                 BindingNavigator1.CountItemFormat = "sur {0}"
                 myBindingNavigator.CountItemFormat = "sur {0}"
         End Select
+        ' Mono's grid drops the rows that the Fill above brought into a bound list; binding it anew shows them.
+        dgvPollutant.DataSource = Nothing
+        dgvPollutant.DataSource = TblPollutantBindingSource
     End Sub
 
 
@@ -222,12 +225,12 @@ Public Class frmDatabase
             btnHelp_KH.Visible = False
             btnHelp_Koc.Visible = False
         End If
-        ' Hides the ID column on every repaint.
-        ID.Visible = False
+        ' Hides the ID column on every repaint; setting it again would make Mono repaint without end.
+        If ID.Visible Then ID.Visible = False
     End Sub 'paintHelpButtons
 
     Private Sub tabPrecipitation_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles tabPrecipitation.Enter
-        dgvSites.Columns("colID").Visible = False
+        If dgvSites.Columns("colID").Visible Then dgvSites.Columns("colID").Visible = False
     End Sub
 
     Private Sub dgvSites_DataError(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewDataErrorEventArgs) Handles dgvSites.DataError
@@ -286,7 +289,7 @@ Public Class frmDatabase
 
     Private Sub dgvSites_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles dgvSites.Paint
         ' colID is hidden on every paint as well as on tab entry.
-        dgvSites.Columns("colID").Visible = False
+        If dgvSites.Columns("colID").Visible Then dgvSites.Columns("colID").Visible = False
     End Sub
 
 

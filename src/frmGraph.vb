@@ -142,7 +142,7 @@ Public Class frmGraph
         InitChart()
         InitInfoBox()
 
-        Me.dgvUG.DataSource = ""
+        Me.dgvUG.DataSource = Nothing
         Me.TblLayerBindingSource.EndEdit()
         Me.TblLayerTableAdapter.Fill(Me.TransSimDataSet.tblLayer)
         ' The filter is reapplied after each Fill so that only this model's rows are shown.

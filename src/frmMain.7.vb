@@ -63,6 +63,29 @@ Partial Public Class frmMain
 
     End Sub
 
+    ''' <summary>
+    ''' Mono's grid adds a row as soon as its current cell lands on the new-row line, as it does
+    ''' while a bound table is filled or filtered. Such rows, which nobody typed in, are dropped
+    ''' once the list has been reset.
+    ''' </summary>
+    Private Sub GridBindingSource_ListChanged(ByVal sender As Object, ByVal e As System.ComponentModel.ListChangedEventArgs) Handles TblLayerBindingSource.ListChanged, TblContaminationLayersBindingSource.ListChanged
+        If e.ListChangedType = System.ComponentModel.ListChangedType.Reset AndAlso IsHandleCreated Then
+            BeginInvoke(New MethodInvoker(AddressOf DropUntouchedNewRows))
+        End If
+    End Sub
+
+    Private Sub DropUntouchedNewRows()
+        For Each dgv As DataGridView In {dgvSoil, dgvContamination}
+            If dgv.DataSource IsNot Nothing Then
+                Dim newRows As List(Of DataRowView) = CType(CType(dgv.DataSource, BindingSource).List, DataView).Cast(Of DataRowView).Where(Function(r) r.IsNew).ToList()
+                If newRows.Count > 0 Then
+                    dgv.CurrentCell = Nothing
+                    newRows.ForEach(Sub(r) r.CancelEdit())
+                End If
+            End If
+        Next
+    End Sub
+
     Private Sub MyTabControl_Deselecting(ByVal sender As System.Object, ByVal e As System.Windows.Forms.TabControlCancelEventArgs) Handles myTabControl.Deselecting
         ' Switching away from a tab is refused while its entries fail the check.
         If Not CheckTabPage(myTabControl.SelectedTab) Then

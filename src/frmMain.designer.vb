@@ -1239,7 +1239,7 @@ Partial Class frmMain
         resources.ApplyResources(Me.ScePFSoilTextBox, "ScePFSoilTextBox")
         Me.ScePFSoilTextBox.Name = "ScePFSoilTextBox"
         'ScePreferentialFluxCheckBox
-        Me.ScePreferentialFluxCheckBox.DataBindings.Add(New System.Windows.Forms.Binding("CheckState", Me.TblScenarioBindingSource, "ScePreferentialFlux", True))
+        Me.ScePreferentialFluxCheckBox.DataBindings.Add(New System.Windows.Forms.Binding("Checked", Me.TblScenarioBindingSource, "ScePreferentialFlux", True))
         resources.ApplyResources(Me.ScePreferentialFluxCheckBox, "ScePreferentialFluxCheckBox")
         Me.ScePreferentialFluxCheckBox.Name = "ScePreferentialFluxCheckBox"
         Me.ScePreferentialFluxCheckBox.UseVisualStyleBackColor = True
@@ -1252,7 +1252,7 @@ Partial Class frmMain
         resources.ApplyResources(Me.ScePrecipitationTextBox, "ScePrecipitationTextBox")
         Me.ScePrecipitationTextBox.Name = "ScePrecipitationTextBox"
         'SceDiffusionUpwardsCheckBox
-        Me.SceDiffusionUpwardsCheckBox.DataBindings.Add(New System.Windows.Forms.Binding("CheckState", Me.TblScenarioBindingSource, "SceDiffusionUpwards", True))
+        Me.SceDiffusionUpwardsCheckBox.DataBindings.Add(New System.Windows.Forms.Binding("Checked", Me.TblScenarioBindingSource, "SceDiffusionUpwards", True))
         resources.ApplyResources(Me.SceDiffusionUpwardsCheckBox, "SceDiffusionUpwardsCheckBox")
         Me.SceDiffusionUpwardsCheckBox.Name = "SceDiffusionUpwardsCheckBox"
         Me.SceDiffusionUpwardsCheckBox.UseVisualStyleBackColor = True

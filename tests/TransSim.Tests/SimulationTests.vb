@@ -180,16 +180,17 @@ Public Class SimulationTests
         Dim matrix As SimulationData = Run(ModelFromDatabase(CB))
         Dim m As TransSimModel = ModelFromDatabase(CB)
         m.ScenarioPreferentialFlux = True
-        m.ScenarioPFInfiltration = 0.2
+        m.ScenarioPFInfiltration = 0.8
         m.ScenarioPFSoil = 0.1
         m.ScenarioPFFluxFoc = 0.008     ' sorbing macropore walls keep the pore water below solubility
+        m.ContaminationFrom(0) = 0      ' the first slab reaches up to the surface, where the rain enters both domains
         Dim status As String = Nothing
         Dim d As SimulationData = Run(m, status)
         Assert.True(d.gConcProfilesCtot IsNot Nothing, status)
         AssertFiniteNonNegative(d)
         AssertMassAddsUp(d, 3)
         Assert.True(d.massFlux > 0 AndAlso d.gConcGW0.Max() > 0)
-        ' A fifth of the recharge bypasses the matrix, so the breakthrough is not the matrix-only one.
+        ' Most of the recharge bypasses the matrix, so the breakthrough is not the matrix-only one.
         Assert.NotEqual(Arrival(matrix, 0.01 * matrix.gConcGW0.Max()), Arrival(d, 0.01 * matrix.gConcGW0.Max()))
     End Sub
 
