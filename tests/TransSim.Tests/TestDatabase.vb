@@ -13,6 +13,47 @@ Public Module TestDatabase
         Return folder
     End Function
 
+    ''' <summary>Opens the main window as the start screen does, in the given culture, on a fresh copy of the
+    ''' database in the data folder that its Load uses (LocalApplicationData\TransSim 2.1, which Mono takes from
+    ''' XDG_DATA_HOME). The caller closes it with CloseQuietly.</summary>
+    Public Function OpenMainWindow(Optional ByVal culture As String = "de-CH") As frmMain
+        Dim dataHome As String = Path.Combine(Path.GetTempPath(), "TransSimHome_" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(Path.Combine(dataHome, "TransSim 2.1"))
+        File.Copy(FindBuiltDatabase(), Path.Combine(dataHome, "TransSim 2.1", "TransSim.sqlite"))
+        Environment.SetEnvironmentVariable("XDG_DATA_HOME", dataHome)
+        TransSim.Globals.myUICult = culture
+        Threading.Thread.CurrentThread.CurrentUICulture = New Globalization.CultureInfo(culture)
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo(culture)
+        TransSim.Globals.myRM = New Resources.ResourceManager("TransSim.Resources", GetType(frmMain).Assembly)
+        Dim main As New frmMain
+        main.Show()
+        Application.DoEvents()
+        Return main
+    End Function
+
+    ''' <summary>Answers every message box the code under test opens, as a user would click, so that a
+    ''' test never waits on it. Returns the list that collects the titles of the boxes answered.</summary>
+    Public Function AnswerMessageBoxes(ByVal answer As DialogResult) As List(Of String)
+        Dim titles As New List(Of String)
+        Dim timer As New Timer With {.Interval = 50}
+        AddHandler timer.Tick, Sub()
+                                   For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                       If f.GetType().Name = "MessageBoxForm" Then
+                                           titles.Add(f.Text)
+                                           f.DialogResult = answer
+                                       End If
+                                   Next
+                               End Sub
+        timer.Start()
+        Return titles
+    End Function
+
+    ''' <summary>Closes a form without the questions of its closing handlers.</summary>
+    Public Sub CloseQuietly(ByVal form As Form)
+        form.Dispose()
+        Application.DoEvents()
+    End Sub
+
     ' The build writes TransSim.sqlite into the program's output folder (src/bin/<Configuration>/net48);
     ' a copy beside the test assembly is taken first.
     Private Function FindBuiltDatabase() As String
