@@ -461,7 +461,10 @@ Public Class frmGraph
         Try
             ' Any exception from the dialog or from rendering the pages is shown as a message
             ' instead of propagating.
+            ' Mono's preview leaves its own controller on the document; the one used for printing is put back.
+            Dim myPrintController As System.Drawing.Printing.PrintController = Me.myPrintDocument.PrintController
             Me.myPrintPreviewDialog.ShowDialog()
+            Me.myPrintDocument.PrintController = myPrintController
         Catch ex As Exception
             MessageBox.Show(ex.Message)
         End Try
@@ -675,7 +678,7 @@ Public Class frmGraph
 
         i = 0
         For Each GridCol As DataGridViewColumn In myGridView.Columns
-            nTotalHeight = e.Graphics.MeasureString(GridCol.HeaderText, GridCol.InheritedStyle.Font).Height + 11
+            nTotalHeight = e.Graphics.MeasureString(GridCol.HeaderText, If(GridCol.InheritedStyle.Font, myGridView.Font)).Height + 11
             colPos(i) = nLeftOffset
             ColWidths(i) = GridCol.Width
             ColTypes.Add(GridCol.GetType)

@@ -30,6 +30,8 @@ Partial Public Class frmMain
 
     Public Sub New()
         InitializeComponent()
+        ' Mono's combo box matches no soil type ID to the text that ScePFLayerName holds, e.g. "3".
+        AddHandler ScePFLayerNameComboBox.DataBindings("SelectedValue").Format, Sub(sender As Object, e As ConvertEventArgs) If IsNumeric(e.Value) Then e.Value = CLng(e.Value)
     End Sub
 
     'Form overrides dispose to clean up the component list.

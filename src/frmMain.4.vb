@@ -228,9 +228,9 @@ Partial Public Class frmMain
             newModel.ScenarioXobs = CType(data(2).Replace(CType("""", String), ""), Double)
             newModel.ScenarioYobs = CType(data(3).Replace(CType("""", String), ""), Double)
             newModel.ScenarioZobs = CType(data(4).Replace(CType("""", String), ""), Double)
-            ' Only the literal "#FALSE#" gives False; any other value, "#TRUE#" included, gives
-            ' True.
-            If data(5).Replace("""", "") = "#FALSE#" Then
+            ' Only "#FALSE#" (export writes a space before it) gives False; any other value,
+            ' "#TRUE#" included, gives True.
+            If Trim(data(5).Replace("""", "")) = "#FALSE#" Then
                 newModel.ScenarioPrecision = False
             Else
                 newModel.ScenarioPrecision = True
@@ -258,12 +258,12 @@ Partial Public Class frmMain
                     Case "#FALSE#"
                         newModel.DiffusionUpwards = False
                     Case Else
-                        newModel.ModelDescription = data(0)
+                        newModel.ModelDescription = String.Join(",", data) & Environment.NewLine
                 End Select
             End If
             ' Everything left in the file is appended to the description, because export writes it
-            ' last.
-            newModel.ModelDescription &= myStreamReader.ReadToEnd()
+            ' last; the line end export writes after it is dropped.
+            newModel.ModelDescription = (newModel.ModelDescription & myStreamReader.ReadToEnd()).TrimEnd(ControlChars.Cr, ControlChars.Lf)
             ' Closed before the database work starts. The Dispose in Finally still runs on every
             ' path.
             myStreamReader.Close()
@@ -358,9 +358,10 @@ Partial Public Class frmMain
                         Dim contRows As DataRow() = .TransSimDataSet.Tables("tblContamination").Select("ID=" & CStr(selectedModel))
                         For Each contRow As DataRow In contRows
                             Dim pollutantRows As DataRow() = .TransSimDataSet.Tables("tblPollutant").Select("ID=" & CStr(CType(contRow("IDPollutant"), Integer)))
-                            ' The pollutant name goes on its own quoted line. Import reads the
-                            ' whole line as the lookup value.
-                            myStreamWriter.WriteLine("""" & pollutantRows(0).Item(4).ToString & """")
+                            ' The pollutant name goes on its own quoted line, in the column of the
+                            ' UI language that import looks it up in. Import reads the whole line as
+                            ' the lookup value.
+                            myStreamWriter.WriteLine("""" & pollutantRows(0).Item(CStr(IIf(myUICult.Substring(0, 2) = "fr", "Francais", "Deutsch"))).ToString & """")
                             myStreamWriter.Write(CStr(CType(contRow("ContArea"), Double)) & ", ")
                             myStreamWriter.WriteLine(CType(contRow("ContPrecipitation"), Double))
                         Next

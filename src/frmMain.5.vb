@@ -70,7 +70,6 @@ Français: Pollution au Per sur un site de nettoyage chimique
      Du Per a pénétré dans le sous-sol après avoir traversé le radier du bâtiment.
      Vitesse d'écoulement des eaux souterraines: 1.44 m/j
      Scénario: dissémination par diffusion"
-            .tblModel.AcceptChanges()
         End With
         TblModelTableAdapter.Update(TransSimDataSet.tblModel)
 
@@ -90,7 +89,6 @@ Français: Pollution au Per sur un site de nettoyage chimique
             .tblGroundwater.FindByID(41).GWv = 1.44
             .tblGroundwater.FindByID(41).GWWk = 0.0
             .tblGroundwater.FindByID(41).IDSoilType = 1
-            .tblGroundwater.AcceptChanges()
         End With
         TblGroundwaterTableAdapter.Update(TransSimDataSet.tblGroundwater)
 
@@ -102,7 +100,6 @@ Français: Pollution au Per sur un site de nettoyage chimique
             .tblContamination.FindByID(41).ContArea = 160.0
             .tblContamination.FindByID(41).ContPrecipitation = 0.0
             .tblContamination.FindByID(41).IDPollutant = 16
-            .tblContamination.AcceptChanges()
         End With
         TblContaminationTableAdapter.Update(TransSimDataSet.tblContamination)
 
@@ -140,7 +137,6 @@ Français: Pollution au Per sur un site de nettoyage chimique
             .tblScenario.FindByID(41).SceXobs = 20.0
             .tblScenario.FindByID(41).SceYobs = 0.0
             .tblScenario.FindByID(41).SceZobs = 2.5
-            .tblScenario.AcceptChanges()
         End With
         TblScenarioTableAdapter.Update(TransSimDataSet.tblScenario)
 

@@ -181,7 +181,8 @@ Partial Public Class frmMain
             simulating = False
             cmdSimulate.ImageIndex = 10
         End Try
-        If Not calculationStop Then
+        ' A stopped run is shown as well (the info box marks it); a run that ended on an error message has no profiles.
+        If mySimulationData.gConcProfilesCtot IsNot Nothing Then
             frmGraph.Close()
             frmGraph.myModelData = myModelData
             frmGraph.mySimulationData = mySimulationData

@@ -31,11 +31,14 @@ Public Module TestDatabase
         Return main
     End Function
 
+    Private ReadOnly answering As New List(Of Timer)
+
     ''' <summary>Answers every message box the code under test opens, as a user would click, so that a
     ''' test never waits on it. Returns the list that collects the titles of the boxes answered.</summary>
     Public Function AnswerMessageBoxes(ByVal answer As DialogResult) As List(Of String)
         Dim titles As New List(Of String)
         Dim timer As New Timer With {.Interval = 50}
+        answering.Add(timer)
         AddHandler timer.Tick, Sub()
                                    For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
                                        If f.GetType().Name = "MessageBoxForm" Then
@@ -50,6 +53,8 @@ Public Module TestDatabase
 
     ''' <summary>Closes a form without the questions of its closing handlers.</summary>
     Public Sub CloseQuietly(ByVal form As Form)
+        answering.ForEach(Sub(t) t.Dispose())
+        answering.Clear()
         form.Dispose()
         Application.DoEvents()
     End Sub
