@@ -10,7 +10,7 @@ if [ -z "${DISPLAY:-}" ]; then
   export DISPLAY=:97
   sleep 1
 fi
-out=tests/TransSim.Tests/bin/Debug/net48
+out="$PWD/tests/TransSim.Tests/bin/Debug/net48"
 mono ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe "$out/TransSim.Tests.dll" -noshadow -parallel none 2>&1 | tee /tmp/transsim-tests.log
 [ -n "${xvfb:-}" ] && kill "$xvfb" 2>/dev/null
 line=$(grep -E "Total: [0-9]+" /tmp/transsim-tests.log | tail -1)

@@ -12,6 +12,11 @@ Public Class frmDatabase
     Private Const builtin As Integer = 60
 
     Private Sub frmDatabase_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        ' A grid that is bound while its table is filled adds a row of its own under Mono (its current cell
+        ' lands on the new-row line), so the grids are bound only after the Fills.
+        For Each dgv As DataGridView In {dgvPollutant, dgvSoiltype, dgvSites}
+            dgv.DataSource = Nothing
+        Next
         Me.TblPrecipitationTableAdapter.Fill(Me.TransSimDataSet.tblPrecipitation)
         Me.TblPollutantNameTableAdapter.Fill(Me.TransSimDataSet.tblPollutantName)
         Me.TransSimDataSet.tblPollutantName.AcceptChanges()
@@ -35,9 +40,10 @@ Public Class frmDatabase
                 BindingNavigator1.CountItemFormat = "sur {0}"
                 myBindingNavigator.CountItemFormat = "sur {0}"
         End Select
-        ' Mono's grid drops the rows that the Fill above brought into a bound list; binding it anew shows them.
-        dgvPollutant.DataSource = Nothing
+        ' Mono's grids drop the rows that the Fill above brought into a bound list; binding them anew shows them.
         dgvPollutant.DataSource = TblPollutantBindingSource
+        dgvSoiltype.DataSource = TblSoilTypeBindingSource
+        dgvSites.DataSource = tblPrecipitationBindingSource
     End Sub
 
 
@@ -53,9 +59,10 @@ Public Class frmDatabase
 
 
     Private Sub frmDatabase_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
-        ' Saves only after OK. Cancel sets Tag to 0, and a close without either button leaves Tag
-        ' empty, which CInt turns into 0.
-        If (TransSimDataSet.HasChanges And CInt(Me.Tag) = 1) Then
+        ' Saves only after OK, read from the DialogResult that the OK button sets: Mono closes a modal form
+        ' as soon as the button sets it, before cmdOK_Click sets Tag. Cancel or a close without either
+        ' button leaves no OK.
+        If (TransSimDataSet.HasChanges And Me.DialogResult = DialogResult.OK) Then
             Me.TblPollutantBindingSource.EndEdit()
             If (MsgBox(myRM.GetString("strSaveChangesToDB"), _
                        MsgBoxStyle.YesNo, My.Application.Info.Title) = MsgBoxResult.Yes) Then
@@ -81,7 +88,7 @@ Public Class frmDatabase
         'Sorgt dafür, dass alte, prädefinierte Datensätze nicht zum Editieren in der GUI vorhanden sind 
         For Each checkRow As DataGridViewRow In dgvPollutant.Rows
             ' The new row has no ID yet and stays editable.
-            If (Not IsDBNull(checkRow.Cells(0).Value)) Then
+            If (Not checkRow.IsNewRow AndAlso Not IsDBNull(checkRow.Cells(0).Value)) Then
                 If (CLng(checkRow.Cells(0).Value) <= builtin) Then
                     checkRow.ReadOnly = True
                 End If
@@ -124,6 +131,19 @@ Public Class frmDatabase
         ElseIf (Me.TransSimDataSet.Tables("tblContamination").Select("IDPollutant=" & myID).Length > 0) Then
             MsgBox(myRM.GetString("strPollutantInUse"), MsgBoxStyle.OkOnly, My.Application.Info.Title)
             e.Cancel = True
+        End If
+    End Sub
+
+    Private Sub dgvPollutant_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles dgvPollutant.KeyDown
+        ' Mono's grid deletes the selected row on the Delete key without raising UserDeletingRow: the check
+        ' runs here, and a refused row is unselected, so the key deletes nothing.
+        If (e.KeyCode = Keys.Delete AndAlso dgvPollutant.SelectedRows.Count = 1 AndAlso Not dgvPollutant.SelectedRows(0).IsNewRow) Then
+            Dim deleting As New DataGridViewRowCancelEventArgs(dgvPollutant.SelectedRows(0))
+            dgvPollutant_UserDeletingRow(sender, deleting)
+            If deleting.Cancel Then
+                dgvPollutant.ClearSelection()
+                e.Handled = True
+            End If
         End If
     End Sub
 
@@ -234,9 +254,9 @@ Public Class frmDatabase
     End Sub
 
     Private Sub dgvSites_DataError(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewDataErrorEventArgs) Handles dgvSites.DataError
-        ' Shows the missing-data hint on the editing panel and cancels, instead of letting the
-        ' grid raise its own error.
-        myErrProvider.SetError(CType(sender, DataGridView).EditingPanel, myRM.GetString("strMissingData"))
+        ' Shows the missing-data hint beside the grid (Mono's grid has no editing panel, here and in the
+        ' cell checks below) and cancels, instead of letting the grid raise its own error.
+        myErrProvider.SetError(CType(sender, DataGridView), myRM.GetString("strMissingData"))
         e.Cancel = True
     End Sub
 
@@ -251,26 +271,26 @@ Public Class frmDatabase
                 Case Is = "colPostcode"
                     If (e.RowIndex > 0) Then
                         If (Not IsNumeric(e.FormattedValue)) Then
-                            myErrProvider.SetError(dgvSites.EditingPanel, strexemple)
+                            myErrProvider.SetError(dgvSites, strexemple)
                             validated = False
                         ElseIf (CStr(e.FormattedValue).Length > Me.TransSimDataSet.tblPrecipitation.Columns("Postcode").MaxLength) Then
-                            myErrProvider.SetError(dgvSites.EditingPanel, myRM.GetString("strStringTooLong"))
+                            myErrProvider.SetError(dgvSites, myRM.GetString("strStringTooLong"))
                             validated = False
                         End If
                     End If
                 Case Is = "colPrecipitation"
                     If (e.RowIndex > 0) Then
                         If (Not IsNumeric(e.FormattedValue)) Then
-                            myErrProvider.SetError(dgvSites.EditingPanel, strexemple)
+                            myErrProvider.SetError(dgvSites, strexemple)
                             validated = False
                         ElseIf (CStr(e.FormattedValue).Length > Me.TransSimDataSet.tblPrecipitation.Columns("Precipitation").MaxLength) Then
-                            myErrProvider.SetError(dgvSites.EditingPanel, myRM.GetString("strStringTooLong"))
+                            myErrProvider.SetError(dgvSites, myRM.GetString("strStringTooLong"))
                             validated = False
                         End If
                     End If
                 Case Is = "colMunicipality", "colSite"
                     If (CStr(e.FormattedValue).Length > 255) Then
-                        myErrProvider.SetError(dgvSites.EditingPanel, myRM.GetString("strStringTooLong"))
+                        myErrProvider.SetError(dgvSites, myRM.GetString("strStringTooLong"))
                         validated = False
                     End If
             End Select

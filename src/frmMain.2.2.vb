@@ -377,9 +377,8 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub Gridview_DataErrorSoil(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewDataErrorEventArgs) Handles dgvSoil.DataError
-        ' The error is attached to EditingPanel, not the grid, so GetError on the grid does not
-        ' report it.
-        myErrProvider.SetError(CType(sender, DataGridView).EditingPanel, myRM.GetString("strMissingData"))
+        ' The error is attached to the grid (Mono has no EditingPanel), where GetError reads it.
+        myErrProvider.SetError(CType(sender, DataGridView), myRM.GetString("strMissingData"))
         ' Cancels the operation that failed, so the unconvertible value is not committed.
         e.Cancel = True
     End Sub

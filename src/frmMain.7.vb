@@ -12,7 +12,7 @@ Partial Public Class frmMain
     ''' </summary>
     Private Sub Gridview_DataErrorContamination(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewDataErrorEventArgs) Handles dgvContamination.DataError
         ' the error provider handles the showing of the error
-        myErrProvider.SetError(CType(sender, DataGridView).EditingPanel, myRM.GetString("strMissingData"))
+        myErrProvider.SetError(CType(sender, DataGridView), myRM.GetString("strMissingData"))
         ' Cancel keeps the bad value from being committed, so the cell stays in edit mode until it
         ' is corrected.
         e.Cancel = True

@@ -44,4 +44,178 @@ Public Class MainWindowTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub S5_AModelFileGivenAtStartIsImportedWhenTheWindowIsShown()
+        Dim file As String = Path.Combine(Path.GetTempPath(), "Beim Start " & Guid.NewGuid().ToString("N") & ".trs")
+        IO.File.WriteAllLines(file, {"1", """GW"", 2, 0.001, 0, 0", """GW"", 1.44, 0.001, 0, 5, 0", "1", "0, 1, 0, 10",
+                                     """Tetrachlorethen (Per)""", "100, 0", "1000, 0.5", "10, 0, 10, 0, 1, #FALSE#", "#FALSE#", "Datei beim Start"})
+        TransSim.Globals.myFileToLoad = file
+        Dim main As frmMain = Nothing
+        Try
+            main = TestDatabase.OpenMainWindow()
+            Dim own As TreeNodeCollection = main.myTreeView.Nodes(0).Nodes(1).Nodes
+            Assert.Equal(1, own.Count)
+            Assert.Equal(Path.GetFileNameWithoutExtension(file), own(0).Text)
+        Finally
+            TransSim.Globals.myFileToLoad = String.Empty
+            If main IsNot Nothing Then TestDatabase.CloseQuietly(main)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub M3_GradientFollowsVelocityAndSoilType()
+        Dim main As frmMain = TestDatabase.OpenMainWindow()
+        Try
+            main.myTreeView.SelectedNode = main.myTreeView.Nodes(0).Nodes(0).Nodes(1).Nodes(0)
+            Application.DoEvents()
+            ' Example 2 lies in soil type 1 (5e-3 m/s, porosity 0.3) with 2.9 m/d: a gradient of about 0.00201.
+            Assert.Equal(2.9 / 86400 * 0.3 / 0.005, CDbl(main.GWi.Text), 10)
+            main.GWvTextBox.Text = "5.8"
+            Assert.Equal(5.8 / 86400 * 0.3 / 0.005, CDbl(main.GWi.Text), 10)
+            Dim other As TransSimDataSet.tblSoilTypeRow = main.TransSimDataSet.tblSoilType.FindByID(3)
+            main.IDSoilTypeComboBox.SelectedValue = 3L
+            Application.DoEvents()
+            Assert.Equal(5.8 / 86400 * other.POROSITY / other.PERMEABILI, CDbl(main.GWi.Text), 8)
+        Finally
+            TestDatabase.CloseQuietly(main)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub M5_SiteSetsThePrecipitation_AndTheScenarioTypeEnablesItsFields()
+        Dim main As frmMain = TestDatabase.OpenMainWindow()
+        Try
+            main.myTreeView.SelectedNode = main.myTreeView.Nodes(0).Nodes(0).Nodes(1).Nodes(2)
+            Application.DoEvents()
+            Assert.True(main.ScePreferentialFluxCheckBox.Enabled)
+            Assert.False(main.SceDiffusionUpwardsCheckBox.Enabled)
+            Assert.False(main.GroupBox1.Enabled)
+            main.ScePreferentialFluxCheckBox.Checked = True
+            Assert.True(main.GroupBox1.Enabled)
+            main.SceTypeComboBox.SelectedValue = 1L
+            Assert.True(main.SceDiffusionUpwardsCheckBox.Enabled)
+            Assert.False(main.ScePreferentialFluxCheckBox.Enabled)
+            Assert.False(main.GroupBox1.Enabled)
+
+            main.PrecipitationComboBox.Focus()
+            Dim site As DataRowView = main.PrecipitationComboBox.Items.Cast(Of DataRowView).First(Function(r) r("Precipitation").ToString <> "")
+            main.PrecipitationComboBox.SelectedItem = site
+            Assert.Equal(site("Precipitation").ToString, main.ScePrecipitationTextBox.Text)
+        Finally
+            TestDatabase.CloseQuietly(main)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub M6_ValidatingRefusesEmptyNonNumericAndOutOfRangeValues()
+        Dim main As frmMain = TestDatabase.OpenMainWindow()
+        Try
+            main.myTreeView.SelectedNode = main.myTreeView.Nodes(0).Nodes(0).Nodes(1).Nodes(2)
+            Application.DoEvents()
+            TestDatabase.AnswerMessageBoxes(DialogResult.No)
+            Dim refuses = Function(rule As String, box As Control, text As String) As Boolean
+                              box.Text = text
+                              Dim e As New System.ComponentModel.CancelEventArgs
+                              GetType(frmMain).GetMethod(rule, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(main, {box, e})
+                              main.myErrProvider.Clear()
+                              Return e.Cancel
+                          End Function
+            For Each bad As String In {"", "abc", "-0.1", "1.5"}
+                Assert.True(refuses("Validate_0to1", main.SceInfiltrationTextBox, bad), bad)
+            Next
+            Assert.False(refuses("Validate_0to1", main.SceInfiltrationTextBox, "1"))
+            Assert.True(refuses("Validate_gt0", main.SceTimeTextBox, "0"))
+            Assert.False(refuses("Validate_gt0", main.SceTimeTextBox, "0.5"))
+            Assert.True(refuses("Validate_geq0", main.SceXobsTextBox, "-1"))
+            Assert.False(refuses("Validate_geq0", main.SceXobsTextBox, "0"))
+            Assert.True(refuses("Validate_empty", main.ModelNameTextBox, ""))
+            Assert.False(refuses("Validate_empty", main.ModelNameTextBox, "x"))
+            main.SceTypeComboBox.SelectedIndex = -1
+            Assert.True(refuses("Validate_emptyList", main.SceTypeComboBox, ""))
+            main.SceTypeComboBox.SelectedValue = 0L
+            Assert.False(refuses("Validate_emptyList", main.SceTypeComboBox, main.SceTypeComboBox.Text))
+            ' A refused field is marked.
+            refuses("Validate_gt0", main.ScePrecipitationTextBox, "0")
+            Assert.Equal(Color.Tomato, main.ScePrecipitationTextBox.BackColor)
+        Finally
+            TestDatabase.CloseQuietly(main)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub M3_M4_GridRowRules()
+        Dim main As frmMain = TestDatabase.OpenMainWindow()
+        Try
+            main.myTreeView.SelectedNode = main.myTreeView.Nodes(0).Nodes(0).Nodes(1).Nodes(0)
+            Application.DoEvents()
+            Dim validate As Reflection.MethodInfo = GetType(frmMain).GetMethod("Gridview_CellValidating", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+            Dim check = Function(grid As DataGridView, row As Integer, column As String, value As String) As String
+                            Dim args As DataGridViewCellValidatingEventArgs = CType(Activator.CreateInstance(GetType(DataGridViewCellValidatingEventArgs), Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.Public, Nothing, {grid.Columns(column).Index, row, value}, Nothing), DataGridViewCellValidatingEventArgs)
+                            validate.Invoke(main, {grid, args})
+                            Return If(args.Cancel, main.myErrProvider.GetError(grid), "")
+                        End Function
+            ' Layers of example 2 end at 2, 3, 6, 8 and 12 m.
+            Assert.Equal(TransSim.Globals.myRM.GetString("strValueTooSmall"), check(main.dgvSoil, 1, "TiefeBis", "2"))
+            Assert.Equal(TransSim.Globals.myRM.GetString("strValueTooBig"), check(main.dgvSoil, 1, "TiefeBis", "6"))
+            Assert.Equal("", check(main.dgvSoil, 1, "TiefeBis", "4"))
+            Assert.Equal(TransSim.Globals.myRM.GetString("strTooltipDGVSoil"), check(main.dgvSoil, 0, "Foc", "x"))
+            Assert.Equal(TransSim.Globals.myRM.GetString("strValueBetween0And1"), check(main.dgvSoil, 0, "Foc", "2"))
+            Assert.Equal(TransSim.Globals.myRM.GetString("strValueGreaterEqual0"), check(main.dgvSoil, 0, "Kd", "-1"))
+            ' Contamination 1.0 to 1.5 m.
+            Assert.Equal(TransSim.Globals.myRM.GetString("strValueTooSmall"), check(main.dgvContamination, 0, "ContTo", "1"))
+            Assert.Equal(TransSim.Globals.myRM.GetString("strValueTooBig"), check(main.dgvContamination, 0, "ContFrom", "1.5"))
+
+            Dim deleting = Function(grid As DataGridView, row As Integer) As Boolean
+                               Dim args As New DataGridViewRowCancelEventArgs(grid.Rows(row))
+                               GetType(frmMain).GetMethod("DgvSoil_UserDeletingRow", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(main, {grid, args})
+                               Return args.Cancel
+                           End Function
+            Assert.True(deleting(main.dgvSoil, 0))
+            Assert.False(deleting(main.dgvSoil, 1))
+            Assert.True(deleting(main.dgvContamination, 0))
+        Finally
+            TestDatabase.CloseQuietly(main)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub M14_AboutBoxShowsTheProgramsVersion()
+        Dim about As New frmAbout
+        Try
+            about.Show()
+            Application.DoEvents()
+            Dim texts As String = String.Join(" ", about.Controls.Cast(Of Control).Select(Function(c) c.Text))
+            Assert.Contains(GetType(frmAbout).Assembly.GetName().Version.ToString(), texts)
+        Finally
+            TestDatabase.CloseQuietly(about)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub M15_ClosingOffersToSave_AndTheExitIsConfirmed()
+        Dim main As frmMain = TestDatabase.OpenMainWindow()
+        Try
+            ' A pending change of the other example, which no field of the window shows.
+            main.TransSimDataSet.tblGroundwater.FindByID(42).GWMixZone = 7
+            Dim stored As New TransSimDataSet.tblGroundwaterDataTable
+            ' No to saving and to leaving: the window stays and nothing was written.
+            Dim refused As List(Of String) = TestDatabase.AnswerMessageBoxes(DialogResult.No)
+            main.Close()
+            Application.DoEvents()
+            Assert.Equal(2, refused.Count)
+            Assert.False(main.IsDisposed)
+            Call New TransSimDataSetTableAdapters.tblGroundwaterTableAdapter().Fill(stored)
+            Assert.Equal(5.0, stored.FindByID(42).GWMixZone)
+            ' Yes to both: the change is saved and the window closes.
+            TestDatabase.AnswerMessageBoxes(DialogResult.Yes)
+            main.Close()
+            Application.DoEvents()
+            Assert.True(main.IsDisposed)
+            Call New TransSimDataSetTableAdapters.tblGroundwaterTableAdapter().Fill(stored)
+            Assert.Equal(7.0, stored.FindByID(42).GWMixZone)
+        Finally
+            TestDatabase.CloseQuietly(main)
+        End Try
+    End Sub
+
 End Class

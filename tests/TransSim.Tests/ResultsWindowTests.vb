@@ -225,7 +225,13 @@ Public Class ResultsWindowTests
                                    Dim dialog As Form = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.Modal AndAlso f.AcceptButton IsNot Nothing)
                                    If dialog Is Nothing Then Exit Sub
                                    timer.Stop()
-                                   NameBox(dialog, graph.SaveFileDialog1.FileName).Text = file
+                                   ' Without its name box the dialog is cancelled, so that the test fails instead of waiting.
+                                   Dim box As ComboBox = NameBox(dialog, graph.SaveFileDialog1.FileName)
+                                   If box Is Nothing Then
+                                       dialog.Close()
+                                       Exit Sub
+                                   End If
+                                   box.Text = file
                                    CType(dialog.AcceptButton, Button).PerformClick()
                                End Sub
         timer.Start()

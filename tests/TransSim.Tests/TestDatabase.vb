@@ -33,10 +33,12 @@ Public Module TestDatabase
 
     Private ReadOnly answering As New List(Of Timer)
 
-    ''' <summary>Answers every message box the code under test opens, as a user would click, so that a
+    ''' <summary>Answers every message box the code under test opens from now on (in place of an earlier answer), as a user would click, so that a
     ''' test never waits on it. Returns the list that collects the titles of the boxes answered.</summary>
     Public Function AnswerMessageBoxes(ByVal answer As DialogResult) As List(Of String)
         Dim titles As New List(Of String)
+        answering.ForEach(Sub(t) t.Dispose())
+        answering.Clear()
         Dim timer As New Timer With {.Interval = 50}
         answering.Add(timer)
         AddHandler timer.Tick, Sub()

@@ -1,0 +1,178 @@
+Imports System.Reflection
+Imports TransSim.TransSimDataSetTableAdapters
+
+''' <summary>The database dialog (frmDatabase) on a fresh copy of the shipped database, driven through its own
+''' grids, navigators and buttons as a user would; M13 through the main window's menu.</summary>
+Public Class DatabaseDialogTests
+
+    Private Shared Sub Pump()
+        For i As Integer = 1 To 10
+            Application.DoEvents()
+            Threading.Thread.Sleep(20)
+        Next
+    End Sub
+
+    ' Opens the dialog as the main window does (myRM, myUICult and the culture set), not modal.
+    Private Shared Function OpenDialog(ByVal culture As String) As frmDatabase
+        TestDatabase.UseFreshCopy()
+        TransSim.Globals.myUICult = culture
+        Threading.Thread.CurrentThread.CurrentUICulture = New Globalization.CultureInfo(culture)
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo(culture)
+        TransSim.Globals.myRM = New Resources.ResourceManager("TransSim.Resources", GetType(frmMain).Assembly)
+        Dim dialog As New frmDatabase
+        dialog.Show()
+        Pump()
+        Return dialog
+    End Function
+
+    ' Types a value into a cell and leaves it with the Tab key, as the keyboard does.
+    Private Shared Sub TypeInto(ByVal grid As DataGridView, ByVal row As Integer, ByVal column As String, ByVal text As String)
+        grid.CurrentCell = grid.Rows(row).Cells(column)
+        grid.BeginEdit(True)
+        grid.EditingControl.Text = text
+        grid.NotifyCurrentCellDirty(True)
+        GetType(DataGridView).GetMethod("ProcessDialogKey", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(grid, {Keys.Tab})
+        Pump()
+    End Sub
+
+    ' Presses the Delete key on a selected row.
+    Private Shared Sub PressDelete(ByVal grid As DataGridView, ByVal row As Integer)
+        grid.CurrentCell = grid.Rows(row).Cells(1)
+        grid.Rows(row).Selected = True
+        GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(grid, {New KeyEventArgs(Keys.Delete)})
+        Pump()
+    End Sub
+
+    ' Adds a pollutant with the navigator's button, leaves the row and saves with OK (question answered Yes).
+    Private Shared Sub AddPollutantAndSave(ByVal dialog As frmDatabase, ByVal name As String)
+        Dim grid As DataGridView = dialog.dgvPollutant
+        dialog.BindingNavigatorAddNewItem1.PerformClick()
+        Pump()
+        Dim newRow As Integer = dialog.TblPollutantBindingSource.Count - 1
+        TypeInto(grid, newRow, "NameDataGridViewComboBoxColumn", name)
+        TypeInto(grid, newRow, "KhDataGridViewTextBoxColumn", "0.05")
+        grid.CurrentCell = grid.Rows(3).Cells(1)
+        Pump()
+        TestDatabase.AnswerMessageBoxes(DialogResult.Yes)
+        dialog.cmdOK.PerformClick()
+        Pump()
+    End Sub
+
+    <Theory>
+    <InlineData("de-CH")>
+    <InlineData("fr-CH")>
+    Public Sub D1_BuiltInPollutantsAreKept_ANewOneGetsTheNextID_OneInUseIsKept(ByVal culture As String)
+        Dim dialog As frmDatabase = OpenDialog(culture)
+        TestDatabase.AnswerMessageBoxes(DialogResult.Yes)
+        Dim grid As DataGridView = dialog.dgvPollutant
+        Assert.True(grid.Rows(0).ReadOnly)
+        PressDelete(grid, 0)
+        Assert.Equal(60, dialog.TblPollutantBindingSource.Count)
+
+        ' The help buttons stand over their columns.
+        For Each pair In {Tuple.Create(dialog.btnHelp_KH, dialog.KhDataGridViewTextBoxColumn), Tuple.Create(dialog.btnHelp_Koc, dialog.KocDataGridViewTextBoxColumn), Tuple.Create(dialog.btnHelp_Kd, dialog.KdDataGridViewTextBoxColumn)}
+            Dim column As Rectangle = grid.GetColumnDisplayRectangle(pair.Item2.Index, False)
+            Assert.True(pair.Item1.Visible)
+            Assert.InRange(pair.Item1.Left, grid.Left + column.Left, grid.Left + column.Right)
+        Next
+
+        AddPollutantAndSave(dialog, "Testol")
+        Dim stored As New TransSimDataSet.tblPollutantDataTable
+        Call New tblPollutantTableAdapter().Fill(stored)
+        Assert.Equal("Testol", stored.FindByID(61)(If(culture = "de-CH", "Deutsch", "Francais")))
+        Assert.Equal(0.05, stored.FindByID(61).Kh)
+        TestDatabase.CloseQuietly(dialog)
+
+        ' Once a model uses pollutant 61, the dialog keeps it as well.
+        Dim contamination As New TransSimDataSet.tblContaminationDataTable
+        Dim contaminationAdapter As New tblContaminationTableAdapter()
+        contaminationAdapter.Fill(contamination)
+        contamination.FindByID(41).IDPollutant = 61
+        contaminationAdapter.Update(contamination)
+        dialog = New frmDatabase
+        dialog.Show()
+        Pump()
+        TestDatabase.AnswerMessageBoxes(DialogResult.Yes)
+        PressDelete(dialog.dgvPollutant, 60)
+        Assert.Equal(61, dialog.TblPollutantBindingSource.Count)
+        TestDatabase.CloseQuietly(dialog)
+    End Sub
+
+    <Theory>
+    <InlineData("de-CH")>
+    <InlineData("fr-CH")>
+    Public Sub D3_ASoilTypesValueIsChangedAndSaved(ByVal culture As String)
+        Dim dialog As frmDatabase = OpenDialog(culture)
+        dialog.DBTabControl.SelectedTab = dialog.tabSoilType
+        Pump()
+        Dim grid As DataGridView = dialog.dgvSoiltype
+        TypeInto(grid, 0, "POROSITYDataGridViewTextBoxColumn", CStr(0.31))
+        grid.CurrentCell = grid.Rows(1).Cells(0)
+        Pump()
+        TestDatabase.AnswerMessageBoxes(DialogResult.Yes)
+        dialog.cmdOK.PerformClick()
+        Pump()
+        Dim stored As New TransSimDataSet.tblSoilTypeDataTable
+        Call New tblSoilTypeTableAdapter().Fill(stored)
+        Assert.Equal(0.31, stored.FindByID(1).POROSITY)
+        Assert.Equal(0.35, stored.FindByID(2).POROSITY)
+        TestDatabase.CloseQuietly(dialog)
+    End Sub
+
+    <Theory>
+    <InlineData("de-CH")>
+    <InlineData("fr-CH")>
+    Public Sub D4_CancelLeavesTheDatabaseAsItWas(ByVal culture As String)
+        Dim dialog As frmDatabase = OpenDialog(culture)
+        dialog.DBTabControl.SelectedTab = dialog.tabSoilType
+        Pump()
+        TestDatabase.AnswerMessageBoxes(DialogResult.Yes)
+        TypeInto(dialog.dgvSoiltype, 0, "POROSITYDataGridViewTextBoxColumn", CStr(0.32))
+        dialog.dgvSoiltype.CurrentCell = dialog.dgvSoiltype.Rows(1).Cells(0)
+        Pump()
+        dialog.cmdCancel.PerformClick()
+        Pump()
+        Assert.False(dialog.Visible)
+        Dim stored As New TransSimDataSet.tblSoilTypeDataTable
+        Call New tblSoilTypeTableAdapter().Fill(stored)
+        Assert.Equal(0.3, stored.FindByID(1).POROSITY)
+        TestDatabase.CloseQuietly(dialog)
+    End Sub
+
+    <Theory>
+    <InlineData("de-CH")>
+    <InlineData("fr-CH")>
+    Public Sub M13_AfterTheDialogTheMainWindowListsShowTheChanges(ByVal culture As String)
+        Dim main As frmMain = TestDatabase.OpenMainWindow(culture)
+        Try
+            ' While the modal dialog is open, a timer adds a pollutant and a site in it and closes it with OK.
+            Dim timer As New Timer With {.Interval = 100}
+            AddHandler timer.Tick, Sub()
+                                       Dim dialog As frmDatabase = Application.OpenForms.OfType(Of frmDatabase).FirstOrDefault()
+                                       If dialog Is Nothing OrElse Not dialog.Visible Then Return
+                                       timer.Stop()
+                                       Dim pollutant As DataRow = dialog.TransSimDataSet.tblPollutant.NewRow()
+                                       pollutant("ID") = 61
+                                       pollutant("Deutsch") = "Testol"
+                                       pollutant("Francais") = "Testol"
+                                       dialog.TransSimDataSet.tblPollutant.Rows.Add(pollutant)
+                                       Dim site As DataRow = dialog.TransSimDataSet.tblPrecipitation.NewRow()
+                                       site("Postcode") = "3999"
+                                       site("Municipality") = "Testdorf"
+                                       site("Site") = "Testdorf"
+                                       site("Precipitation") = "1234"
+                                       dialog.TransSimDataSet.tblPrecipitation.Rows.Add(site)
+                                       TestDatabase.AnswerMessageBoxes(DialogResult.Yes)
+                                       dialog.cmdOK.PerformClick()
+                                   End Sub
+            timer.Start()
+            main.DatenbankToolStripMenuItem.PerformClick()
+            Pump()
+            Assert.Contains("Testol", main.ContaminantNameComboBox.Items.Cast(Of Object).Select(Function(item) main.ContaminantNameComboBox.GetItemText(item)))
+            Assert.Contains(main.PrecipitationComboBox.Items.Cast(Of Object).Select(Function(item) main.PrecipitationComboBox.GetItemText(item)), Function(text) text.Contains("Testdorf"))
+        Finally
+            TestDatabase.CloseQuietly(main)
+        End Try
+    End Sub
+
+End Class
