@@ -179,4 +179,29 @@ Public Module Globals
 
     End Class
 
+    ''' <summary>
+    ''' A combo box cell shows the DisplayMember of the item whose ValueMember it holds. Mono's cell shows the
+    ''' raw value (an ID) and raises CellFormatting with it; on .NET the value comes as that name already.
+    ''' </summary>
+    Public Sub FormatComboBoxCell(ByVal dgv As DataGridView, ByVal e As DataGridViewCellFormattingEventArgs)
+        Dim myColumn As DataGridViewComboBoxColumn = TryCast(dgv.Columns(e.ColumnIndex), DataGridViewComboBoxColumn)
+        If myColumn Is Nothing OrElse Not IsNumeric(e.Value) Then Exit Sub
+        Dim myList As BindingSource = CType(myColumn.DataSource, BindingSource)
+        Dim i As Integer = myList.Find(myColumn.ValueMember, e.Value)
+        If i >= 0 Then e.Value = CType(myList(i), DataRowView)(myColumn.DisplayMember)
+    End Sub
+
+    ''' <summary>
+    ''' Mono's grid, when its current cell lands on the new-row line, can make the list's new row that line
+    ''' itself: it drops the row as soon as the current cell moves on, and throws when an edit of it ends. The
+    ''' line is then put back below the new row, as .NET has it, where this finds nothing to do.
+    ''' </summary>
+    Public Sub KeepNewRowLine(ByVal dgv As DataGridView)
+        Dim myField As Reflection.FieldInfo = GetType(DataGridView).GetField("new_row_editing", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        If myField Is Nothing OrElse dgv.NewRowIndex < 0 OrElse dgv.Rows(dgv.NewRowIndex).DataBoundItem Is Nothing Then Exit Sub
+        myField.SetValue(dgv, False)
+        dgv.AllowUserToAddRows = False
+        dgv.AllowUserToAddRows = True
+    End Sub
+
 End Module

@@ -926,6 +926,11 @@ Public Class frmGraph
         dgvVU.Top = pnlVU.Top + pnlVU.Height
     End Sub
 
+    Private Sub Gridview_CellFormatting(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellFormattingEventArgs) Handles dgvUG.CellFormatting, dgvVU.CellFormatting
+        ' The soil type and concentration type columns show their names (USCS, ConcType).
+        FormatComboBoxCell(CType(sender, DataGridView), e)
+    End Sub
+
     Private Sub ToolStripPrintButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripPrintButton.Click
         ' Prints directly with the current printer settings, without the print dialog, unless the
         ' button reports Pressed.

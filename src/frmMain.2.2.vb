@@ -377,6 +377,7 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub Gridview_DataErrorSoil(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewDataErrorEventArgs) Handles dgvSoil.DataError
+        If CommitComboBoxValue(CType(sender, DataGridView)) Then Exit Sub
         ' The error is attached to the grid (Mono has no EditingPanel), where GetError reads it.
         myErrProvider.SetError(CType(sender, DataGridView), myRM.GetString("strMissingData"))
         ' Cancels the operation that failed, so the unconvertible value is not committed.

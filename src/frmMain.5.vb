@@ -547,6 +547,7 @@ Français: Pollution au Per sur un site de nettoyage chimique
     End Sub
 
     Private Sub TabSoil_Validated(sender As Object, e As EventArgs) Handles tabSoil.Validated
+        DropUntouchedNewRows()
         TblLayerBindingSource.EndEdit()
         TblGroundwaterBindingSource.EndEdit()
         TblSoilTypeBindingSource.EndEdit()
@@ -563,6 +564,7 @@ Français: Pollution au Per sur un site de nettoyage chimique
                     TblLayerTableAdapter.Update(myLayerTable)
                     TransSimDataSet.tblLayer.AcceptChanges()
                     TblLayerTableAdapter.Fill(TransSimDataSet.tblLayer)
+                    RebuildGridRows(dgvSoil)
                 End If
                 If IsNothing(myGroundwaterTable) Then
                 Else
@@ -582,16 +584,21 @@ Français: Pollution au Per sur un site de nettoyage chimique
     End Sub
 
     Private Sub DgvSoil_UserAddedRow(sender As Object, e As DataGridViewRowEventArgs) Handles dgvSoil.UserAddedRow
-        If e.Row.Index > 0 Then
-            ' e.Row is the new placeholder row. The row the user has just begun is at Index - 1,
-            ' and it takes its IDModel from the row above it.
-            dgvSoil.Rows(e.Row.Index - 1).Cells("IDModel").Value = dgvSoil.Rows(e.Row.Index - 2).Cells("IDModel").Value
-            ' The new layer gets its ID from getMaxLayerID before the row is written.
-            dgvSoil.Rows(e.Row.Index - 1).Cells("ID").Value = getMaxLayerID()
-        End If
+        ' Mono raises this again while it is still adding the row, so the row is looked up once that is done:
+        ' the new one of the list, which takes its IDModel from the row above it.
+        BeginInvoke(New MethodInvoker(Sub()
+                                          KeepNewRowLine(dgvSoil)
+                                          Dim i As Integer = NewListRowIndex(TblLayerBindingSource)
+                                          If i > 0 AndAlso IsDBNull(TblLayerBindingSource(i)("ID")) Then
+                                              TblLayerBindingSource(i)("IDModel") = TblLayerBindingSource(i - 1)("IDModel")
+                                              ' The new layer gets its ID from getMaxLayerID before the row is written.
+                                              TblLayerBindingSource(i)("ID") = getMaxLayerID()
+                                          End If
+                                      End Sub))
     End Sub
 
     Private Sub TabContamination_Validated(sender As Object, e As EventArgs) Handles tabContamination.Validated
+        DropUntouchedNewRows()
         TblContaminationBindingSource.EndEdit()
         TblContaminationLayersBindingSource.EndEdit()
         Dim myContaminationTable As DataTable = TransSimDataSet.tblContamination.GetChanges
@@ -609,6 +616,7 @@ Français: Pollution au Per sur un site de nettoyage chimique
                     TblContaminationLayersTableAdapter.Update(myLayerTable)
                     TransSimDataSet.tblContaminationLayers.AcceptChanges()
                     TblContaminationLayersTableAdapter.Fill(TransSimDataSet.tblContaminationLayers)
+                    RebuildGridRows(dgvContamination)
                 End If
             Else
                 TransSimDataSet.tblContamination.RejectChanges()
@@ -637,10 +645,14 @@ Français: Pollution au Per sur un site de nettoyage chimique
     End Sub
 
     Private Sub DgvContamination_UserAddedRow(sender As Object, e As DataGridViewRowEventArgs) Handles dgvContamination.UserAddedRow
-        If e.Row.Index > 0 Then
-            dgvContamination.Rows(e.Row.Index - 1).Cells("dgvContaminationIDModel").Value = dgvContamination.Rows(e.Row.Index - 2).Cells("dgvContaminationIDModel").Value
-            dgvContamination.Rows(e.Row.Index - 1).Cells("dgvContaminationID").Value = getMaxContLayerID()
-        End If
+        BeginInvoke(New MethodInvoker(Sub()
+                                          KeepNewRowLine(dgvContamination)
+                                          Dim i As Integer = NewListRowIndex(TblContaminationLayersBindingSource)
+                                          If i > 0 AndAlso IsDBNull(TblContaminationLayersBindingSource(i)("ID")) Then
+                                              TblContaminationLayersBindingSource(i)("IDModel") = TblContaminationLayersBindingSource(i - 1)("IDModel")
+                                              TblContaminationLayersBindingSource(i)("ID") = getMaxContLayerID()
+                                          End If
+                                      End Sub))
     End Sub
 
     ''' <summary>
@@ -650,7 +662,7 @@ Français: Pollution au Per sur un site de nettoyage chimique
     Private Sub Gridview_CellValidating(sender As Object, e As DataGridViewCellValidatingEventArgs) Handles dgvSoil.CellValidating, dgvContamination.CellValidating
         Dim dgv As DataGridView = CType(sender, DataGridView)
         Dim myColumn As DataGridViewColumn = dgv.Columns(e.ColumnIndex)
-        If dgv.Rows(e.RowIndex).IsNewRow Or myColumn.ReadOnly Or Not myColumn.Visible Or TypeOf myColumn Is DataGridViewComboBoxColumn Then Exit Sub
+        If dgv.Rows(e.RowIndex).DataBoundItem Is Nothing Or myColumn.ReadOnly Or Not myColumn.Visible Or TypeOf myColumn Is DataGridViewComboBoxColumn Then Exit Sub
         Dim myError As String = ""
         If Not IsNumeric(e.FormattedValue) Then
             myError = myRM.GetString(CStr(IIf(dgv Is dgvSoil, "strTooltipDGVSoil", "strMissingValue")))
@@ -689,6 +701,24 @@ Français: Pollution au Per sur un site de nettoyage chimique
     Private Sub DgvSoil_UserDeletingRow(sender As Object, e As DataGridViewRowCancelEventArgs) Handles dgvSoil.UserDeletingRow, dgvContamination.UserDeletingRow
         ' The first grid row can never be deleted by the user.
         If e.Row.Index = 0 Then e.Cancel = True
+    End Sub
+
+    Private Sub Gridview_KeyDown(sender As Object, e As KeyEventArgs) Handles dgvSoil.KeyDown, dgvContamination.KeyDown
+        ' Mono's grid deletes the selected row on the Delete key without raising UserDeletingRow, and its
+        ' current cell, left on that row, breaks the grid: the check runs here, the current cell moves to the
+        ' row above, the row is removed from the list and nothing is left selected for the grid to delete.
+        Dim dgv As DataGridView = CType(sender, DataGridView)
+        If e.KeyCode = Keys.Delete AndAlso dgv.SelectedRows.Count = 1 AndAlso Not dgv.SelectedRows(0).IsNewRow Then
+            Dim deleting As New DataGridViewRowCancelEventArgs(dgv.SelectedRows(0))
+            DgvSoil_UserDeletingRow(sender, deleting)
+            If Not deleting.Cancel Then
+                Dim myIndex As Integer = deleting.Row.Index
+                dgv.CurrentCell = dgv(dgv.CurrentCell.ColumnIndex, myIndex - 1)
+                CType(dgv.DataSource, BindingSource).RemoveAt(myIndex)
+            End If
+            dgv.ClearSelection()
+            e.Handled = True
+        End If
     End Sub
 
     'TAB SCENARIO===========================================================================================

@@ -11,12 +11,61 @@ Partial Public Class frmMain
     ''' dialog.
     ''' </summary>
     Private Sub Gridview_DataErrorContamination(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewDataErrorEventArgs) Handles dgvContamination.DataError
+        If CommitComboBoxValue(CType(sender, DataGridView)) Then Exit Sub
         ' the error provider handles the showing of the error
         myErrProvider.SetError(CType(sender, DataGridView), myRM.GetString("strMissingData"))
         ' Cancel keeps the bad value from being committed, so the cell stays in edit mode until it
         ' is corrected.
         e.Cancel = True
     End Sub
+
+    ''' <summary>
+    ''' The soil type and concentration type columns show their names; TiefeVon shows where the layer starts:
+    ''' the Tiefe bis of the layer above, 0 for the first layer.
+    ''' </summary>
+    Private Sub Gridview_CellFormatting(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellFormattingEventArgs) Handles dgvSoil.CellFormatting, dgvContamination.CellFormatting
+        Dim dgv As DataGridView = CType(sender, DataGridView)
+        FormatComboBoxCell(dgv, e)
+        If dgv.Columns(e.ColumnIndex) Is TiefeVon Then e.Value = If(e.RowIndex = 0, 0, dgv.Rows(e.RowIndex - 1).Cells("TiefeBis").Value)
+    End Sub
+
+    ''' <summary>
+    ''' Mono's combo box opens on the first item of its list: it is set to the cell's own. A picked item ends
+    ''' the edit, as leaving the cell would.
+    ''' </summary>
+    Private Sub Gridview_EditingControlShowing(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewEditingControlShowingEventArgs) Handles dgvSoil.EditingControlShowing, dgvContamination.EditingControlShowing
+        Dim myComboBox As ComboBox = TryCast(e.Control, ComboBox)
+        If myComboBox Is Nothing Then Exit Sub
+        Dim myValue As Object = CType(sender, DataGridView).CurrentCell.Value
+        If myValue IsNot Nothing AndAlso Not IsDBNull(myValue) Then myComboBox.SelectedValue = myValue
+        RemoveHandler myComboBox.DropDownClosed, AddressOf GridComboBox_DropDownClosed
+        AddHandler myComboBox.DropDownClosed, AddressOf GridComboBox_DropDownClosed
+    End Sub
+
+    Private Sub GridComboBox_DropDownClosed(ByVal sender As Object, ByVal e As EventArgs)
+        CType(sender, IDataGridViewEditingControl).EditingControlDataGridView.CommitEdit(DataGridViewDataErrorContexts.Commit)
+    End Sub
+
+    ''' <summary>
+    ''' Mono's combo box cell cannot turn the picked name back into its value: the picked item's value is
+    ''' written into the cell instead once the list is closed, and the edit ends. True when that was the error.
+    ''' </summary>
+    Private Function CommitComboBoxValue(ByVal dgv As DataGridView) As Boolean
+        Dim myComboBox As ComboBox = TryCast(dgv.EditingControl, ComboBox)
+        If myComboBox Is Nothing Then Return False
+        If Not myComboBox.DroppedDown Then
+            dgv.CurrentCell.Value = myComboBox.SelectedValue
+            dgv.CancelEdit()
+        End If
+        Return True
+    End Function
+
+    ''' <summary>
+    ''' The index of the list's new row, which the grid's new-row line added, -1 when there is none.
+    ''' </summary>
+    Private Function NewListRowIndex(ByVal myList As BindingSource) As Integer
+        Return myList.Cast(Of DataRowView).ToList().FindIndex(Function(r) r.IsNew)
+    End Function
 
     ''' <summary>
     ''' Both grids share this handler, so validating a row in either grid writes the pending changes
@@ -66,24 +115,69 @@ Partial Public Class frmMain
     ''' <summary>
     ''' Mono's grid adds a row as soon as its current cell lands on the new-row line, as it does
     ''' while a bound table is filled or filtered. Such rows, which nobody typed in, are dropped
-    ''' once the list has been reset.
+    ''' once the list has been reset. When a new row is written, Mono's grid adds one more row for it:
+    ''' its rows are then built anew.
     ''' </summary>
     Private Sub GridBindingSource_ListChanged(ByVal sender As Object, ByVal e As System.ComponentModel.ListChangedEventArgs) Handles TblLayerBindingSource.ListChanged, TblContaminationLayersBindingSource.ListChanged
         If e.ListChangedType = System.ComponentModel.ListChangedType.Reset AndAlso IsHandleCreated Then
             BeginInvoke(New MethodInvoker(AddressOf DropUntouchedNewRows))
+        ElseIf e.ListChangedType = System.ComponentModel.ListChangedType.ItemAdded AndAlso Not CType(CType(sender, BindingSource)(e.NewIndex), DataRowView).IsNew AndAlso IsHandleCreated Then
+            BeginInvoke(New MethodInvoker(Sub() RebuildGridRows(If(sender Is TblLayerBindingSource, dgvSoil, dgvContamination))))
         End If
+    End Sub
+
+    ''' <summary>
+    ''' The grid's rows are built anew from its list. Mono's grid keeps its last row when it is unbound while
+    ''' that is its new-row line, so the line is taken away meanwhile.
+    ''' </summary>
+    Private Sub RebuildGridRows(ByVal dgv As DataGridView)
+        Dim mySource As Object = dgv.DataSource
+        If mySource Is Nothing Then Exit Sub
+        dgv.AllowUserToAddRows = False
+        dgv.DataSource = Nothing
+        dgv.DataSource = mySource
+        dgv.AllowUserToAddRows = True
     End Sub
 
     Private Sub DropUntouchedNewRows()
         For Each dgv As DataGridView In {dgvSoil, dgvContamination}
             If dgv.DataSource IsNot Nothing Then
-                Dim newRows As List(Of DataRowView) = CType(CType(dgv.DataSource, BindingSource).List, DataView).Cast(Of DataRowView).Where(Function(r) r.IsNew).ToList()
+                Dim myView As DataView = CType(CType(dgv.DataSource, BindingSource).List, DataView)
+                ' Rows that Mono's grid wrote while it was still adding one belong to no model.
+                For Each myRow As DataRow In myView.Table.Select("IDModel IS NULL")
+                    myView.Table.Rows.Remove(myRow)
+                Next
+                Dim newRows As List(Of DataRowView) = myView.Cast(Of DataRowView).Where(Function(r) r.IsNew AndAlso Untouched(r)).ToList()
                 If newRows.Count > 0 Then
                     dgv.CurrentCell = Nothing
                     newRows.ForEach(Sub(r) r.CancelEdit())
                 End If
             End If
         Next
+    End Sub
+
+    ''' <summary>
+    ''' True when a row holds nothing but the IDModel and ID its grid gave it.
+    ''' </summary>
+    Private Function Untouched(ByVal myRow As DataRowView) As Boolean
+        Return myRow.DataView.Table.Columns.Cast(Of DataColumn).All(Function(c) IsDBNull(myRow(c.ColumnName)) OrElse c.ColumnName = "IDModel" OrElse c.ColumnName = "ID")
+    End Function
+
+    ''' <summary>
+    ''' Landing on the new-row line while the list still holds the row added before breaks Mono's grid: that
+    ''' row is written first, or dropped when nothing was typed into it.
+    ''' </summary>
+    Private Sub Gridview_RowEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvSoil.RowEnter, dgvContamination.RowEnter
+        Dim dgv As DataGridView = CType(sender, DataGridView)
+        Dim myList As BindingSource = CType(dgv.DataSource, BindingSource)
+        If myList Is Nothing OrElse dgv.Rows(e.RowIndex).DataBoundItem IsNot Nothing Then Exit Sub
+        Dim i As Integer = NewListRowIndex(myList)
+        If i < 0 Then
+        ElseIf Untouched(CType(myList(i), DataRowView)) Then
+            CType(myList(i), DataRowView).CancelEdit()
+        Else
+            myList.EndEdit()
+        End If
     End Sub
 
     Private Sub MyTabControl_Deselecting(ByVal sender As System.Object, ByVal e As System.Windows.Forms.TabControlCancelEventArgs) Handles myTabControl.Deselecting
