@@ -192,16 +192,77 @@ Public Module Globals
     End Sub
 
     ''' <summary>
+    ''' The flag by which Mono's grid holds itself to be editing its new-row line; .NET has none.
+    ''' </summary>
+    Private ReadOnly monoNewRowEditing As Reflection.FieldInfo = GetType(DataGridView).GetField("new_row_editing", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+
+    ''' <summary>
     ''' Mono's grid, when its current cell lands on the new-row line, can make the list's new row that line
     ''' itself: it drops the row as soon as the current cell moves on, and throws when an edit of it ends. The
     ''' line is then put back below the new row, as .NET has it, where this finds nothing to do.
     ''' </summary>
     Public Sub KeepNewRowLine(ByVal dgv As DataGridView)
-        Dim myField As Reflection.FieldInfo = GetType(DataGridView).GetField("new_row_editing", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-        If myField Is Nothing OrElse dgv.NewRowIndex < 0 OrElse dgv.Rows(dgv.NewRowIndex).DataBoundItem Is Nothing Then Exit Sub
-        myField.SetValue(dgv, False)
+        If monoNewRowEditing Is Nothing OrElse dgv.NewRowIndex < 0 OrElse dgv.Rows(dgv.NewRowIndex).DataBoundItem Is Nothing Then Exit Sub
+        monoNewRowEditing.SetValue(dgv, False)
         dgv.AllowUserToAddRows = False
         dgv.AllowUserToAddRows = True
+    End Sub
+
+    ''' <summary>
+    ''' The grid's rows are built anew from its list. Mono's grid keeps its last row when it is unbound while
+    ''' that is its new-row line, so the line is taken away meanwhile, and it adds no new-row line while it
+    ''' holds itself to be editing one.
+    ''' </summary>
+    Public Sub RebuildGridRows(ByVal dgv As DataGridView)
+        Dim mySource As Object = dgv.DataSource
+        If mySource Is Nothing Then Exit Sub
+        Dim myColumn As Integer = If(dgv.CurrentCell Is Nothing, -1, dgv.CurrentCell.ColumnIndex)
+        If monoNewRowEditing IsNot Nothing Then monoNewRowEditing.SetValue(dgv, False)
+        dgv.AllowUserToAddRows = False
+        dgv.DataSource = Nothing
+        dgv.DataSource = mySource
+        dgv.AllowUserToAddRows = True
+        If myColumn >= 0 AndAlso dgv.CurrentCell IsNot Nothing Then dgv.CurrentCell = dgv(myColumn, dgv.CurrentCell.RowIndex)
+    End Sub
+
+    ''' <summary>
+    ''' The index of the list's new row, which the grid's new-row line added, -1 when there is none.
+    ''' </summary>
+    Public Function NewListRowIndex(ByVal myList As BindingSource) As Integer
+        Return myList.Cast(Of DataRowView).ToList().FindIndex(Function(r) r.IsNew)
+    End Function
+
+    ''' <summary>
+    ''' True when a row holds nothing but the given columns, which its grid filled in.
+    ''' </summary>
+    Public Function Untouched(ByVal myRow As DataRowView, ByVal ParamArray givenColumns() As String) As Boolean
+        Return myRow.DataView.Table.Columns.Cast(Of DataColumn).All(Function(c) IsDBNull(myRow(c.ColumnName)) OrElse givenColumns.Contains(c.ColumnName))
+    End Function
+
+    ''' <summary>
+    ''' Under Mono, landing on the new-row line while the list still holds the new row added before breaks the
+    ''' grid. A row with nothing but the given columns filled in is taken as that line: the current cell goes to
+    ''' it instead. Another row is written first. Mono's grid then adds its new row cleanly only when the current
+    ''' cell comes to the line from the row above it.
+    ''' </summary>
+    Public Sub SettleNewRow(ByVal dgv As DataGridView, ByVal rowIndex As Integer, ByVal ParamArray givenColumns() As String)
+        Dim myList As BindingSource = TryCast(dgv.DataSource, BindingSource)
+        If monoNewRowEditing Is Nothing OrElse myList Is Nothing OrElse dgv.Rows(rowIndex).DataBoundItem IsNot Nothing Then Exit Sub
+        Dim i As Integer = NewListRowIndex(myList)
+        If i >= 0 AndAlso Untouched(CType(myList(i), DataRowView), givenColumns) Then
+            dgv.CurrentCell = dgv(dgv.CurrentCell.ColumnIndex, i)
+            monoNewRowEditing.SetValue(dgv, True)
+            dgv.BeginInvoke(New MethodInvoker(Sub() monoNewRowEditing.SetValue(dgv, False)))
+            Exit Sub
+        ElseIf i >= 0 Then
+            ' Written unseen by the grid, which would rebuild its rows under the current cell; they are built anew
+            ' once the grid is done.
+            myList.RaiseListChangedEvents = False
+            myList.EndEdit()
+            myList.RaiseListChangedEvents = True
+            dgv.BeginInvoke(New MethodInvoker(Sub() RebuildGridRows(dgv)))
+        End If
+        If myList.Count > 0 Then dgv.CurrentCell = dgv(dgv.CurrentCell.ColumnIndex, myList.Count - 1)
     End Sub
 
 End Module

@@ -11,6 +11,8 @@ Public Class frmDatabase
     ''' </summary>
     Private Const builtin As Integer = 60
 
+    Private sitesRebuilding As Boolean = False
+
     Private Sub frmDatabase_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' A grid that is bound while its table is filled adds a row of its own under Mono (its current cell
         ' lands on the new-row line), so the grids are bound only after the Fills.
@@ -132,6 +134,26 @@ Public Class frmDatabase
             MsgBox(myRM.GetString("strPollutantInUse"), MsgBoxStyle.OkOnly, My.Application.Info.Title)
             e.Cancel = True
         End If
+    End Sub
+
+    ''' <summary>
+    ''' When a new row is written or moves to its place in the sort order, Mono's grid adds a row for it or
+    ''' keeps rows through its reset: its rows are then built anew.
+    ''' </summary>
+    Private Sub Grid_ListChanged(ByVal sender As Object, ByVal e As System.ComponentModel.ListChangedEventArgs) Handles TblPollutantBindingSource.ListChanged, TblSoilTypeBindingSource.ListChanged, tblPrecipitationBindingSource.ListChanged
+        If IsHandleCreated AndAlso (e.ListChangedType = ListChangedType.ItemMoved OrElse (e.ListChangedType = ListChangedType.ItemAdded AndAlso Not CType(CType(sender, BindingSource)(e.NewIndex), DataRowView).IsNew)) Then
+            Dim dgv As DataGridView = {dgvPollutant, dgvSoiltype, dgvSites}.First(Function(g) g.DataSource Is sender)
+            BeginInvoke(New MethodInvoker(Sub() RebuildGridRows(dgv)))
+        End If
+    End Sub
+
+    Private Sub Grid_UserAddedRow(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowEventArgs) Handles dgvPollutant.UserAddedRow, dgvSoiltype.UserAddedRow, dgvSites.UserAddedRow
+        ' Mono raises this while it is still adding the row; its new-row line is kept once that is done.
+        BeginInvoke(New MethodInvoker(Sub() KeepNewRowLine(CType(sender, DataGridView))))
+    End Sub
+
+    Private Sub Grid_RowEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvPollutant.RowEnter, dgvSoiltype.RowEnter, dgvSites.RowEnter
+        SettleNewRow(CType(sender, DataGridView), e.RowIndex, "ID")
     End Sub
 
     Private Sub dgvPollutant_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles dgvPollutant.KeyDown
@@ -300,11 +322,47 @@ Public Class frmDatabase
                 ' valid value clears every error shown by the provider.
                 dgvSites.CurrentCell.Style.BackColor = Color.Tomato
                 e.Cancel = True
+                ' Mono's grid writes the list's current row when a cell refuses a value, which would write the new
+                ' row: the list holds no current row until the grid is done.
+                If CType(dgvSites.Rows(e.RowIndex).DataBoundItem, DataRowView).IsNew Then
+                    Dim myPosition As Reflection.FieldInfo = GetType(CurrencyManager).GetField("listposition", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                    Dim myManager As CurrencyManager = tblPrecipitationBindingSource.CurrencyManager
+                    Dim myIndex As Object = myPosition.GetValue(myManager)
+                    myPosition.SetValue(myManager, -1)
+                    BeginInvoke(New MethodInvoker(Sub() myPosition.SetValue(myManager, myIndex)))
+                End If
             Else
                 dgvSites.CurrentCell.Style.BackColor = SystemColors.Window
                 myErrProvider.Clear()
             End If
         End If
+    End Sub
+
+    ''' <summary>
+    ''' A site takes its place by postcode as soon as it is written, and Mono's grid, told, rebuilds its rows
+    ''' under the current cell it is moving: while an edited cell or a new row is left, the list keeps quiet.
+    ''' </summary>
+    Private Sub dgvSites_Leave(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvSites.CellValidated, dgvSites.RowLeave
+        Dim myRow As DataRowView = TryCast(dgvSites.Rows(e.RowIndex).DataBoundItem, DataRowView)
+        If dgvSites.IsCurrentCellInEditMode OrElse (myRow IsNot Nothing AndAlso myRow.IsNew) Then QuietSites()
+    End Sub
+
+    ''' <summary>
+    ''' The sites list keeps quiet until the grid is done; then sites written with nothing filled in (Mono's grid
+    ''' writes a new row it leaves, or whose cell refuses a value) are taken away and the grid's rows built anew.
+    ''' </summary>
+    Private Sub QuietSites()
+        If sitesRebuilding OrElse Not tblPrecipitationBindingSource.RaiseListChangedEvents Then Exit Sub
+        tblPrecipitationBindingSource.RaiseListChangedEvents = False
+        BeginInvoke(New MethodInvoker(Sub()
+                                          sitesRebuilding = True
+                                          For Each myRow As DataRow In TransSimDataSet.tblPrecipitation.Select("Postcode IS NULL AND Municipality IS NULL AND Site IS NULL AND Precipitation IS NULL", "", DataViewRowState.Added)
+                                              myRow.Table.Rows.Remove(myRow)
+                                          Next
+                                          tblPrecipitationBindingSource.RaiseListChangedEvents = True
+                                          RebuildGridRows(dgvSites)
+                                          sitesRebuilding = False
+                                      End Sub))
     End Sub
 
     Private Sub dgvSites_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles dgvSites.Paint

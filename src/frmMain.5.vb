@@ -583,18 +583,22 @@ Français: Pollution au Per sur un site de nettoyage chimique
         ToolStripMenuItem1.Enabled = True
     End Sub
 
-    Private Sub DgvSoil_UserAddedRow(sender As Object, e As DataGridViewRowEventArgs) Handles dgvSoil.UserAddedRow
-        ' Mono raises this again while it is still adding the row, so the row is looked up once that is done:
-        ' the new one of the list, which takes its IDModel from the row above it.
-        BeginInvoke(New MethodInvoker(Sub()
-                                          KeepNewRowLine(dgvSoil)
-                                          Dim i As Integer = NewListRowIndex(TblLayerBindingSource)
-                                          If i > 0 AndAlso IsDBNull(TblLayerBindingSource(i)("ID")) Then
-                                              TblLayerBindingSource(i)("IDModel") = TblLayerBindingSource(i - 1)("IDModel")
-                                              ' The new layer gets its ID from getMaxLayerID before the row is written.
-                                              TblLayerBindingSource(i)("ID") = getMaxLayerID()
-                                          End If
-                                      End Sub))
+    Private Sub DgvSoil_UserAddedRow(sender As Object, e As DataGridViewRowEventArgs) Handles dgvSoil.UserAddedRow, dgvContamination.UserAddedRow
+        ' Mono raises this while it is still adding the row; its new-row line is kept once that is done.
+        BeginInvoke(New MethodInvoker(Sub() KeepNewRowLine(CType(sender, DataGridView))))
+    End Sub
+
+    Private Sub Gridview_CellValueChanged(sender As Object, e As DataGridViewCellEventArgs) Handles dgvSoil.CellValueChanged, dgvContamination.CellValueChanged
+        ' The row begun in the new-row line takes its IDModel from the row above it and a new ID with its first
+        ' value; until then Mono's grid may write it or drop it on its own, outside the model.
+        Dim dgv As DataGridView = CType(sender, DataGridView)
+        Dim myList As BindingSource = CType(dgv.DataSource, BindingSource)
+        Dim i As Integer = NewListRowIndex(myList)
+        If i > 0 AndAlso IsDBNull(myList(i)("ID")) Then
+            myList(i)("IDModel") = myList(i - 1)("IDModel")
+            ' The new layer gets its ID from getMaxLayerID before the row is written.
+            myList(i)("ID") = If(dgv Is dgvSoil, getMaxLayerID(), getMaxContLayerID())
+        End If
     End Sub
 
     Private Sub TabContamination_Validated(sender As Object, e As EventArgs) Handles tabContamination.Validated
@@ -642,17 +646,6 @@ Français: Pollution au Per sur un site de nettoyage chimique
             End If
         End If
         ToolStripMenuItem1.Enabled = True
-    End Sub
-
-    Private Sub DgvContamination_UserAddedRow(sender As Object, e As DataGridViewRowEventArgs) Handles dgvContamination.UserAddedRow
-        BeginInvoke(New MethodInvoker(Sub()
-                                          KeepNewRowLine(dgvContamination)
-                                          Dim i As Integer = NewListRowIndex(TblContaminationLayersBindingSource)
-                                          If i > 0 AndAlso IsDBNull(TblContaminationLayersBindingSource(i)("ID")) Then
-                                              TblContaminationLayersBindingSource(i)("IDModel") = TblContaminationLayersBindingSource(i - 1)("IDModel")
-                                              TblContaminationLayersBindingSource(i)("ID") = getMaxContLayerID()
-                                          End If
-                                      End Sub))
     End Sub
 
     ''' <summary>

@@ -61,13 +61,6 @@ Partial Public Class frmMain
     End Function
 
     ''' <summary>
-    ''' The index of the list's new row, which the grid's new-row line added, -1 when there is none.
-    ''' </summary>
-    Private Function NewListRowIndex(ByVal myList As BindingSource) As Integer
-        Return myList.Cast(Of DataRowView).ToList().FindIndex(Function(r) r.IsNew)
-    End Function
-
-    ''' <summary>
     ''' Both grids share this handler, so validating a row in either grid writes the pending changes
     ''' of both tables.
     ''' </summary>
@@ -115,28 +108,15 @@ Partial Public Class frmMain
     ''' <summary>
     ''' Mono's grid adds a row as soon as its current cell lands on the new-row line, as it does
     ''' while a bound table is filled or filtered. Such rows, which nobody typed in, are dropped
-    ''' once the list has been reset. When a new row is written, Mono's grid adds one more row for it:
-    ''' its rows are then built anew.
+    ''' once the list has been reset. When a new row is written or moves to its place in the sort order, Mono's
+    ''' grid adds a row for it or keeps rows through its reset: its rows are then built anew.
     ''' </summary>
     Private Sub GridBindingSource_ListChanged(ByVal sender As Object, ByVal e As System.ComponentModel.ListChangedEventArgs) Handles TblLayerBindingSource.ListChanged, TblContaminationLayersBindingSource.ListChanged
         If e.ListChangedType = System.ComponentModel.ListChangedType.Reset AndAlso IsHandleCreated Then
             BeginInvoke(New MethodInvoker(AddressOf DropUntouchedNewRows))
-        ElseIf e.ListChangedType = System.ComponentModel.ListChangedType.ItemAdded AndAlso Not CType(CType(sender, BindingSource)(e.NewIndex), DataRowView).IsNew AndAlso IsHandleCreated Then
+        ElseIf IsHandleCreated AndAlso (e.ListChangedType = System.ComponentModel.ListChangedType.ItemMoved OrElse (e.ListChangedType = System.ComponentModel.ListChangedType.ItemAdded AndAlso Not CType(CType(sender, BindingSource)(e.NewIndex), DataRowView).IsNew)) Then
             BeginInvoke(New MethodInvoker(Sub() RebuildGridRows(If(sender Is TblLayerBindingSource, dgvSoil, dgvContamination))))
         End If
-    End Sub
-
-    ''' <summary>
-    ''' The grid's rows are built anew from its list. Mono's grid keeps its last row when it is unbound while
-    ''' that is its new-row line, so the line is taken away meanwhile.
-    ''' </summary>
-    Private Sub RebuildGridRows(ByVal dgv As DataGridView)
-        Dim mySource As Object = dgv.DataSource
-        If mySource Is Nothing Then Exit Sub
-        dgv.AllowUserToAddRows = False
-        dgv.DataSource = Nothing
-        dgv.DataSource = mySource
-        dgv.AllowUserToAddRows = True
     End Sub
 
     Private Sub DropUntouchedNewRows()
@@ -147,7 +127,7 @@ Partial Public Class frmMain
                 For Each myRow As DataRow In myView.Table.Select("IDModel IS NULL")
                     myView.Table.Rows.Remove(myRow)
                 Next
-                Dim newRows As List(Of DataRowView) = myView.Cast(Of DataRowView).Where(Function(r) r.IsNew AndAlso Untouched(r)).ToList()
+                Dim newRows As List(Of DataRowView) = myView.Cast(Of DataRowView).Where(Function(r) r.IsNew AndAlso Untouched(r, "IDModel", "ID")).ToList()
                 If newRows.Count > 0 Then
                     dgv.CurrentCell = Nothing
                     newRows.ForEach(Sub(r) r.CancelEdit())
@@ -157,27 +137,10 @@ Partial Public Class frmMain
     End Sub
 
     ''' <summary>
-    ''' True when a row holds nothing but the IDModel and ID its grid gave it.
-    ''' </summary>
-    Private Function Untouched(ByVal myRow As DataRowView) As Boolean
-        Return myRow.DataView.Table.Columns.Cast(Of DataColumn).All(Function(c) IsDBNull(myRow(c.ColumnName)) OrElse c.ColumnName = "IDModel" OrElse c.ColumnName = "ID")
-    End Function
-
-    ''' <summary>
-    ''' Landing on the new-row line while the list still holds the row added before breaks Mono's grid: that
-    ''' row is written first, or dropped when nothing was typed into it.
+    ''' Landing on the new-row line while the list still holds the row added before breaks Mono's grid.
     ''' </summary>
     Private Sub Gridview_RowEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvSoil.RowEnter, dgvContamination.RowEnter
-        Dim dgv As DataGridView = CType(sender, DataGridView)
-        Dim myList As BindingSource = CType(dgv.DataSource, BindingSource)
-        If myList Is Nothing OrElse dgv.Rows(e.RowIndex).DataBoundItem IsNot Nothing Then Exit Sub
-        Dim i As Integer = NewListRowIndex(myList)
-        If i < 0 Then
-        ElseIf Untouched(CType(myList(i), DataRowView)) Then
-            CType(myList(i), DataRowView).CancelEdit()
-        Else
-            myList.EndEdit()
-        End If
+        SettleNewRow(CType(sender, DataGridView), e.RowIndex, "IDModel", "ID")
     End Sub
 
     Private Sub MyTabControl_Deselecting(ByVal sender As System.Object, ByVal e As System.Windows.Forms.TabControlCancelEventArgs) Handles myTabControl.Deselecting
