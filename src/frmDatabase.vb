@@ -11,7 +11,10 @@ Public Class frmDatabase
     ''' </summary>
     Private Const builtin As Integer = 60
 
-    Private sitesRebuilding As Boolean = False
+    ''' <summary>
+    ''' True while the sites list is not to be kept quiet: while the grid is rebuilt, or the dialog closes.
+    ''' </summary>
+    Private sitesSettled As Boolean = False
 
     Private Sub frmDatabase_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' A grid that is bound while its table is filled adds a row of its own under Mono (its current cell
@@ -63,7 +66,17 @@ Public Class frmDatabase
     Private Sub frmDatabase_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
         ' Saves only after OK, read from the DialogResult that the OK button sets: Mono closes a modal form
         ' as soon as the button sets it, before cmdOK_Click sets Tag. Cancel or a close without either
-        ' button leaves no OK.
+        ' button leaves no OK. A row still being typed is left and written first: it takes its ID on leaving and
+        ' counts as a change once written; a new row nothing was typed into is dropped.
+        If Me.DialogResult = DialogResult.OK Then
+            sitesSettled = True
+            For Each dgv As DataGridView In {dgvPollutant, dgvSoiltype, dgvSites}
+                dgv.CurrentCell = Nothing
+                Dim myList As BindingSource = CType(dgv.DataSource, BindingSource)
+                Dim i As Integer = NewListRowIndex(myList)
+                If i >= 0 AndAlso Untouched(CType(myList(i), DataRowView), "ID") Then CType(myList(i), DataRowView).CancelEdit() Else myList.EndEdit()
+            Next
+        End If
         If (TransSimDataSet.HasChanges And Me.DialogResult = DialogResult.OK) Then
             Me.TblPollutantBindingSource.EndEdit()
             If (MsgBox(myRM.GetString("strSaveChangesToDB"), _
@@ -352,16 +365,16 @@ Public Class frmDatabase
     ''' writes a new row it leaves, or whose cell refuses a value) are taken away and the grid's rows built anew.
     ''' </summary>
     Private Sub QuietSites()
-        If sitesRebuilding OrElse Not tblPrecipitationBindingSource.RaiseListChangedEvents Then Exit Sub
+        If sitesSettled OrElse Not tblPrecipitationBindingSource.RaiseListChangedEvents Then Exit Sub
         tblPrecipitationBindingSource.RaiseListChangedEvents = False
         BeginInvoke(New MethodInvoker(Sub()
-                                          sitesRebuilding = True
+                                          sitesSettled = True
                                           For Each myRow As DataRow In TransSimDataSet.tblPrecipitation.Select("Postcode IS NULL AND Municipality IS NULL AND Site IS NULL AND Precipitation IS NULL", "", DataViewRowState.Added)
                                               myRow.Table.Rows.Remove(myRow)
                                           Next
                                           tblPrecipitationBindingSource.RaiseListChangedEvents = True
                                           RebuildGridRows(dgvSites)
-                                          sitesRebuilding = False
+                                          sitesSettled = False
                                       End Sub))
     End Sub
 

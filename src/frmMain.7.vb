@@ -30,14 +30,14 @@ Partial Public Class frmMain
     End Sub
 
     ''' <summary>
-    ''' Mono's combo box opens on the first item of its list: it is set to the cell's own. A picked item ends
-    ''' the edit, as leaving the cell would.
+    ''' Mono's combo box opens on the first item of its list: it is set to the cell's own, or to none for an
+    ''' empty cell. A picked item ends the edit, as leaving the cell would.
     ''' </summary>
     Private Sub Gridview_EditingControlShowing(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewEditingControlShowingEventArgs) Handles dgvSoil.EditingControlShowing, dgvContamination.EditingControlShowing
         Dim myComboBox As ComboBox = TryCast(e.Control, ComboBox)
         If myComboBox Is Nothing Then Exit Sub
         Dim myValue As Object = CType(sender, DataGridView).CurrentCell.Value
-        If myValue IsNot Nothing AndAlso Not IsDBNull(myValue) Then myComboBox.SelectedValue = myValue
+        If myValue IsNot Nothing AndAlso Not IsDBNull(myValue) Then myComboBox.SelectedValue = myValue Else myComboBox.SelectedIndex = -1
         RemoveHandler myComboBox.DropDownClosed, AddressOf GridComboBox_DropDownClosed
         AddHandler myComboBox.DropDownClosed, AddressOf GridComboBox_DropDownClosed
     End Sub
@@ -54,7 +54,7 @@ Partial Public Class frmMain
         Dim myComboBox As ComboBox = TryCast(dgv.EditingControl, ComboBox)
         If myComboBox Is Nothing Then Return False
         If Not myComboBox.DroppedDown Then
-            dgv.CurrentCell.Value = myComboBox.SelectedValue
+            dgv.CurrentCell.Value = If(myComboBox.SelectedValue, DBNull.Value)
             dgv.CancelEdit()
         End If
         Return True

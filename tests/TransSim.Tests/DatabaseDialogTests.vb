@@ -5,13 +5,6 @@ Imports TransSim.TransSimDataSetTableAdapters
 ''' grids, navigators and buttons as a user would; M13 through the main window's menu.</summary>
 Public Class DatabaseDialogTests
 
-    Private Shared Sub Pump()
-        For i As Integer = 1 To 10
-            Application.DoEvents()
-            Threading.Thread.Sleep(20)
-        Next
-    End Sub
-
     ' Opens the dialog as the main window does (myRM, myUICult and the culture set), not modal.
     Private Shared Function OpenDialog(ByVal culture As String) As frmDatabase
         TestDatabase.UseFreshCopy()
@@ -25,16 +18,6 @@ Public Class DatabaseDialogTests
         Return dialog
     End Function
 
-    ' Types a value into a cell and leaves it with the Tab key, as the keyboard does.
-    Private Shared Sub TypeInto(ByVal grid As DataGridView, ByVal row As Integer, ByVal column As String, ByVal text As String)
-        grid.CurrentCell = grid.Rows(row).Cells(column)
-        grid.BeginEdit(True)
-        grid.EditingControl.Text = text
-        grid.NotifyCurrentCellDirty(True)
-        GetType(DataGridView).GetMethod("ProcessDialogKey", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(grid, {Keys.Tab})
-        Pump()
-    End Sub
-
     ' Presses the Delete key on a selected row.
     Private Shared Sub PressDelete(ByVal grid As DataGridView, ByVal row As Integer)
         grid.CurrentCell = grid.Rows(row).Cells(1)
@@ -43,16 +26,12 @@ Public Class DatabaseDialogTests
         Pump()
     End Sub
 
-    ' Adds a pollutant with the navigator's button, leaves the row and saves with OK (question answered Yes).
+    ' Types a pollutant into the grid's new-row line, as the keyboard does, and saves with OK (question answered Yes).
     Private Shared Sub AddPollutantAndSave(ByVal dialog As frmDatabase, ByVal name As String)
         Dim grid As DataGridView = dialog.dgvPollutant
-        dialog.BindingNavigatorAddNewItem1.PerformClick()
-        Pump()
-        Dim newRow As Integer = dialog.TblPollutantBindingSource.Count - 1
+        Dim newRow As Integer = grid.NewRowIndex
         TypeInto(grid, newRow, "NameDataGridViewComboBoxColumn", name)
         TypeInto(grid, newRow, "KhDataGridViewTextBoxColumn", "0.05")
-        grid.CurrentCell = grid.Rows(3).Cells(1)
-        Pump()
         TestDatabase.AnswerMessageBoxes(DialogResult.Yes)
         dialog.cmdOK.PerformClick()
         Pump()
@@ -95,6 +74,34 @@ Public Class DatabaseDialogTests
         TestDatabase.AnswerMessageBoxes(DialogResult.Yes)
         PressDelete(dialog.dgvPollutant, 60)
         Assert.Equal(61, dialog.TblPollutantBindingSource.Count)
+        TestDatabase.CloseQuietly(dialog)
+    End Sub
+
+    <Theory>
+    <InlineData("de-CH")>
+    <InlineData("fr-CH")>
+    Public Sub D2_ASiteTypedIntoTheNewRowLineIsSaved_ARefusedPostcodeKeepsItsCell(ByVal culture As String)
+        Dim dialog As frmDatabase = OpenDialog(culture)
+        dialog.DBTabControl.SelectedTab = dialog.tabPrecipitation
+        Pump()
+        Dim grid As DataGridView = dialog.dgvSites
+        TypeInto(grid, grid.NewRowIndex, "colPostcode", "abc")
+        Assert.True(grid.IsCurrentCellInEditMode)
+        Assert.Equal("colPostcode", grid.CurrentCell.OwningColumn.Name)
+        Assert.Contains(myRM.GetString("strDecimalSeparator"), dialog.myErrProvider.GetError(grid))
+        grid.EditingControl.Text = "3000"
+        GetType(DataGridView).GetMethod("ProcessDialogKey", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(grid, {Keys.Tab})
+        Pump()
+        For Each cell In {Tuple.Create("colMunicipality", "Bern"), Tuple.Create("colSite", "Bern"), Tuple.Create("colPrecipitation", "1000")}
+            TypeInto(grid, grid.CurrentCell.RowIndex, cell.Item1, cell.Item2)
+        Next
+        TestDatabase.AnswerMessageBoxes(DialogResult.Yes)
+        dialog.cmdOK.PerformClick()
+        Pump()
+        Dim stored As New TransSimDataSet.tblPrecipitationDataTable
+        Call New tblPrecipitationTableAdapter().Fill(stored)
+        Assert.Equal({"3000 Bern Bern 1000"}, stored.Select("Postcode='3000'").Select(Function(r) String.Join(" ", r("Postcode"), r("Municipality"), r("Site"), r("Precipitation"))).ToArray())
+        Assert.Equal(14, stored.Rows.Count)
         TestDatabase.CloseQuietly(dialog)
     End Sub
 

@@ -82,6 +82,57 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
+    Public Sub M3_SoilTypesArePickedByName_AndALayerTypedIntoTheNewRowLineIsSaved()
+        Dim main As frmMain = TestDatabase.OpenMainWindow()
+        Try
+            main.myTreeView.SelectedNode = main.myTreeView.Nodes(0).Nodes(0).Nodes(0).Nodes(0)
+            Pump()
+            Dim grid As DataGridView = main.dgvSoil
+            Dim shown = Function(column As String) Enumerable.Range(0, 3).Select(Function(i) CStr(grid.Rows(i).Cells(column).FormattedValue)).ToArray()
+            Assert.Equal({"OL", "OL", "GM"}, shown("IDSoilType"))
+            Assert.Equal({"0", "1", "3"}, shown("TiefeVon"))
+            ' The second layer becomes SM; its list opens on its own soil type.
+            Assert.Equal("OL", PickByName(grid, 1, "IDSoilType", "SM"))
+            ' A new layer is typed into the new-row line: 8 m, SM.
+            TypeInto(grid, grid.NewRowIndex, "TiefeBis", "8")
+            PickByName(grid, grid.CurrentCell.RowIndex, "IDSoilType", "SM")
+            Dim asked As List(Of String) = TestDatabase.AnswerMessageBoxes(DialogResult.Yes)
+            main.myTabControl.SelectedTab = main.tabContamination
+            Pump()
+            Assert.Single(asked)
+            Dim stored As New TransSimDataSet.tblLayerDataTable
+            Call New TransSimDataSetTableAdapters.tblLayerTableAdapter().Fill(stored)
+            Assert.Equal({"6 1 11", "7 3 7", "8 6 3", "9 8 7"}, stored.Select("IDModel=41", "LayerDepth").Select(Function(r) String.Join(" ", r("ID"), r("LayerDepth"), r("IDSoilType"))).ToArray())
+            Assert.Equal({"OL", "SM", "GM"}, shown("IDSoilType"))
+        Finally
+            TestDatabase.CloseQuietly(main)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub M4_AContaminationLayersUnitIsPickedByNameAndSaved()
+        Dim main As frmMain = TestDatabase.OpenMainWindow()
+        Try
+            main.myTreeView.SelectedNode = main.myTreeView.Nodes(0).Nodes(0).Nodes(0).Nodes(1)
+            Pump()
+            Dim grid As DataGridView = main.dgvContamination
+            Dim unitOf = Function(id As Long) CType(main.TransSimDataSet.tblConcType.Select("ID=" & id)(0)("ConcType"), String)
+            Assert.Equal(unitOf(0), grid.Rows(0).Cells("IDConcType").FormattedValue)
+            Assert.Equal(unitOf(0), PickByName(grid, 0, "IDConcType", unitOf(2)))
+            grid.CurrentCell = grid.Rows(1).Cells("ContTo")
+            Dim asked As List(Of String) = TestDatabase.AnswerMessageBoxes(DialogResult.Yes)
+            main.myTabControl.SelectedTab = main.tabScenario
+            Pump()
+            Assert.Single(asked)
+            Dim stored As New TransSimDataSet.tblContaminationLayersDataTable
+            Call New TransSimDataSetTableAdapters.tblContaminationLayersTableAdapter().Fill(stored)
+            Assert.Equal(2L, stored.Select("ID=6")(0)("IDConcType"))
+        Finally
+            TestDatabase.CloseQuietly(main)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub M5_SiteSetsThePrecipitation_AndTheScenarioTypeEnablesItsFields()
         Dim main As frmMain = TestDatabase.OpenMainWindow()
         Try

@@ -53,6 +53,39 @@ Public Module TestDatabase
         Return titles
     End Function
 
+    ''' <summary>Lets the form handle what is queued, as between a user's keystrokes.</summary>
+    Public Sub Pump()
+        For i As Integer = 1 To 10
+            Application.DoEvents()
+            Threading.Thread.Sleep(20)
+        Next
+    End Sub
+
+    ''' <summary>Types a value into a cell and leaves it with the Tab key, as the keyboard does.</summary>
+    Public Sub TypeInto(ByVal grid As DataGridView, ByVal row As Integer, ByVal column As String, ByVal text As String)
+        grid.CurrentCell = grid.Rows(row).Cells(column)
+        Pump()
+        grid.BeginEdit(True)
+        grid.EditingControl.Text = text
+        grid.NotifyCurrentCellDirty(True)
+        GetType(DataGridView).GetMethod("ProcessDialogKey", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(grid, {Keys.Tab})
+        Pump()
+    End Sub
+
+    ''' <summary>Opens a combo box cell's list and picks an item by its name; the list closes as after a click on
+    ''' the item. Returns the name the list opened on.</summary>
+    Public Function PickByName(ByVal grid As DataGridView, ByVal row As Integer, ByVal column As String, ByVal name As String) As String
+        grid.CurrentCell = grid.Rows(row).Cells(column)
+        Pump()
+        grid.BeginEdit(True)
+        Dim combo As ComboBox = CType(grid.EditingControl, ComboBox)
+        Dim openedOn As String = combo.Text
+        combo.SelectedIndex = combo.FindStringExact(name)
+        GetType(ComboBox).GetMethod("OnDropDownClosed", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(combo, {EventArgs.Empty})
+        Pump()
+        Return openedOn
+    End Function
+
     ''' <summary>Closes a form without the questions of its closing handlers.</summary>
     Public Sub CloseQuietly(ByVal form As Form)
         answering.ForEach(Sub(t) t.Dispose())
