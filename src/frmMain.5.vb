@@ -112,7 +112,7 @@ Français: Pollution au Per sur un site de nettoyage chimique
             .tblScenario.FindByID(42).ScePFFluxFoc = 0.0
             .tblScenario.FindByID(42).ScePFFluxKd = 0.0
             .tblScenario.FindByID(42).ScePFInfiltration = 0.0
-            .tblScenario.FindByID(42).ScePFLayerName = "GW"
+            .tblScenario.FindByID(42).ScePFLayerName = "1"
             .tblScenario.FindByID(42).ScePFSoil = 0.0
             .tblScenario.FindByID(42).ScePrecipitaton = 1200.0
             .tblScenario.FindByID(42).ScePrecision = False
@@ -128,7 +128,7 @@ Français: Pollution au Per sur un site de nettoyage chimique
             .tblScenario.FindByID(41).ScePFFluxFoc = 0.0
             .tblScenario.FindByID(41).ScePFFluxKd = 0.0
             .tblScenario.FindByID(41).ScePFInfiltration = 0.0
-            .tblScenario.FindByID(41).ScePFLayerName = "GW"
+            .tblScenario.FindByID(41).ScePFLayerName = "1"
             .tblScenario.FindByID(41).ScePFSoil = 0.0
             .tblScenario.FindByID(41).ScePrecipitaton = 1200.0
             .tblScenario.FindByID(41).ScePrecision = False
@@ -716,12 +716,17 @@ Français: Pollution au Per sur un site de nettoyage chimique
 
     'TAB SCENARIO===========================================================================================
     Private Sub PrecipitationComboBox_SelectedIndexChanged(sender As Object, e As EventArgs) Handles PrecipitationComboBox.SelectedIndexChanged
-        ' Only a site the user picks sets the precipitation; the binding's own moves between models
-        ' leave the model's value alone.
-        ' A site without a precipitation of its own (the hand-entered one) leaves the value as it is.
-        If PrecipitationComboBox.Focused AndAlso PrecipitationComboBox.SelectedIndex >= 0 Then
+        ' Only a site the user picks sets the precipitation, with the keyboard or from the open list (Mono's
+        ' combo box is not focused then); the binding's own moves between models leave the model's value alone.
+        ' A site without a precipitation of its own (the hand-entered one) leaves the value as it is. Site and
+        ' value are written to the model's row, which the bindings would otherwise show again.
+        If (PrecipitationComboBox.Focused OrElse PrecipitationComboBox.DroppedDown) AndAlso PrecipitationComboBox.SelectedIndex >= 0 Then
             Dim myPrecipitation As String = CType(PrecipitationComboBox.SelectedItem, DataRowView)("Precipitation").ToString
-            If myPrecipitation <> "" Then ScePrecipitationTextBox.Text = myPrecipitation
+            If myPrecipitation <> "" Then
+                PrecipitationComboBox.DataBindings("SelectedValue").WriteValue()
+                ScePrecipitationTextBox.Text = myPrecipitation
+                ScePrecipitationTextBox.DataBindings("Text").WriteValue()
+            End If
         End If
     End Sub
 

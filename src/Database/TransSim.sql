@@ -322,9 +322,9 @@ INSERT INTO tblContamination (ContPrecipitation, ContArea, IDPollutant, ID) VALU
 INSERT INTO tblContamination (ContPrecipitation, ContArea, IDPollutant, ID) VALUES (0.0, 200.0, 22, 42);
 
 INSERT INTO tblScenario (ScePrecipitaton, SceInfiltration, SceTime, SceXobs, SceYobs, SceZobs, ScePrecision, ScePreferentialFlux, ScePFInfiltration, ScePFSoil, ScePFLayerName, ScePFFluxFoc, ScePFFluxKd, SceDiffusionUpwards, SceName, IDSceType, ID, Site)
-    VALUES (1200.0, 0.5, 20.0, 20.0, 0.0, 2.5, 0, 0, 0.0, 0.0, 'GW', 0.0, 0.0, 0, '', 1, 41, 1);
+    VALUES (1200.0, 0.5, 20.0, 20.0, 0.0, 2.5, 0, 0, 0.0, 0.0, '1', 0.0, 0.0, 0, '', 1, 41, 1);
 INSERT INTO tblScenario (ScePrecipitaton, SceInfiltration, SceTime, SceXobs, SceYobs, SceZobs, ScePrecision, ScePreferentialFlux, ScePFInfiltration, ScePFSoil, ScePFLayerName, ScePFFluxFoc, ScePFFluxKd, SceDiffusionUpwards, SceName, IDSceType, ID, Site)
-    VALUES (1200.0, 0.2, 100.0, 25.0, 0.0, 2.5, 0, 0, 0.0, 0.0, 'GW', 0.0, 0.0, 0, '', 0, 42, 1);
+    VALUES (1200.0, 0.2, 100.0, 25.0, 0.0, 2.5, 0, 0, 0.0, 0.0, '1', 0.0, 0.0, 0, '', 0, 42, 1);
 
 INSERT INTO tblLayer (IDModel, LayerDepth, LayerFoc, LayerKd, LayerK, IDSoilType, ID) VALUES (42, 2, 0.008, 0, 0, 9, 1);
 INSERT INTO tblLayer (IDModel, LayerDepth, LayerFoc, LayerKd, LayerK, IDSoilType, ID) VALUES (42, 3, 0.006, 0, 0, 9, 2);

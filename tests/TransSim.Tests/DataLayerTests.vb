@@ -60,7 +60,7 @@ Public Class DataLayerTests
         Assert.Equal("GW", ds.tblSoilType.FindByID(1).USCS)
         Assert.Equal(0.005, CDbl(ds.tblSoilType.FindByID(1).PERMEABILI))
         Assert.Equal(1.44, ds.tblGroundwater.FindByID(41).GWv)
-        Assert.Equal("GW", ds.tblScenario.FindByID(42).ScePFLayerName)
+        Assert.Equal("1", ds.tblScenario.FindByID(42).ScePFLayerName)
         Assert.False(ds.tblScenario.FindByID(42).ScePrecision)
         Assert.Equal(1L, ds.tblScenario.FindByID(41).IDSceType)
         Assert.Equal(5, ds.tblLayer.Select("IDModel=42").Length)

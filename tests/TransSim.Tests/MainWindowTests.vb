@@ -152,6 +152,60 @@ Public Class MainWindowTests
             Dim site As DataRowView = main.PrecipitationComboBox.Items.Cast(Of DataRowView).First(Function(r) r("Precipitation").ToString <> "")
             main.PrecipitationComboBox.SelectedItem = site
             Assert.Equal(site("Precipitation").ToString, main.ScePrecipitationTextBox.Text)
+
+            ' A site picked from the open list sets the precipitation as well; it stays, is saved on leaving the tab
+            ' (one question) and is the precipitation of the next run.
+            main.SceTimeTextBox.Focus()
+            main.PrecipitationComboBox.DroppedDown = True
+            main.PrecipitationComboBox.SelectedItem = main.PrecipitationComboBox.Items.Cast(Of DataRowView).First(Function(r) r("Postcode").ToString = "4102")
+            main.PrecipitationComboBox.DroppedDown = False
+            main.SceXobsTextBox.Focus()
+            Pump()
+            Assert.Equal("842", main.ScePrecipitationTextBox.Text)
+            Dim asked As List(Of String) = TestDatabase.AnswerMessageBoxes(DialogResult.Yes)
+            main.myTabControl.SelectedTab = main.tabCalculation
+            Pump()
+            Assert.Single(asked)
+            Dim stored As New TransSimDataSet.tblScenarioDataTable
+            Call New TransSimDataSetTableAdapters.tblScenarioTableAdapter().Fill(stored)
+            Assert.Equal({842.0, 4.0}, {CDbl(stored.FindByID(42)("ScePrecipitaton")), CDbl(stored.FindByID(42)("Site"))})
+            Assert.Equal(842.0, Parameters(main, 42).Precipitation)
+        Finally
+            TestDatabase.CloseQuietly(main)
+        End Try
+    End Sub
+
+    ' What the main window hands the simulation for a model, as the simulate button reads it.
+    Private Shared Function Parameters(ByVal main As frmMain, ByVal model As Integer) As TransSimModel
+        Dim myModel As New TransSimModel
+        myModel.initializeLayers(main.TransSimDataSet.tblLayer.Select("IDModel=" & model).Length)
+        myModel.InitializeContamination(main.TransSimDataSet.tblContaminationLayers.Select("IDModel=" & model).Length)
+        main.GetParameters(myModel, model)
+        Return myModel
+    End Function
+
+    <Fact>
+    Public Sub C3_TheMacroporesSoilTypeReachesTheSimulation_AlsoAfterTheExamplesAreRestored()
+        Dim main As frmMain = TestDatabase.OpenMainWindow()
+        Try
+            main.myTreeView.SelectedNode = main.myTreeView.Nodes(0).Nodes(0).Nodes(1).Nodes(2)
+            Pump()
+            main.ScePreferentialFluxCheckBox.Checked = True
+            main.ScePFLayerNameComboBox.Focus()
+            main.ScePFLayerNameComboBox.SelectedValue = 7L
+            main.ScePFFluxFocTextBox.Focus()
+            Pump()
+            TestDatabase.AnswerMessageBoxes(DialogResult.Yes)
+            main.myTabControl.SelectedTab = main.tabCalculation
+            Pump()
+            Assert.Equal(7, Parameters(main, 42).ScenarioPFLayerType)
+            ' The restored examples hold the macropores' soil type by its ID, as everything that reads it does.
+            main.BeispielmodelleWiederherstellenToolStripMenuItem.PerformClick()
+            Pump()
+            main.myTreeView.SelectedNode = main.myTreeView.Nodes(0).Nodes(0).Nodes(1).Nodes(2)
+            Pump()
+            main.ScePreferentialFluxCheckBox.Checked = True
+            Assert.Equal(1, Parameters(main, 42).ScenarioPFLayerType)
         Finally
             TestDatabase.CloseQuietly(main)
         End Try

@@ -81,9 +81,8 @@ Public Class SimulationTests
         m.ScenarioPreferentialFlux = CBool(sce("ScePreferentialFlux"))
         m.ScenarioPFInfiltration = CDbl(sce("ScePFInfiltration"))
         m.ScenarioPFSoil = CDbl(sce("ScePFSoil"))
-        ' The macropore soil type is the one the scenario names (its USCS code).
-        Dim pfSoil() As DataRow = ds.tblSoilType.Select("USCS='" & CStr(sce("ScePFLayerName")) & "'")
-        m.ScenarioPFLayerType = If(pfSoil.Length > 0, CInt(pfSoil(0)("ID")), 0)
+        ' The macropore soil type is the one the scenario holds by its ID.
+        m.ScenarioPFLayerType = CInt(sce("ScePFLayerName"))
         m.ScenarioPFFluxFoc = CDbl(sce("ScePFFluxFoc"))
         m.ScenarioPFFluxKd = CDbl(sce("ScePFFluxKd"))
         Return m
