@@ -108,7 +108,9 @@ Private Sub FrmMain_Resize(ByVal sender As Object, ByVal e As System.EventArgs) 
 End Sub
 
 Private Sub FrmMain_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-    ' Only tables with pending edits are written. Answering No exits without writing anything.
+    ' Only tables with pending edits are written. Answering No exits without writing anything. Rows the
+    ' grids added that nobody typed in are no edits.
+    DropUntouchedNewRows()
     If TransSimDataSet.HasChanges Then
         If MsgBox(myRM.GetString("strSaveChangesToDB"), vbYesNo, My.Application.Info.Title) = vbYes Then
             ' GetChanges returns Nothing when a table has no edits, and Update would fail on
