@@ -226,6 +226,14 @@ Public Module Globals
     End Sub
 
     ''' <summary>
+    ''' True when a change of a grid's list is a new row written to it or a row moved to its place in the sort
+    ''' order: Mono's grid then adds a row for it or keeps rows through its reset, and its rows are built anew.
+    ''' </summary>
+    Public Function NewRowWrittenOrMoved(ByVal myList As BindingSource, ByVal e As System.ComponentModel.ListChangedEventArgs) As Boolean
+        Return e.ListChangedType = System.ComponentModel.ListChangedType.ItemMoved OrElse (e.ListChangedType = System.ComponentModel.ListChangedType.ItemAdded AndAlso Not CType(myList(e.NewIndex), DataRowView).IsNew)
+    End Function
+
+    ''' <summary>
     ''' The index of the list's new row, which the grid's new-row line added, -1 when there is none.
     ''' </summary>
     Public Function NewListRowIndex(ByVal myList As BindingSource) As Integer

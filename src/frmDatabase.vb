@@ -150,11 +150,10 @@ Public Class frmDatabase
     End Sub
 
     ''' <summary>
-    ''' When a new row is written or moves to its place in the sort order, Mono's grid adds a row for it or
-    ''' keeps rows through its reset: its rows are then built anew.
+    ''' When a new row is written or moves to its place in the sort order, the grid's rows are built anew.
     ''' </summary>
     Private Sub Grid_ListChanged(ByVal sender As Object, ByVal e As System.ComponentModel.ListChangedEventArgs) Handles TblPollutantBindingSource.ListChanged, TblSoilTypeBindingSource.ListChanged, tblPrecipitationBindingSource.ListChanged
-        If IsHandleCreated AndAlso (e.ListChangedType = ListChangedType.ItemMoved OrElse (e.ListChangedType = ListChangedType.ItemAdded AndAlso Not CType(CType(sender, BindingSource)(e.NewIndex), DataRowView).IsNew)) Then
+        If IsHandleCreated AndAlso NewRowWrittenOrMoved(CType(sender, BindingSource), e) Then
             Dim dgv As DataGridView = {dgvPollutant, dgvSoiltype, dgvSites}.First(Function(g) g.DataSource Is sender)
             BeginInvoke(New MethodInvoker(Sub() RebuildGridRows(dgv)))
         End If

@@ -108,13 +108,13 @@ Partial Public Class frmMain
     ''' <summary>
     ''' Mono's grid adds a row as soon as its current cell lands on the new-row line, as it does
     ''' while a bound table is filled or filtered. Such rows, which nobody typed in, are dropped
-    ''' once the list has been reset. When a new row is written or moves to its place in the sort order, Mono's
-    ''' grid adds a row for it or keeps rows through its reset: its rows are then built anew.
+    ''' once the list has been reset. When a new row is written or moves to its place in the sort order, the
+    ''' grid's rows are built anew.
     ''' </summary>
     Private Sub GridBindingSource_ListChanged(ByVal sender As Object, ByVal e As System.ComponentModel.ListChangedEventArgs) Handles TblLayerBindingSource.ListChanged, TblContaminationLayersBindingSource.ListChanged
         If e.ListChangedType = System.ComponentModel.ListChangedType.Reset AndAlso IsHandleCreated Then
             BeginInvoke(New MethodInvoker(AddressOf DropUntouchedNewRows))
-        ElseIf IsHandleCreated AndAlso (e.ListChangedType = System.ComponentModel.ListChangedType.ItemMoved OrElse (e.ListChangedType = System.ComponentModel.ListChangedType.ItemAdded AndAlso Not CType(CType(sender, BindingSource)(e.NewIndex), DataRowView).IsNew)) Then
+        ElseIf IsHandleCreated AndAlso NewRowWrittenOrMoved(CType(sender, BindingSource), e) Then
             BeginInvoke(New MethodInvoker(Sub() RebuildGridRows(If(sender Is TblLayerBindingSource, dgvSoil, dgvContamination))))
         End If
     End Sub

@@ -8,10 +8,7 @@ Public Class DatabaseDialogTests
     ' Opens the dialog as the main window does (myRM, myUICult and the culture set), not modal.
     Private Shared Function OpenDialog(ByVal culture As String) As frmDatabase
         TestDatabase.UseFreshCopy()
-        TransSim.Globals.myUICult = culture
-        Threading.Thread.CurrentThread.CurrentUICulture = New Globalization.CultureInfo(culture)
-        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo(culture)
-        TransSim.Globals.myRM = New Resources.ResourceManager("TransSim.Resources", GetType(frmMain).Assembly)
+        TestDatabase.UseCulture(culture)
         Dim dialog As New frmDatabase
         dialog.Show()
         Pump()

@@ -21,15 +21,20 @@ Public Module TestDatabase
         Directory.CreateDirectory(Path.Combine(dataHome, "TransSim 2.1"))
         File.Copy(FindBuiltDatabase(), Path.Combine(dataHome, "TransSim 2.1", "TransSim.sqlite"))
         Environment.SetEnvironmentVariable("XDG_DATA_HOME", dataHome)
-        TransSim.Globals.myUICult = culture
-        Threading.Thread.CurrentThread.CurrentUICulture = New Globalization.CultureInfo(culture)
-        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo(culture)
-        TransSim.Globals.myRM = New Resources.ResourceManager("TransSim.Resources", GetType(frmMain).Assembly)
+        UseCulture(culture)
         Dim main As New frmMain
         main.Show()
         Application.DoEvents()
         Return main
     End Function
+
+    ''' <summary>Sets the culture as the start screen does: myUICult, the thread's cultures and myRM.</summary>
+    Public Sub UseCulture(ByVal culture As String)
+        TransSim.Globals.myUICult = culture
+        Threading.Thread.CurrentThread.CurrentUICulture = New Globalization.CultureInfo(culture)
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo(culture)
+        TransSim.Globals.myRM = New Resources.ResourceManager("TransSim.Resources", GetType(frmMain).Assembly)
+    End Sub
 
     Private ReadOnly answering As New List(Of Timer)
 
