@@ -869,7 +869,6 @@ Partial Class frmGraph
         '
         Me.txtGWTyp.BackColor = System.Drawing.Color.White
         Me.txtGWTyp.BorderStyle = System.Windows.Forms.BorderStyle.None
-        Me.txtGWTyp.DataBindings.Add(New System.Windows.Forms.Binding("Text", Me.TblGroundwaterBindingSource, "GWMixZone", True))
         resources.ApplyResources(Me.txtGWTyp, "txtGWTyp")
         Me.txtGWTyp.Name = "txtGWTyp"
         Me.txtGWTyp.ReadOnly = True

@@ -461,10 +461,14 @@ Public Class frmGraph
         Try
             ' Any exception from the dialog or from rendering the pages is shown as a message
             ' instead of propagating.
-            ' Mono's preview leaves its own controller on the document; the one used for printing is put back.
+            ' Mono's preview leaves its own controller on the document; the one used for printing is put back. Its
+            ' status window stays hidden among the open forms, where it would keep the program running when it ends.
             Dim myPrintController As System.Drawing.Printing.PrintController = Me.myPrintDocument.PrintController
             Me.myPrintPreviewDialog.ShowDialog()
             Me.myPrintDocument.PrintController = myPrintController
+            For Each myForm As Form In Application.OpenForms.Cast(Of Form).Where(Function(f) Not f.Visible).ToList()
+                myForm.Dispose()
+            Next
         Catch ex As Exception
             MessageBox.Show(ex.Message)
         End Try
@@ -493,6 +497,12 @@ Public Class frmGraph
         ' Page 1 carries the chart and is printed landscape; all continuation pages are portrait.
         If nPageNo = 1 Then
             ev.PageSettings.Landscape = True
+            ' Mono's preview draws a page of the paper's width by height whatever Landscape says: it takes the paper
+            ' turned, which is the same landscape page.
+            If myPrintDocument.PrintController.IsPreview Then
+                ev.PageSettings.PaperSize = New System.Drawing.Printing.PaperSize(ev.PageSettings.PaperSize.PaperName, ev.PageSettings.PaperSize.Height, ev.PageSettings.PaperSize.Width)
+                ev.PageSettings.Landscape = False
+            End If
         Else
             ev.PageSettings.Landscape = False
         End If

@@ -109,7 +109,9 @@ End Sub
 
 Private Sub FrmMain_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
     ' Only tables with pending edits are written. Answering No exits without writing anything. Rows the
-    ' grids added that nobody typed in are no edits.
+    ' grids added that nobody typed in are no edits. Mono's close validates no tab page: the one being edited is
+    ' left, which asks its own question, as .NET's close has done before (nothing is left to ask then).
+    If myTabControl.ContainsFocus Then myTreeView.Focus()
     DropUntouchedNewRows()
     If TransSimDataSet.HasChanges Then
         If MsgBox(myRM.GetString("strSaveChangesToDB"), vbYesNo, My.Application.Info.Title) = vbYes Then

@@ -731,10 +731,11 @@ Français: Pollution au Per sur un site de nettoyage chimique
     End Sub
 
     Private Sub ScePrecipitationTextBox_TextChanged(sender As Object, e As EventArgs) Handles ScePrecipitationTextBox.TextChanged
-        ' A precipitation typed by hand that differs from the chosen site's belongs to no site.
+        ' A precipitation typed by hand that differs from the chosen site's belongs to no site, in the model's row too.
         If ScePrecipitationTextBox.Focused AndAlso PrecipitationComboBox.SelectedIndex >= 0 Then
             If CType(PrecipitationComboBox.SelectedItem, DataRowView)("Precipitation").ToString <> ScePrecipitationTextBox.Text Then
                 PrecipitationComboBox.SelectedIndex = -1
+                PrecipitationComboBox.DataBindings("SelectedValue").WriteValue()
             End If
         End If
     End Sub

@@ -170,6 +170,19 @@ Public Class MainWindowTests
             Call New TransSimDataSetTableAdapters.tblScenarioTableAdapter().Fill(stored)
             Assert.Equal({842.0, 4.0}, {CDbl(stored.FindByID(42)("ScePrecipitaton")), CDbl(stored.FindByID(42)("Site"))})
             Assert.Equal(842.0, Parameters(main, 42).Precipitation)
+
+            ' A precipitation typed by hand belongs to no site with a precipitation of its own (Mono's list falls back
+            ' on its first entry, the own input): the row stores the list's choice, and the next run names no such site.
+            main.myTabControl.SelectedTab = main.tabScenario
+            main.ScePrecipitationTextBox.Focus()
+            For Each typed As String In {"1", "10", "100", "1000"}
+                main.ScePrecipitationTextBox.Text = typed
+            Next
+            main.myTabControl.SelectedTab = main.tabCalculation
+            Pump()
+            Call New TransSimDataSetTableAdapters.tblScenarioTableAdapter().Fill(stored)
+            Assert.Equal({"1000", If(main.PrecipitationComboBox.SelectedValue, "").ToString}, {stored.FindByID(42)("ScePrecipitaton").ToString, stored.FindByID(42)("Site").ToString})
+            Assert.DoesNotContain("Binningen", Parameters(main, 42).ScenarioDescription)
         Finally
             TestDatabase.CloseQuietly(main)
         End Try
@@ -318,6 +331,39 @@ Public Class MainWindowTests
             Assert.True(main.IsDisposed)
             Call New TransSimDataSetTableAdapters.tblGroundwaterTableAdapter().Fill(stored)
             Assert.Equal(7.0, stored.FindByID(42).GWMixZone)
+        Finally
+            TestDatabase.CloseQuietly(main)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub M15_AFieldStillEditedIsOfferedByItsTab_WhenTheWindowCloses()
+        Dim main As frmMain = TestDatabase.OpenMainWindow()
+        Try
+            ' A field typed into and its tab not left: closing asks the tab's own question, then the exit's.
+            Dim questionsOnClosing As Func(Of Integer, TextBox, String, DialogResult, Integer) =
+                Function(node, box, text, answer)
+                    main.myTreeView.SelectedNode = main.myTreeView.Nodes(0).Nodes(0).Nodes(0).Nodes(node)
+                    Pump()
+                    box.Focus()
+                    box.Text = text
+                    Dim asked As List(Of String) = TestDatabase.AnswerMessageBoxes(answer)
+                    main.Close()
+                    Pump()
+                    Return asked.Count
+                End Function
+            ' Untergrund, the velocity: No to both writes nothing and the window stays.
+            Assert.Equal(2, questionsOnClosing(0, main.GWvTextBox, "2", DialogResult.No))
+            Assert.False(main.IsDisposed)
+            Dim groundwater As New TransSimDataSet.tblGroundwaterDataTable
+            Call New TransSimDataSetTableAdapters.tblGroundwaterTableAdapter().Fill(groundwater)
+            Assert.Equal(1.44, groundwater.FindByID(41).GWv)
+            ' Szenario, the duration: Yes writes it and the window closes.
+            Assert.Equal(2, questionsOnClosing(2, main.SceTimeTextBox, "25", DialogResult.Yes))
+            Assert.True(main.IsDisposed)
+            Dim scenario As New TransSimDataSet.tblScenarioDataTable
+            Call New TransSimDataSetTableAdapters.tblScenarioTableAdapter().Fill(scenario)
+            Assert.Equal("25", scenario.FindByID(41)("SceTime").ToString)
         Finally
             TestDatabase.CloseQuietly(main)
         End Try

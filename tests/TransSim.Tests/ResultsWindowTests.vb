@@ -49,6 +49,26 @@ Public Class ResultsWindowTests
     End Sub
 
     <Fact>
+    Public Sub M7_ASecondRunReplacesTheOpenResultsWindow_WhichClosesWithTheMainWindow()
+        Dim main As frmMain = TestDatabase.OpenMainWindow()
+        Try
+            main.NeuesModellToolStripMenuItem.PerformClick()
+            Dim first As frmGraph = Simulate(main)
+            main.myTreeView.SelectedNode = main.myTreeView.Nodes(0).Nodes(0).Nodes(0)
+            Application.DoEvents()
+            Dim second As frmGraph = Simulate(main)
+            Assert.True(first.IsDisposed)
+            Assert.Equal("TransSim 2.1 Ergebnisse: 1: Per", second.lblModel.Text)
+            TestDatabase.AnswerMessageBoxes(DialogResult.Yes)
+            main.Close()
+            Application.DoEvents()
+            Assert.True(second.IsDisposed)
+        Finally
+            TestDatabase.CloseQuietly(main)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub R1_FiveChartsTablesAndInfoBoxWithRunTimeAndMassBalance_InFrench()
         Dim main As frmMain = TestDatabase.OpenMainWindow("fr-CH")
         Try
@@ -186,11 +206,24 @@ Public Class ResultsWindowTests
             ' The print button prints without a dialog; the pages are taken as the preview takes them.
             Dim pages As New PreviewPrintController
             Dim landscape As New List(Of Boolean)
-            AddHandler graph.myPrintDocument.PrintPage, Sub(sender, e) landscape.Add(e.PageSettings.Landscape)
+            AddHandler graph.myPrintDocument.PrintPage, Sub(sender, e) landscape.Add(e.PageBounds.Width > e.PageBounds.Height)
             graph.myPrintDocument.PrintController = pages
             Handler(graph, "ToolStripPrintButton_Click").Invoke(graph, {graph.ToolStripPrintButton, EventArgs.Empty})
             Assert.Equal({True}, landscape.ToArray())
-            Assert.Single(pages.GetPreviewPageInfo())
+            ' The preview's page is landscape as well.
+            Dim page As Image = Assert.Single(pages.GetPreviewPageInfo()).Image
+            Assert.True(page.Width > page.Height)
+            ' The preview, closed again, leaves no hidden window that would keep the program running when it ends.
+            Dim preview As Form = graph.myPrintPreviewDialog
+            Dim timer As New Timer With {.Interval = 300}
+            AddHandler timer.Tick, Sub()
+                                       If Not preview.Visible Then Exit Sub
+                                       timer.Stop()
+                                       preview.Close()
+                                   End Sub
+            timer.Start()
+            Handler(graph, "PrintPreviewToolStripMenuItem_Click").Invoke(graph, {Nothing, EventArgs.Empty})
+            Assert.DoesNotContain(Application.OpenForms.Cast(Of Form), Function(f) Not f.Visible)
             TestDatabase.CloseQuietly(graph)
         Finally
             TestDatabase.CloseQuietly(main)
