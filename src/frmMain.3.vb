@@ -142,18 +142,18 @@ Private Sub FrmMain_FormClosing(ByVal sender As Object, ByVal e As System.Window
         End If
     End If
 
-    'disable Validation, so that 0-values will be accepted
-    Call DisableValidation()
-    ' With CausesValidation off, leaving the tab control's fields raises no Validating event, so a
-    ' 0 value cannot stop the close.
-    myTabControl.CausesValidation = False
-
     'check if we really want to close the programm
     If MsgBox(myRM.GetString("strEndTransSim"), vbInformation + vbYesNo, My.Application.Info.Title) = vbNo Then
         ' Any saving above has already happened, even when the user decides to stay.
         e.Cancel = True '--> do not exit
         Exit Sub
     Else
+        'disable Validation, so that 0-values will be accepted
+        Call DisableValidation()
+        ' With CausesValidation off, leaving the tab control's fields raises no Validating event, so a
+        ' 0 value cannot stop the close; a field that failed its check before does not stop it either.
+        myTabControl.CausesValidation = False
+        e.Cancel = False
         'save settings
         My.Settings.Save()
 

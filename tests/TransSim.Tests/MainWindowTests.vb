@@ -369,4 +369,35 @@ Public Class MainWindowTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub M6_M15_AnExitAnsweredNoKeepsTheChecks_AndAConfirmedOneIsNotStoppedByAFieldThatFailsIt()
+        Dim main As frmMain = TestDatabase.OpenMainWindow()
+        Try
+            main.myTreeView.SelectedNode = main.myTreeView.Nodes(0).Nodes(0).Nodes(0).Nodes(2)
+            Pump()
+            ' No to leaving: an emptied precipitation is still refused and marked, as on a fresh start.
+            TestDatabase.AnswerMessageBoxes(DialogResult.No)
+            main.Close()
+            Pump()
+            main.ScePrecipitationTextBox.Focus()
+            main.ScePrecipitationTextBox.Text = ""
+            main.SceInfiltrationTextBox.Focus()
+            Pump()
+            Assert.Equal(Color.Tomato, main.ScePrecipitationTextBox.BackColor)
+            main.myTabControl.SelectedTab = main.tabCalculation
+            Pump()
+            Assert.Same(main.tabScenario, main.myTabControl.SelectedTab)
+            ' Yes to leaving with the field still refused: the window closes and the row keeps its last valid value.
+            TestDatabase.AnswerMessageBoxes(DialogResult.Yes)
+            main.Close()
+            Pump()
+            Assert.True(main.IsDisposed)
+            Dim scenario As New TransSimDataSet.tblScenarioDataTable
+            Call New TransSimDataSetTableAdapters.tblScenarioTableAdapter().Fill(scenario)
+            Assert.NotEqual("", scenario.FindByID(41)("ScePrecipitaton").ToString)
+        Finally
+            TestDatabase.CloseQuietly(main)
+        End Try
+    End Sub
+
 End Class
