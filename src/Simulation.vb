@@ -532,7 +532,7 @@ L0:
 L1:
 
         myErrorStatus.Text = "ERROR in 'Calcul': " & Err.Description & ", i = " & i & " j = " & j
-        Stop
+        If Debugger.IsAttached Then Stop
 L2:
 
         System.Windows.Forms.Cursor.Current = Cursors.Default
@@ -549,7 +549,6 @@ L2:
 
         Dim CwKd(SimulationData.gNx) As Double 'Array for calculation
         Dim CLx(SimulationData.gNx) As Double
-        Dim Cpure As Double
 
         Dim CurrentC(SimulationData.gNx) As Double
         For i = 0 To SimulationData.gNx
@@ -584,7 +583,7 @@ L2:
             ' This runs while the pure phase starts at the surface. The top node is dissolved by
             ' the rain, and it stays at solubility until its remaining total falls below Kbw·Csol.
             If i = gIsol1 Then
-                MCtot = (gCsolubility - gC_Rainfall) * myCsaturated * Cpure / (gDeltaX * gRho(0))
+                MCtot = (gCsolubility - gC_Rainfall) * myCsaturated / (gDeltaX * gRho(0))
                 MCsaturated = (gCsolubility - gC_Rainfall) * gDeltaT / (gDeltaX) ^ 2 * gKbw(0) * gDx(0) / gRw(0)
                 CurrentC(gIsol1) = CurrentC(gIsol1) - MCtot - MCsaturated
 
@@ -649,7 +648,7 @@ L2:
 
                 Loop
 
-                CLx(i) = gV(k) * CwKd(i - 1) + gW(k) * CwKd(i) + gZ(k) * CwKd(i)
+                CLx(i) = gV(k) * CwKd(i - 1) + gW(k) * CwKd(i) + gZ(k) * CwKd(Min(i + 1, SimulationData.gNx))
                 If i = gIsol1 Then
 
                     CLx(i) = gV(k) * CwKd(i - 1) + gW(k) * CwKd(i) + gZ(k) * CwKd(i)
@@ -765,7 +764,7 @@ L2:
         Exit Sub
 L0:
         myErrorStatus.Text = "ERROR in 'CalculSolAdvection': " & Err.Description & ", i = " & i & " j = " & j
-        Stop
+        If Debugger.IsAttached Then Stop
 
         System.Windows.Forms.Cursor.Current = Cursors.Default
 
@@ -919,7 +918,7 @@ L0:
                     i = i + 1
                     CLx(i) = Ca(i) + DiffFactor2 * (Ca(i + 1) - Ca(i)) + CwIsGreater * (Ca(i - 1) - Ca(i))
                 Else
-                    CLx(i) = gV(k) * Ca(i - 1) + gW(k) * Ca(i) + gZ(k) * Ca(i)
+                    CLx(i) = gV(k) * Ca(i - 1) + gW(k) * Ca(i) + gZ(k) * Ca(Min(i + 1, SimulationData.gNx))
                 End If
 
                 If i = gIsol1 Then
@@ -1050,7 +1049,7 @@ L0:
         Exit Sub
 L0:
         myErrorStatus.Text = "ERROR in 'CalculSolDiffusion': " & Err.Description & ", i = " & i & " j = " & j
-        Stop
+        If Debugger.IsAttached Then Stop
 
         System.Windows.Forms.Cursor.Current = Cursors.Default
 
@@ -1072,14 +1071,23 @@ L0:
         Dim Cw0(), CwTemp() As Double
         Dim myCsaturated, myCsaturatedFlux, ToteDiffusionMasse1, ToteDiffusionMasse2 As Double
 
+        ' Each domain's recharge must stay below the saturated conductivity of its soil, or the run
+        ' stops as Calcul's does.
+        gSolubiliteDepassee = False
         For k = 0 To gNumberOfLayer - 1
-            WaterTransport(gInfiltrationRate, gKs(k))
+            If Not WaterTransport(gInfiltrationRate, gKs(k)) Then gSolubiliteDepassee = True
         Next
 
-        WaterTransport(gFluxInfiltrationRate, gFluxKs)
+        If Not WaterTransport(gFluxInfiltrationRate, gFluxKs) Then gSolubiliteDepassee = True
+
+        If gSolubiliteDepassee = True Then
+            myErrorStatus.Text = myRM.GetString("strErrorInfiltration")
+            GoTo L2
+        End If
 
         If gC_Rainfall >= gCsolubility Then
             myErrorStatus.Text = myRM.GetString("strErrorSolubilityRainfall")
+            gSolubiliteDepassee = True
             GoTo L2
         End If
 
@@ -1917,16 +1925,16 @@ L0:
         Dim blnMultiple As Boolean
         blnMultiple = False 'Is solubility reached at multiple positions?
         ' gNx here means no node has exceeded solubility yet. The first exceeding node sets
-        ' gIsol1, and later ones move gIsol2 down to the last one.
+        ' gIsol1 and gIsol2, and later ones move gIsol2 down to the last one.
         gIsol1 = SimulationData.gNx
 
         For i = 0 To SimulationData.gNx
             dblDepth = i * gDeltaX
             If dblDepth >= gTo(k) Then
                 k = k + 1
-                ' The marker shows the first slab has been passed. Another exceeding node after
-                ' that marks pure phase in more than one slab.
-                j = 123
+                ' The marker shows a slab holding pure phase has been passed. Another exceeding node
+                ' after that marks pure phase in more than one slab.
+                If Not ConcentrationInitiale Then j = 123
                 If k = gNumberOfConcentrations Then Exit For
             End If
 
@@ -1941,6 +1949,7 @@ L0:
                     ConcentrationInitiale = False
                     If i < gIsol1 Then
                         gIsol1 = i
+                        gIsol2 = i
                     Else
                         gIsol2 = i
                         If j = 123 Then blnMultiple = True
@@ -1980,6 +1989,7 @@ L0:
                     ConcentrationInitiale = False
                     If i < gIsol1 Then
                         gIsol1 = i 'first index where solubility is reached, 0 <= i <= Nx
+                        gIsol2 = i
                     Else
                         gIsol2 = i 'second index where solubility is reached, 0 <= i <= Nx
                     End If
@@ -2314,7 +2324,7 @@ L0:
 
     Function WaterTransport(ByVal InfiltrationRate As Double, ByVal Ks As Double) As Boolean
         On Error GoTo L0
-        If InfiltrationRate / (365.25 * 24 * 3600) >= Ks Then
+        If InfiltrationRate >= Ks Then
             WaterTransport = False
         Else
             WaterTransport = True

@@ -97,6 +97,17 @@ Public Class SimulationTests
         Return result
     End Function
 
+    ''' <summary>The example model with one contamination slab of the given total concentration.</summary>
+    Private Shared Function WithSlab(ByVal IDModel As Integer, ByVal fromDepth As Double, ByVal toDepth As Double, ByVal total As Double) As TransSimModel
+        Dim m As TransSimModel = ModelFromDatabase(IDModel)
+        m.InitializeContamination(1)
+        m.ContaminationFrom(0) = fromDepth
+        m.ContaminationTo(0) = toDepth
+        m.ContaminationType(0) = ContaminantTypes.Total
+        m.ContaminationConcentration(0) = total
+        Return m
+    End Function
+
     ''' <summary>Every series and profile value is finite and not below -tolerance.</summary>
     Private Shared Sub AssertFiniteNonNegative(ByVal d As SimulationData, Optional ByVal tolerance As Double = 0)
         Dim series As New List(Of Double)
@@ -213,6 +224,12 @@ Public Class SimulationTests
         Dim none As SimulationData = Run(rain, status)
         Assert.Equal(myRM.GetString("strErrorSolubilityRainfall"), status)
         Assert.Null(none.gConcGW0)
+        rain.ScenarioPreferentialFlux = True
+        rain.ScenarioPFInfiltration = 0.2
+        rain.ScenarioPFSoil = 0.1
+        none = Run(rain, status)
+        Assert.Equal(myRM.GetString("strErrorSolubilityRainfall"), status)
+        Assert.Null(none.gConcProfilesCtot)
 
         ' With preferential flow an initial pore water above solubility is refused with a message.
         Dim pure As TransSimModel = ModelFromDatabase(CB)
@@ -222,6 +239,46 @@ Public Class SimulationTests
         pure.ContaminationConcentration(0) = 100000
         Run(pure, status)
         Assert.Equal(myRM.GetString("strErrorSolubility"), status)
+    End Sub
+
+    <Fact>
+    Public Sub C4_PurePhase_IsDissolvedByTheRain_CrossesEqualLayersUnchanged_AndStaysInItsOwnNode()
+        TestDatabase.AnswerMessageBoxes(DialogResult.OK)   ' the hint that the run starts with pure phase
+        ' Rain through a pure phase at the surface leaves it saturated: in a year it takes at least q·t·Csol away.
+        Dim surface As TransSimModel = WithSlab(CB, 0, 0.5, 3000)
+        surface.ScenarioTime = 1
+        Dim d As SimulationData = Run(surface)
+        Dim csol As Double = Data().tblPollutant.FindByID(surface.ContaminantIndex).Solubility
+        Dim rho As Double = Data().tblSoilType.FindByID(surface.LayerSoilType(0)).DENSITY
+        Dim dissolved As Double = Enumerable.Range(0, CInt(0.5 / d.gDX)).Sum(Function(i) (d.gConcProfilesCtot(i, 0) - d.gConcProfilesCtot(i, CInt(d.gNumberOfPoints))) * d.gDX * rho)
+        Assert.True(dissolved >= surface.Precipitation / 1000 * surface.Infiltration * surface.ScenarioTime * csol, "dissolved " & dissolved & " g/m2")
+
+        ' A layer split into two equal ones changes nothing: water and vapour cross the interface as inside a layer.
+        For Each layering In {Tuple.Create(CB, 1.0, 2.0, 2.5), Tuple.Create(PER, 0.5, 1.0, 1.5)}
+            Dim results As New List(Of Double())
+            For Each bottom As Double In {layering.Item3, layering.Item4}
+                Dim m As TransSimModel = WithSlab(layering.Item1, layering.Item2, layering.Item2 + 0.5, 3000)
+                m.ScenarioTime = 5
+                m.LayerSoilType(1) = m.LayerSoilType(0)
+                m.LayerFoc(1) = m.LayerFoc(0)
+                m.LayerDepth(0) = bottom
+                d = Run(m)
+                Assert.True(d.gConcGW0.Max() > 0)
+                results.Add(d.gConcProfilesCw.Cast(Of Double).Concat(d.gConcGW0).ToArray())
+            Next
+            Assert.Equal(results(0).Length, results(1).Length)
+            Dim worst As Double = results(0).Zip(results(1), Function(a, b) Math.Abs(a - b) / Math.Max(1, Math.Abs(a))).Max()
+            Assert.True(worst < 0.000000001, "the split layers differ by " & worst)
+        Next
+
+        ' Only the top node of a less sorbing layer holds pure phase: it stays pure after the first step, alone.
+        Dim singleNode As TransSimModel = WithSlab(CB, 1.5, 2.05, 2 * csol)
+        singleNode.LayerFoc(0) = 0.02
+        singleNode.LayerFoc(1) = 0.002
+        d = Run(singleNode)
+        Dim node As Integer = CInt(2 / d.gDX)
+        Assert.Equal({csol, csol}, {d.gConcProfilesCw(node, 0), d.gConcProfilesCw(node, 1)})
+        Assert.True(d.gConcProfilesCw(node - 1, 1) < csol AndAlso d.gConcProfilesCw(node + 1, 1) < csol)
     End Sub
 
     <Fact>
@@ -254,5 +311,6 @@ Public Class SimulationTests
             Assert.Equal(CInt(m.ContaminationTo(m.NumberOfContaminations - 1) / d.gDX), contaminated)
         Next
     End Sub
+
 
 End Class
