@@ -136,6 +136,7 @@ Public Class frmDatabase
         e.Graphics.DrawString(Me.DBTabControl.TabPages(e.Index).Text, _
                               tabFont, Brushes.White, e.Bounds.X + (e.Bounds.Width - tabTitleSize.Width) / 2, _
                               e.Bounds.Y + 5)
+        tabFont.Dispose()
     End Sub 'TabControl_DrawItem
 
     Private Sub dgvPollutant_UserDeletingRow(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowCancelEventArgs) Handles dgvPollutant.UserDeletingRow
@@ -182,11 +183,11 @@ Public Class frmDatabase
     End Sub
 
     Private Sub dgvPollutant_RowLeave(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvPollutant.RowLeave
-        ' Rows from index builtin onward that have no ID yet get the table's row count plus one.
-        ' With 75 rows, the new ID is 76. This is a row index, so it relies on the ID sort set on
-        ' the binding source.
+        ' Rows from index builtin onward that have no ID yet get the highest ID plus one, which no
+        ' other row holds, also after a deletion. This is a row index, so it relies on the ID sort
+        ' set on the binding source.
         If (e.RowIndex >= builtin AndAlso IsDBNull(dgvPollutant.Rows(e.RowIndex).Cells("ID").Value)) Then
-            dgvPollutant.Rows(e.RowIndex).Cells(0).Value = Me.TransSimDataSet.tblPollutant.Select.Length + 1
+            dgvPollutant.Rows(e.RowIndex).Cells(0).Value = CInt(Me.TransSimDataSet.tblPollutant.Compute("MAX(ID)", "")) + 1
         End If
     End Sub
 

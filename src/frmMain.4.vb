@@ -34,7 +34,7 @@ Partial Public Class frmMain
             .InitialDirectory = My.MySettings.Default.strModelDirectory
             If .ShowDialog = Windows.Forms.DialogResult.OK Then
                 Me.ImportFile(.FileName)
-                My.MySettings.Default.strModelDirectory = .InitialDirectory.ToString
+                My.MySettings.Default.strModelDirectory = Path.GetDirectoryName(.FileName)
             End If
         End With
     End Sub
@@ -237,9 +237,9 @@ Partial Public Class frmMain
             End If
             myProgressBar.Value = 4
             data = CType(myStreamReader.ReadLine(), String).Split(CType(",", Char))
-            ' An upper bound above 1 means at least three fields. That marks the current
-            ' preferential-flow line of five fields.
-            If data.GetUpperBound(0) > 1 Then 'model with preferential flow current variant
+            ' Five fields that start with a number mark the current preferential-flow line; a
+            ' description line with commas in it is not one.
+            If data.GetUpperBound(0) = 4 AndAlso IsNumeric(data(0)) Then 'model with preferential flow current variant
                 newModel.ScenarioPreferentialFlux = True
                 newModel.ScenarioPFInfiltration = CType(data(0).Replace(CType("""", String), ""), Double)
                 newModel.ScenarioPFSoil = CType(data(1).Replace(CType("""", String), ""), Double)
@@ -408,7 +408,7 @@ Partial Public Class frmMain
                     ' because there is no Catch.
                     myStreamWriter.Dispose()
                 End Try
-                My.MySettings.Default.strModelDirectory = .InitialDirectory.ToString
+                My.MySettings.Default.strModelDirectory = Path.GetDirectoryName(.FileName)
             End If
         End With
     End Sub

@@ -23,16 +23,26 @@ Public Class DatabaseDialogTests
         Pump()
     End Sub
 
-    ' Types a pollutant into the grid's new-row line, as the keyboard does, and saves with OK (question answered Yes).
-    Private Shared Sub AddPollutantAndSave(ByVal dialog As frmDatabase, ByVal name As String)
-        Dim grid As DataGridView = dialog.dgvPollutant
+    ' Types a pollutant into the grid's new-row line, as the keyboard does.
+    Private Shared Sub TypePollutant(ByVal grid As DataGridView, ByVal name As String)
         Dim newRow As Integer = grid.NewRowIndex
         TypeInto(grid, newRow, "NameDataGridViewComboBoxColumn", name)
         TypeInto(grid, newRow, "KhDataGridViewTextBoxColumn", "0.05")
+    End Sub
+
+    ' Saves with OK, the question answered Yes.
+    Private Shared Sub SaveWithOK(ByVal dialog As frmDatabase)
         TestDatabase.AnswerMessageBoxes(DialogResult.Yes)
         dialog.cmdOK.PerformClick()
         Pump()
     End Sub
+
+    ' The pollutants that are not built in, as "ID name" in the given language, from the database.
+    Private Shared Function OwnPollutants(ByVal column As String) As String()
+        Dim stored As New TransSimDataSet.tblPollutantDataTable
+        Call New tblPollutantTableAdapter().Fill(stored)
+        Return stored.Select("ID>60", "ID").Select(Function(r) String.Join(" ", r("ID"), r(column))).ToArray()
+    End Function
 
     <Theory>
     <InlineData("de-CH")>
@@ -52,25 +62,39 @@ Public Class DatabaseDialogTests
             Assert.InRange(pair.Item1.Left, grid.Left + column.Left, grid.Left + column.Right)
         Next
 
-        AddPollutantAndSave(dialog, "Testol")
+        TypePollutant(grid, "Testol")
+        TypePollutant(grid, "Zweitol")
+        SaveWithOK(dialog)
+        Dim language As String = If(culture = "de-CH", "Deutsch", "Francais")
+        Assert.Equal({"61 Testol", "62 Zweitol"}, OwnPollutants(language))
         Dim stored As New TransSimDataSet.tblPollutantDataTable
         Call New tblPollutantTableAdapter().Fill(stored)
-        Assert.Equal("Testol", stored.FindByID(61)(If(culture = "de-CH", "Deutsch", "Francais")))
         Assert.Equal(0.05, stored.FindByID(61).Kh)
         TestDatabase.CloseQuietly(dialog)
 
-        ' Once a model uses pollutant 61, the dialog keeps it as well.
+        ' After a pollutant is deleted, a new one gets an ID that no other holds.
+        stored.FindByID(61).Delete()
+        Call New tblPollutantTableAdapter().Update(stored)
+        dialog = New frmDatabase
+        dialog.Show()
+        Pump()
+        TypePollutant(dialog.dgvPollutant, "Drittol")
+        SaveWithOK(dialog)
+        Assert.Equal({"62 Zweitol", "63 Drittol"}, OwnPollutants(language))
+        TestDatabase.CloseQuietly(dialog)
+
+        ' Once a model uses pollutant 62, the dialog keeps it as well.
         Dim contamination As New TransSimDataSet.tblContaminationDataTable
         Dim contaminationAdapter As New tblContaminationTableAdapter()
         contaminationAdapter.Fill(contamination)
-        contamination.FindByID(41).IDPollutant = 61
+        contamination.FindByID(41).IDPollutant = 62
         contaminationAdapter.Update(contamination)
         dialog = New frmDatabase
         dialog.Show()
         Pump()
         TestDatabase.AnswerMessageBoxes(DialogResult.Yes)
         PressDelete(dialog.dgvPollutant, 60)
-        Assert.Equal(61, dialog.TblPollutantBindingSource.Count)
+        Assert.Equal(62, dialog.TblPollutantBindingSource.Count)
         TestDatabase.CloseQuietly(dialog)
     End Sub
 
@@ -110,9 +134,8 @@ Public Class DatabaseDialogTests
         dialog.DBTabControl.SelectedTab = dialog.tabSoilType
         Pump()
         Dim grid As DataGridView = dialog.dgvSoiltype
+        ' The row is still being edited when OK is clicked.
         TypeInto(grid, 0, "POROSITYDataGridViewTextBoxColumn", CStr(0.31))
-        grid.CurrentCell = grid.Rows(1).Cells(0)
-        Pump()
         TestDatabase.AnswerMessageBoxes(DialogResult.Yes)
         dialog.cmdOK.PerformClick()
         Pump()

@@ -72,10 +72,17 @@ Public Class ModelFileTests
                 Assert.Equal("3", .ScePFLayerName)
             End With
 
+            ' Without preferential flow the description follows the scenario line, commas and all.
             TestDatabase.AnswerMessageBoxes(DialogResult.Yes)
+            File.WriteAllText(Path.Combine(folder, "Ohne.trs"), String.Format(body, "Tetrachlorethen (Per)").Replace("20, 0.5, ""GM"", 0.003, 0.1" & vbLf, "").Replace("Von Hand,", "Von Hand, ohne Makroporen,"))
+            ImportFile(main, Path.Combine(folder, "Ohne.trs"))
+            Assert.Equal({"Hand", "Ohne"}, OwnModels(main))
+            Assert.Equal("Von Hand, ohne Makroporen, drei Schichten" & vbLf & "zweite Zeile", StoredModel(44).First())
+            Assert.Equal("1100|0.3|50|0|30|2|3|True|False|False", StoredModel(44).Last())
+
             ImportFile(main, Path.Combine(folder, "Unbekannt.trs"))
-            Assert.Equal({"Hand"}, OwnModels(main))
-            Assert.Empty(StoredModel(44))
+            Assert.Equal({"Hand", "Ohne"}, OwnModels(main))
+            Assert.Empty(StoredModel(45))
         Finally
             TestDatabase.CloseQuietly(main)
             Directory.Delete(folder, True)
