@@ -39,7 +39,7 @@ Public Class frmCircle
             Case "de"
                 Process.Start("http://www.engineering-partner.example/de/switzerland")
             Case "fr"
-                Process.Start("http://www.engineering-partner.example/de/switzerland")
+                Process.Start("http://www.engineering-partner.example/fr/switzerland")
         End Select
     End Sub
 
@@ -90,7 +90,7 @@ Public Class frmCircle
             Return ""
         End If
     End Function
-    Public Declare Function GetLongPathName Lib "kernel32" Alias "GetLongPathNameA" (ByVal lpszShortPath As String, ByVal lpszLongPath As String, ByVal cchBuffer As Long) As Long
+    Public Declare Function GetLongPathName Lib "kernel32" Alias "GetLongPathNameA" (ByVal lpszShortPath As String, ByVal lpszLongPath As String, ByVal cchBuffer As Integer) As Integer
 
     ''' <summary>
     ''' The culture is only chosen when no form is open yet. Instances created by LocalizedForm keep

@@ -781,7 +781,7 @@ Partial Class frmGraph
         Title4.Font = New System.Drawing.Font("Lucida Sans Unicode", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Title4.IsDockedInsideChartArea = False
         Title4.Name = "Massenfluss von der ungesättigten in die gesättigte Zone"
-        Title5.DockedToChartArea = "ChartGW0"
+        Title5.DockedToChartArea = "ChartProfil"
         Title5.Font = New System.Drawing.Font("Lucida Sans Unicode", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Title5.IsDockedInsideChartArea = False
         Title5.Name = "Konzentrationsprofile"

@@ -169,9 +169,9 @@ Public Class frmGraph
             Me.lblModel.Text = "TransSim 2.1 Ergebnisse: " & myModelData.ModelName
             Dim lTS As TimeSpan = mySimulationData.gSimulationTime
             myInfoBox.Text = Now & vbCrLf
-            ' Hours is only the hour part (0–23) and Milliseconds is not padded, so 26 h 3 min 4 s
-            ' 5 ms reads "2h:3m:4.5 s".
-            myInfoBox.Text &= "  Rechenzeit: " & String.Format("{0}h:{1}m:{2}.{3} s", lTS.Hours, lTS.Minutes, lTS.Seconds, lTS.Milliseconds)
+            ' Whole hours, days included, and milliseconds in three digits: 26 h 3 min 4 s 5 ms reads
+            ' "26h:3m:4.005 s".
+            myInfoBox.Text &= "  Rechenzeit: " & String.Format("{0}h:{1}m:{2}.{3:000} s", Int(lTS.TotalHours), lTS.Minutes, lTS.Seconds, lTS.Milliseconds)
             If Globals.calculationStop = True Then
                 myInfoBox.Text &= " (abgebrochen)" & vbCrLf
             Else
@@ -219,7 +219,7 @@ Public Class frmGraph
             Me.lblModel.Text = "TransSim 2.1 Résultats: " & myModelData.ModelName
             Dim lTS As TimeSpan = mySimulationData.gSimulationTime
             myInfoBox.Text = Now & vbCrLf
-            myInfoBox.Text &= "  Temps de calcul: " & String.Format("{0}h:{1}m:{2}.{3} s", lTS.Hours, lTS.Minutes, lTS.Seconds, lTS.Milliseconds)
+            myInfoBox.Text &= "  Temps de calcul: " & String.Format("{0}h:{1}m:{2}.{3:000} s", Int(lTS.TotalHours), lTS.Minutes, lTS.Seconds, lTS.Milliseconds)
             If Globals.calculationStop = True Then
                 myInfoBox.Text &= " (opération interrompue)" & vbCrLf
             Else
@@ -572,8 +572,10 @@ Public Class frmGraph
     ''' </summary>
     Private Function PrintUGHeader(ByVal nTop As Integer, ByVal ev As System.Drawing.Printing.PrintPageEventArgs) As Integer
         'the full label will not be printed in the remaining pages of the print document
+        Dim myText As String = Me.Label1.Text
         If nRowPos > 0 Then Me.Label1.Text &= Globals.myRM.GetString("strContinued")
         nTop += PrintLabel(Me.Label1, nTop, ev)
+        Me.Label1.Text = myText
         PrintLabel(Me.lblUGtyp, nTop, ev)
         PrintRichTextBox(Me.rtbTiefe, nTop, ev)
         PrintRichTextBox(Me.rtbfoc1, nTop, ev)
@@ -607,8 +609,10 @@ Public Class frmGraph
 
     Private Function PrintSchadstoff(ByVal nTop As Integer, ByVal ev As System.Drawing.Printing.PrintPageEventArgs) As Integer
         'the full label will not be printed in the remaining pages of the print document
+        Dim myText As String = Me.Label3.Text
         If nRowPos > 0 Then Me.Label3.Text &= Globals.myRM.GetString("strContinued")
         nTop += PrintLabel(Me.Label3, nTop, ev)
+        Me.Label3.Text = myText
         PrintRichTextBox(Me.rtbVon, nTop, ev)
         PrintRichTextBox(Me.rtbBis, nTop, ev)
         PrintRichTextBox(Me.rtbConc, nTop, ev)
@@ -744,7 +748,9 @@ Public Class frmGraph
                 ' Column types are compared exactly, so a column of a derived type prints no text.
                 If ColTypes.Item(i) Is GetType(DataGridViewTextBoxColumn) OrElse ColTypes.Item(i) Is GetType(DataGridViewLinkColumn) Then
                     ' A DBNull value prints as an empty string.
-                    e.Graphics.DrawString(GridCell.Value.ToString, GridCell.InheritedStyle.Font, New SolidBrush(GridCell.InheritedStyle.ForeColor), New RectangleF(colPos(i), nTopOffset, ColWidths(i), nTotalHeight), CenterAlign)
+                    Using myBrush As New SolidBrush(GridCell.InheritedStyle.ForeColor)
+                        e.Graphics.DrawString(GridCell.Value.ToString, GridCell.InheritedStyle.Font, myBrush, New RectangleF(colPos(i), nTopOffset, ColWidths(i), nTotalHeight), CenterAlign)
+                    End Using
 
                 ElseIf ColTypes.Item(i) Is GetType(DataGridViewButtonColumn) Then
                     Btn.Text = GridCell.Value.ToString()

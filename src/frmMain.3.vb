@@ -101,10 +101,9 @@ Private Sub FrmMain_Shown(ByVal sender As Object, ByVal e As System.EventArgs) H
 End Sub
 
 Private Sub FrmMain_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
-    ' Uses the outer form size, which includes borders and title bar, so the tab control can
-    ' extend past the client area.
-    Me.myTabControl.Width = Me.Width - Me.myTreeView.Width
-    Me.myTabControl.Height = Me.Height - Me.myMenuStrip.Height - Me.myStatusStrip.Height
+    ' Uses the client area, inside the borders and title bar, so the tab control fits in it.
+    Me.myTabControl.Width = Me.ClientSize.Width - Me.myTreeView.Width
+    Me.myTabControl.Height = Me.ClientSize.Height - Me.myMenuStrip.Height - Me.myStatusStrip.Height
 End Sub
 
 Private Sub FrmMain_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing

@@ -41,9 +41,12 @@ Public Class myRichtextBox
             ' smaller, measured in pixels, at (11, 6).
             pevent.Graphics.DrawString(Me.Text.Substring(0, 1), Me.Font, textBrush, 3, 1)
 
-            Dim newFont As New Font(Me.Font.FontFamily, Me.Font.Size - 1, Me.Font.Style, GraphicsUnit.Pixel)
-            pevent.Graphics.DrawString(Me.Text.Substring(1, Me.Text.Length - 1), newFont, textBrush, 11, +6)
+            Using newFont As New Font(Me.Font.FontFamily, Me.Font.Size - 1, Me.Font.Style, GraphicsUnit.Pixel)
+                pevent.Graphics.DrawString(Me.Text.Substring(1, Me.Text.Length - 1), newFont, textBrush, 11, +6)
+            End Using
         End If
+        ' Only the brush made for the disabled state is the control's own to release.
+        If Not Me.Enabled Then textBrush.Dispose()
 
     End Sub
 
