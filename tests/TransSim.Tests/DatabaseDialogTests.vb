@@ -2,7 +2,7 @@ Imports System.Reflection
 Imports TransSim.TransSimDataSetTableAdapters
 
 ''' <summary>The database dialog (frmDatabase) on a fresh copy of the shipped database, driven through its own
-''' grids, navigators and buttons as a user would; M13 through the main window's menu.</summary>
+''' grids, navigators and buttons as a user would; the last test opens it through the main window's menu.</summary>
 Public Class DatabaseDialogTests
 
     ' Opens the dialog as the main window does (myRM, myUICult and the culture set), not modal.
@@ -47,7 +47,7 @@ Public Class DatabaseDialogTests
     <Theory>
     <InlineData("de-CH")>
     <InlineData("fr-CH")>
-    Public Sub D1_BuiltInPollutantsAreKept_ANewOneGetsTheNextID_OneInUseIsKept(ByVal culture As String)
+    Public Sub BuiltInPollutantsAreKept_ANewOneGetsTheNextID_OneInUseIsKept(ByVal culture As String)
         Dim dialog As frmDatabase = OpenDialog(culture)
         TestDatabase.AnswerMessageBoxes(DialogResult.Yes)
         Dim grid As DataGridView = dialog.dgvPollutant
@@ -101,7 +101,7 @@ Public Class DatabaseDialogTests
     <Theory>
     <InlineData("de-CH")>
     <InlineData("fr-CH")>
-    Public Sub D2_ASiteTypedIntoTheNewRowLineIsSaved_ARefusedPostcodeKeepsItsCell(ByVal culture As String)
+    Public Sub ASiteTypedIntoTheNewRowLineIsSaved_ARefusedPostcodeKeepsItsCell(ByVal culture As String)
         Dim dialog As frmDatabase = OpenDialog(culture)
         dialog.DBTabControl.SelectedTab = dialog.tabPrecipitation
         Pump()
@@ -129,7 +129,7 @@ Public Class DatabaseDialogTests
     <Theory>
     <InlineData("de-CH")>
     <InlineData("fr-CH")>
-    Public Sub D3_ASoilTypesValueIsChangedAndSaved(ByVal culture As String)
+    Public Sub ASoilTypesValueIsChangedAndSaved(ByVal culture As String)
         Dim dialog As frmDatabase = OpenDialog(culture)
         dialog.DBTabControl.SelectedTab = dialog.tabSoilType
         Pump()
@@ -149,7 +149,7 @@ Public Class DatabaseDialogTests
     <Theory>
     <InlineData("de-CH")>
     <InlineData("fr-CH")>
-    Public Sub D4_CancelLeavesTheDatabaseAsItWas(ByVal culture As String)
+    Public Sub CancelLeavesTheDatabaseAsItWas(ByVal culture As String)
         Dim dialog As frmDatabase = OpenDialog(culture)
         dialog.DBTabControl.SelectedTab = dialog.tabSoilType
         Pump()
@@ -169,7 +169,7 @@ Public Class DatabaseDialogTests
     <Theory>
     <InlineData("de-CH")>
     <InlineData("fr-CH")>
-    Public Sub M13_AfterTheDialogTheMainWindowListsShowTheChanges(ByVal culture As String)
+    Public Sub AfterTheDialogTheMainWindowListsShowTheChanges(ByVal culture As String)
         Dim main As frmMain = TestDatabase.OpenMainWindow(culture)
         Try
             ' While the modal dialog is open, a timer adds a pollutant and a site in it and closes it with OK.

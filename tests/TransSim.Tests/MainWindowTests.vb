@@ -1,7 +1,7 @@
 Public Class MainWindowTests
 
     <Fact>
-    Public Sub M1_TreeHoldsExamplesAndOwnModels_AndSelectionFiltersEveryTab()
+    Public Sub TreeHoldsExamplesAndOwnModels_AndSelectionFiltersEveryTab()
         Dim main As frmMain = TestDatabase.OpenMainWindow()
         Try
             Dim examples As TreeNode = main.myTreeView.Nodes(0).Nodes(0)
@@ -20,7 +20,7 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
-    Public Sub M2_LeavingTheModelTabAsksToSave_AndTheTreeShowsTheNewName()
+    Public Sub LeavingTheModelTabAsksToSave_AndTheTreeShowsTheNewName()
         Dim main As frmMain = TestDatabase.OpenMainWindow()
         Try
             main.myTabControl.SelectedTab = main.tabModel
@@ -45,7 +45,7 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
-    Public Sub S5_AModelFileGivenAtStartIsImportedWhenTheWindowIsShown()
+    Public Sub AModelFileGivenAtStartIsImportedWhenTheWindowIsShown()
         Dim file As String = Path.Combine(Path.GetTempPath(), "Beim Start " & Guid.NewGuid().ToString("N") & ".trs")
         IO.File.WriteAllLines(file, {"1", """GW"", 2, 0.001, 0, 0", """GW"", 1.44, 0.001, 0, 5, 0", "1", "0, 1, 0, 10",
                                      """Tetrachlorethen (Per)""", "100, 0", "1000, 0.5", "10, 0, 10, 0, 1, #FALSE#", "#FALSE#", "Datei beim Start"})
@@ -63,7 +63,7 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
-    Public Sub M3_GradientFollowsVelocityAndSoilType()
+    Public Sub GradientFollowsVelocityAndSoilType()
         Dim main As frmMain = TestDatabase.OpenMainWindow()
         Try
             main.myTreeView.SelectedNode = main.myTreeView.Nodes(0).Nodes(0).Nodes(1).Nodes(0)
@@ -82,7 +82,7 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
-    Public Sub M3_SoilTypesArePickedByName_AndALayerTypedIntoTheNewRowLineIsSaved()
+    Public Sub SoilTypesArePickedByName_AndALayerTypedIntoTheNewRowLineIsSaved()
         Dim main As frmMain = TestDatabase.OpenMainWindow()
         Try
             main.myTreeView.SelectedNode = main.myTreeView.Nodes(0).Nodes(0).Nodes(0).Nodes(0)
@@ -110,7 +110,7 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
-    Public Sub M4_AContaminationLayersUnitIsPickedByNameAndSaved()
+    Public Sub AContaminationLayersUnitIsPickedByNameAndSaved()
         Dim main As frmMain = TestDatabase.OpenMainWindow()
         Try
             main.myTreeView.SelectedNode = main.myTreeView.Nodes(0).Nodes(0).Nodes(0).Nodes(1)
@@ -133,7 +133,7 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
-    Public Sub M5_SiteSetsThePrecipitation_AndTheScenarioTypeEnablesItsFields()
+    Public Sub SiteSetsThePrecipitation_AndTheScenarioTypeEnablesItsFields()
         Dim main As frmMain = TestDatabase.OpenMainWindow()
         Try
             main.myTreeView.SelectedNode = main.myTreeView.Nodes(0).Nodes(0).Nodes(1).Nodes(2)
@@ -198,7 +198,7 @@ Public Class MainWindowTests
     End Function
 
     <Fact>
-    Public Sub C3_TheMacroporesSoilTypeReachesTheSimulation_AlsoAfterTheExamplesAreRestored()
+    Public Sub TheMacroporesSoilTypeReachesTheSimulation_AlsoAfterTheExamplesAreRestored()
         Dim main As frmMain = TestDatabase.OpenMainWindow()
         Try
             main.myTreeView.SelectedNode = main.myTreeView.Nodes(0).Nodes(0).Nodes(1).Nodes(2)
@@ -225,7 +225,7 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
-    Public Sub M6_ValidatingRefusesEmptyNonNumericAndOutOfRangeValues()
+    Public Sub ValidatingRefusesEmptyNonNumericAndOutOfRangeValues()
         Dim main As frmMain = TestDatabase.OpenMainWindow()
         Try
             main.myTreeView.SelectedNode = main.myTreeView.Nodes(0).Nodes(0).Nodes(1).Nodes(2)
@@ -261,7 +261,7 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
-    Public Sub M3_M4_GridRowRules()
+    Public Sub SoilAndContaminationGridRowRules()
         Dim main As frmMain = TestDatabase.OpenMainWindow()
         Try
             main.myTreeView.SelectedNode = main.myTreeView.Nodes(0).Nodes(0).Nodes(1).Nodes(0)
@@ -297,7 +297,7 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
-    Public Sub M14_AboutBoxShowsTheProgramsVersion()
+    Public Sub AboutBoxShowsTheProgramsVersion()
         Dim about As New frmAbout
         Try
             about.Show()
@@ -310,7 +310,7 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
-    Public Sub M15_ClosingOffersToSave_AndTheExitIsConfirmed()
+    Public Sub ClosingOffersToSave_AndTheExitIsConfirmed()
         Dim main As frmMain = TestDatabase.OpenMainWindow()
         Try
             ' A pending change of the other example, which no field of the window shows.
@@ -337,7 +337,7 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
-    Public Sub M15_AFieldStillEditedIsOfferedByItsTab_WhenTheWindowCloses()
+    Public Sub AFieldStillEditedIsOfferedByItsTab_WhenTheWindowCloses()
         Dim main As frmMain = TestDatabase.OpenMainWindow()
         Try
             ' A field typed into and its tab not left: closing asks the tab's own question, then the exit's.
@@ -370,7 +370,7 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
-    Public Sub M6_M15_AnExitAnsweredNoKeepsTheChecks_AndAConfirmedOneIsNotStoppedByAFieldThatFailsIt()
+    Public Sub AnExitAnsweredNoKeepsTheChecks_AndAConfirmedOneIsNotStoppedByAFieldThatFailsIt()
         Dim main As frmMain = TestDatabase.OpenMainWindow()
         Try
             main.myTreeView.SelectedNode = main.myTreeView.Nodes(0).Nodes(0).Nodes(0).Nodes(2)

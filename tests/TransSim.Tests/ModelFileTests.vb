@@ -38,7 +38,7 @@ Public Class ModelFileTests
     End Function
 
     <Fact>
-    Public Sub M8_NewModelIsAnOwnModelWithOneSoilAndOneContaminationLayer()
+    Public Sub NewModelIsAnOwnModelWithOneSoilAndOneContaminationLayer()
         Dim main As frmMain = TestDatabase.OpenMainWindow()
         Try
             main.NeuesModellToolStripMenuItem.PerformClick()
@@ -51,7 +51,7 @@ Public Class ModelFileTests
     End Sub
 
     <Fact>
-    Public Sub M9_ImportReadsLayersAndPreferentialFlow_AndRefusesAnUnknownPollutant()
+    Public Sub ImportReadsLayersAndPreferentialFlow_AndRefusesAnUnknownPollutant()
         Dim main As frmMain = TestDatabase.OpenMainWindow()
         Dim folder As String = Path.Combine(Path.GetTempPath(), "TransSimFiles_" & Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(folder)
@@ -90,7 +90,7 @@ Public Class ModelFileTests
     End Sub
 
     <Fact>
-    Public Sub M10_AnExampleWrittenAsExportWritesIt_ImportsBackToTheSameModel()
+    Public Sub AnExampleWrittenAsExportWritesIt_ImportsBackToTheSameModel()
         ' Export writes only through its SaveFileDialog, so the test writes the file of example 2 as
         ' export writes it in French (the pollutant under its French name), then imports it.
         Dim main As frmMain = TestDatabase.OpenMainWindow("fr-CH")
@@ -112,7 +112,7 @@ Public Class ModelFileTests
     End Sub
 
     <Fact>
-    Public Sub M11_DeletingAnExampleIsRefused_DeletingAnOwnModelRemovesAllItsRows()
+    Public Sub DeletingAnExampleIsRefused_DeletingAnOwnModelRemovesAllItsRows()
         Dim main As frmMain = TestDatabase.OpenMainWindow()
         Try
             main.NeuesModellToolStripMenuItem.PerformClick()
@@ -131,7 +131,7 @@ Public Class ModelFileTests
     End Sub
 
     <Fact>
-    Public Sub M12_RestoringTheExamplesBringsBackTheirStoredData()
+    Public Sub RestoringTheExamplesBringsBackTheirStoredData()
         Dim main As frmMain = TestDatabase.OpenMainWindow()
         Try
             Dim shipped As New List(Of String)(StoredModel(41).Concat(StoredModel(42)))

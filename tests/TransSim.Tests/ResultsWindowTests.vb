@@ -1,11 +1,11 @@
 Imports System.Drawing.Printing
 Imports System.Reflection
 
-''' <summary>The run from the main window's Calculation tab and the results window it opens (jobs M7, R1 to R6).</summary>
+''' <summary>The run from the main window's Calculation tab and the results window it opens.</summary>
 Public Class ResultsWindowTests
 
     <Fact>
-    Public Sub M7_SimulateOwnModelAndExample_SecondClickStopsTheRun_ButtonImagesFollow()
+    Public Sub SimulateOwnModelAndExample_SecondClickStopsTheRun_ButtonImagesFollow()
         Dim main As frmMain = TestDatabase.OpenMainWindow("fr-CH")
         Try
             main.NeuesModellToolStripMenuItem.PerformClick()
@@ -49,7 +49,7 @@ Public Class ResultsWindowTests
     End Sub
 
     <Fact>
-    Public Sub M7_ASecondRunReplacesTheOpenResultsWindow_WhichClosesWithTheMainWindow()
+    Public Sub ASecondRunReplacesTheOpenResultsWindow_WhichClosesWithTheMainWindow()
         Dim main As frmMain = TestDatabase.OpenMainWindow()
         Try
             main.NeuesModellToolStripMenuItem.PerformClick()
@@ -69,7 +69,7 @@ Public Class ResultsWindowTests
     End Sub
 
     <Fact>
-    Public Sub R1_FiveChartsTablesAndInfoBoxWithRunTimeAndMassBalance_InFrench()
+    Public Sub FiveChartsTablesAndInfoBoxWithRunTimeAndMassBalance_InFrench()
         Dim main As frmMain = TestDatabase.OpenMainWindow("fr-CH")
         Try
             Dim graph As frmGraph = Simulate(main)
@@ -95,7 +95,7 @@ Public Class ResultsWindowTests
     End Sub
 
     <Fact>
-    Public Sub R2_ProfileSelectorDrawsCtotCsCwAndCa()
+    Public Sub ProfileSelectorDrawsCtotCsCwAndCa()
         Dim main As frmMain = TestDatabase.OpenMainWindow()
         Try
             Dim graph As frmGraph = Simulate(main)
@@ -117,7 +117,7 @@ Public Class ResultsWindowTests
     End Sub
 
     <Fact>
-    Public Sub R3_ClickOnAChartShowsTheAxisValuesInTheStatusBar()
+    Public Sub ClickOnAChartShowsTheAxisValuesInTheStatusBar()
         Dim main As frmMain = TestDatabase.OpenMainWindow()
         Try
             Dim graph As frmGraph = Simulate(main)
@@ -141,7 +141,7 @@ Public Class ResultsWindowTests
     End Sub
 
     <Fact>
-    Public Sub R4_CsvExportWritesTheTimeSeriesAndTheProfiles()
+    Public Sub CsvExportWritesTheTimeSeriesAndTheProfiles()
         Dim main As frmMain = TestDatabase.OpenMainWindow()
         Try
             Dim graph As frmGraph = Simulate(main)
@@ -168,7 +168,7 @@ Public Class ResultsWindowTests
     End Sub
 
     <Fact>
-    Public Sub R5_ExcelExportWritesTwoSheets()
+    Public Sub ExcelExportWritesTwoSheets()
         Dim main As frmMain = TestDatabase.OpenMainWindow()
         Try
             Dim graph As frmGraph = Simulate(main)
@@ -195,7 +195,7 @@ Public Class ResultsWindowTests
     End Sub
 
     <Fact>
-    Public Sub R6_PageSettingsAndThePrintedPages()
+    Public Sub PageSettingsAndThePrintedPages()
         Dim main As frmMain = TestDatabase.OpenMainWindow()
         Try
             Dim graph As frmGraph = Simulate(main)

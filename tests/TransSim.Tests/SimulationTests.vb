@@ -133,7 +133,7 @@ Public Class SimulationTests
     End Sub
 
     <Fact>
-    Public Sub C1_Infiltration_ReachesGroundwater_AndStrongerSorptionArrivesLater()
+    Public Sub Infiltration_ReachesGroundwater_AndStrongerSorptionArrivesLater()
         Dim m As TransSimModel = ModelFromDatabase(CB)
         Assert.Equal(0, m.ScenarioType)
         Dim status As String = Nothing
@@ -158,7 +158,7 @@ Public Class SimulationTests
     End Sub
 
     <Fact>
-    Public Sub C2_Diffusion_WithAndWithoutUpwardDiffusion_DiffersFromInfiltration()
+    Public Sub Diffusion_WithAndWithoutUpwardDiffusion_DiffersFromInfiltration()
         Dim m As TransSimModel = ModelFromDatabase(PER)
         Assert.Equal(1, m.ScenarioType)
         m.DiffusionUpwards = False
@@ -186,7 +186,7 @@ Public Class SimulationTests
     End Sub
 
     <Fact>
-    Public Sub C3_PreferentialFlow_RunsBothDomains_AndChangesTheBreakthrough()
+    Public Sub PreferentialFlow_RunsBothDomains_AndChangesTheBreakthrough()
         Dim matrix As SimulationData = Run(ModelFromDatabase(CB))
         Dim m As TransSimModel = ModelFromDatabase(CB)
         m.ScenarioPreferentialFlux = True
@@ -205,7 +205,7 @@ Public Class SimulationTests
     End Sub
 
     <Fact>
-    Public Sub C4_Precision_RefinesTheGrid_AndSolubilityIsReported()
+    Public Sub Precision_RefinesTheGrid_AndSolubilityIsReported()
         Dim m As TransSimModel = ModelFromDatabase(CB)
         m.ScenarioTime = 10
         Dim coarse As SimulationData = Run(m)
@@ -242,7 +242,7 @@ Public Class SimulationTests
     End Sub
 
     <Fact>
-    Public Sub C4_PurePhase_IsDissolvedByTheRain_CrossesEqualLayersUnchanged_AndStaysInItsOwnNode()
+    Public Sub PurePhase_IsDissolvedByTheRain_CrossesEqualLayersUnchanged_AndStaysInItsOwnNode()
         TestDatabase.AnswerMessageBoxes(DialogResult.OK)   ' the hint that the run starts with pure phase
         ' Rain through a pure phase at the surface leaves it saturated: in a year it takes at least q·t·Csol away.
         Dim surface As TransSimModel = WithSlab(CB, 0, 0.5, 3000)

@@ -1,10 +1,11 @@
 Public Class StartScreenTests
 
-    ' S1 and S2 run in frmCircle's Load and its language buttons; under the test runner, whose command line
-    ' holds a file, that Load hands over to the main window at once, so they are checked on the screen only.
+    ' The version and the language switch run in frmCircle's Load and its language buttons; under the test
+    ' runner, whose command line holds a file, that Load hands over to the main window at once, so they are
+    ' checked on the screen only.
 
     <Fact>
-    Public Sub S3_DisclaimerLoadsTheFileOfTheCulture()
+    Public Sub DisclaimerLoadsTheFileOfTheCulture()
         Dim here As String = Environment.CurrentDirectory
         ' The program runs in its own folder, where Files\<culture> lies.
         Environment.CurrentDirectory = AppDomain.CurrentDomain.BaseDirectory
