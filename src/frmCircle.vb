@@ -1,5 +1,4 @@
 Option Compare Text
-Imports System.IO
 Imports System.Text
 Imports System.Globalization
 

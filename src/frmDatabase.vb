@@ -1,6 +1,4 @@
 Option Compare Text
-Imports System.ComponentModel
-
 
 Public Class frmDatabase
 

@@ -1,13 +1,6 @@
-Imports System.ComponentModel
-Imports System.Drawing.Printing
-Imports System.Data.SQLite
-Imports TransSim.Globals
-
 Partial Public Class frmMain
 
     Inherits System.Windows.Forms.Form
-
-    'Required by the Windows Form Designer
 
 #Region "Globalvariables"
 

@@ -1,8 +1,3 @@
-Imports System.Math
-Imports System.Windows.Forms.DataVisualization.Charting
-Imports ExcelLibrary.SpreadSheet
-Imports Microsoft.VisualBasic.FileIO
-
 Partial Public Class frmMain
     Inherits System.Windows.Forms.Form
 

@@ -1,11 +1,4 @@
 Option Compare Text
-Imports System.Data.SqlClient
-
-Imports RTBExVB
-Imports System.Drawing.Printing
-
-
-Imports TransSim.modFunktionen
 
 Partial Public Class frmMain
     Inherits System.Windows.Forms.Form

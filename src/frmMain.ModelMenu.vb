@@ -1,7 +1,5 @@
 Option Compare Text
 Imports System.IO
-Imports System.Data.OleDb
-Imports System.Resources
 
 Partial Public Class frmMain
     Inherits System.Windows.Forms.Form

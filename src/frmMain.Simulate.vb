@@ -1,5 +1,4 @@
 Option Compare Text
-Imports TransSim.Globals
 Partial Public Class frmMain
 
     ''' <summary>
