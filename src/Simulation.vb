@@ -208,7 +208,7 @@ Module Simulation
 
             ' Annual recharge becomes a rate per second, using 365.25-day years (31,557,600 s).
             ' For example, 0.8 × 0.3 / 31,557,600 ≈ 7.6e-9.
-            gInfiltrationRate = gRainfall * gInfiltration / (365.25 * 24 * 3600)
+            gInfiltrationRate = gRainfall * gInfiltration / YEARINSECONDS
 
             For k = 0 To gNumberOfLayer - 1
                 ' Steady unsaturated flow needs the recharge below the saturated conductivity of
@@ -435,7 +435,7 @@ Module Simulation
                         gCgw0 = CwOut * gFcompare / gVolGW    'added on 08/13/07
                         ' With Cw in g/m³ and gFcompare in m³/s, ×1000 gives mg per second and the
                         ' seconds per year make it mg per year.
-                        SimulationData.gFlux(aa) = CwOut * gFcompare * 1000 * (365.25 * 24 * 3600) ' mg / year
+                        SimulationData.gFlux(aa) = CwOut * gFcompare * 1000 * YEARINSECONDS ' mg / year
                         SimulationData.gConcGW0(aa) = CwOut
                         SimulationData.gConcGWSource(aa) = gCgw0
                         ' TransferConstants returns 4 inside the source footprint. Dividing by 4
@@ -495,7 +495,7 @@ Module Simulation
 
                 gCgw0 = CwOut * gFcompare / gVolGW
                 'Save the last value
-                SimulationData.gFlux(aa) = CwOut * gFcompare * 1000 * (365.25 * 24 * 3600) ' mg / year
+                SimulationData.gFlux(aa) = CwOut * gFcompare * 1000 * YEARINSECONDS ' mg / year
                 SimulationData.gConcGW0(aa) = CwOut
                 SimulationData.gConcGWSource(aa) = gCgw0
                 SimulationData.gConcGW_Array(aa) = gCgw0 / 4 * gErrCoef
@@ -515,7 +515,7 @@ L0:
 
         ' The delay is the travel time to the observation point at the retarded groundwater
         ' velocity, in years. For example, 100 m at 1e-6 m/s gives 1e8 s ≈ 3.17 years.
-        SimulationData.dblDelay = gXobs / gVpol / (365.25 * 24 * 3600)
+        SimulationData.dblDelay = gXobs / gVpol / YEARINSECONDS
         gDelay = SimulationData.dblDelay
 
         SimulationData.gConcProfilesCtot = gCtot
@@ -710,7 +710,7 @@ L2:
 
                 CwTemp = CLx(i)
                 gCgw0 = CwTemp * gFcompare / gVolGW    'added on 08/13/07
-                SimulationData.gFlux(bb) = CwTemp * gFcompare * 1000 * (365.25 * 24 * 3600) ' mg / year
+                SimulationData.gFlux(bb) = CwTemp * gFcompare * 1000 * YEARINSECONDS ' mg / year
                 SimulationData.gConcGW0(bb) = CwTemp
                 SimulationData.gConcGWSource(bb) = gCgw0
                 SimulationData.gConcGW_Array(bb) = gCgw0 / 4 * gErrCoef
@@ -756,7 +756,7 @@ L2:
 
         gCgw0 = CwTemp * gFcompare / gVolGW
         'Save the last value
-        SimulationData.gFlux(bb) = CwTemp * gFcompare * 1000 * (365.25 * 24 * 3600) ' mg / year
+        SimulationData.gFlux(bb) = CwTemp * gFcompare * 1000 * YEARINSECONDS ' mg / year
         SimulationData.gConcGW0(bb) = CwTemp
         SimulationData.gConcGWSource(bb) = gCgw0
         SimulationData.gConcGW_Array(bb) = gCgw0 / 4 * gErrCoef
@@ -992,7 +992,7 @@ L0:
                 CwOut = CLx(i) / gKh
 
                 gCgw0 = CwOut * gFcompare / gVolGW    'added on 08/13/07
-                SimulationData.gFlux(bb) = CwOut * gFcompare * 1000 * (365.25 * 24 * 3600) ' mg / year
+                SimulationData.gFlux(bb) = CwOut * gFcompare * 1000 * YEARINSECONDS ' mg / year
                 SimulationData.gConcGW0(bb) = CwOut
                 SimulationData.gConcGWSource(bb) = gCgw0
                 SimulationData.gConcGW_Array(bb) = gCgw0 / 4 * gErrCoef
@@ -1041,7 +1041,7 @@ L0:
 
         gCgw0 = CwOut * gFcompare / gVolGW
         'Save the last value
-        SimulationData.gFlux(bb) = CwOut * gFcompare * 1000 * (365.25 * 24 * 3600) ' mg / year
+        SimulationData.gFlux(bb) = CwOut * gFcompare * 1000 * YEARINSECONDS ' mg / year
         SimulationData.gConcGW0(bb) = CwOut
         SimulationData.gConcGWSource(bb) = gCgw0
         SimulationData.gConcGW_Array(bb) = gCgw0 / 4 * gErrCoef
@@ -1056,7 +1056,7 @@ L0:
     End Sub
 
     Public Sub CalculFlux()
-        gInfiltrationRate = gRainfall * gInfiltration / (365.25 * 24 * 3600)
+        gInfiltrationRate = gRainfall * gInfiltration / YEARINSECONDS
 
         ' gPercentInf of the recharge goes into the macropores and the rest into the matrix. For
         ' example, 7.6e-9 with 0.2 gives 1.52e-9 and 6.08e-9.
@@ -1317,7 +1317,7 @@ L0:
                     ' gFMicro and gFMacro are the water flows of each domain over the source area.
                     ' Mass flux is the sum of each concentration times its flow.
                     gCgw0 = (Temp * gFMicro + Cw0Flux * gFMacro) / gVolGW    'added on 08/13/07
-                    SimulationData.gFlux(aa) = ((Temp * gFMicro + Cw0Flux * gFMacro) * 1000 * (365.25 * 24 * 3600)) ' mg / year
+                    SimulationData.gFlux(aa) = ((Temp * gFMicro + Cw0Flux * gFMacro) * 1000 * YEARINSECONDS) ' mg / year
 
                     ' The water-content-weighted mix of both domains is the concentration reaching
                     ' groundwater. For example, share 0.1, φw 0.3 and 0.2, C 1 and 5 give (0.27 +
@@ -1372,7 +1372,7 @@ L0:
 
             gCgw0 = (Temp * gFMicro + Cw0Flux * gFMacro) / gVolGW
             'Save the last value
-            SimulationData.gFlux(aa) = (Temp * gFMicro + Cw0Flux * gFMacro) * 1000 * (365.25 * 24 * 3600) ' mg / year
+            SimulationData.gFlux(aa) = (Temp * gFMicro + Cw0Flux * gFMacro) * 1000 * YEARINSECONDS ' mg / year
             SimulationData.gConcGW0(aa) = ((1 - gPercentSoil) * gPhi_w(gNumberOfLayer - 1) * Temp + gPercentSoil * gFluxPhi_w * Cw0Flux) / ((1 - gPercentSoil) * gPhi_w(gNumberOfLayer - 1) + gPercentSoil * gFluxPhi_w)
 
             SimulationData.gConcGWSource(aa) = gCgw0
@@ -1525,8 +1525,8 @@ L0:
         End If
 
         'Assign a standard value to gMixZone:
-        If gMixZone < gRainfall * gInfiltration / (365.25 * 24 * 3600) / (gGWi * gGWKs) * Sqrt(gGWA) Then
-            gMixZone = gRainfall * gInfiltration / (365.25 * 24 * 3600) / (gGWi * gGWKs) * Sqrt(gGWA)
+        If gMixZone < gRainfall * gInfiltration / YEARINSECONDS / (gGWi * gGWKs) * Sqrt(gGWA) Then
+            gMixZone = gRainfall * gInfiltration / YEARINSECONDS / (gGWi * gGWKs) * Sqrt(gGWA)
         End If
 
         'Evaluation of retardation factor
@@ -1659,7 +1659,7 @@ L0:
             gYobs = .ScenarioYobs
             gZobs = .ScenarioZobs
             gTimeInYears = .ScenarioTime
-            gTimeInSeconds = gTimeInYears * (365.25 * 24 * 3600)
+            gTimeInSeconds = gTimeInYears * YEARINSECONDS
             gCalculType = .ScenarioType
 
             If gCalculType = 0 Then ' Calcul made in the water column
@@ -2032,7 +2032,7 @@ L0:
             For i = 0 To lngNumberOfPoints
                 ' Each saved flux (mg/year) stands for TimeStep steps. It is multiplied by that
                 ' time in years and divided by 1000.
-                .massFlux += .gFlux(i) * gDeltaT * TimeStep / (365.25 * 24 * 3600) / 1000
+                .massFlux += .gFlux(i) * gDeltaT * TimeStep / YEARINSECONDS / 1000
             Next
 
             ' Whatever is not stored, rained in or discharged is reported as loss, i.e. decay plus
@@ -2085,8 +2085,8 @@ L0:
         End If
 
         'Assign a standard value to gMixZone:
-        If gMixZone < gRainfall * gInfiltration / (365.25 * 24 * 3600) / (gGWi * gGWKs) * Sqrt(gGWA) Then
-            gMixZone = gRainfall * gInfiltration / (365.25 * 24 * 3600) / (gGWi * gGWKs) * Sqrt(gGWA)
+        If gMixZone < gRainfall * gInfiltration / YEARINSECONDS / (gGWi * gGWKs) * Sqrt(gGWA) Then
+            gMixZone = gRainfall * gInfiltration / YEARINSECONDS / (gGWi * gGWKs) * Sqrt(gGWA)
         End If
 
         'Evaluation of retardation factor

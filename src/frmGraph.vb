@@ -807,12 +807,12 @@ Public Class frmGraph
                 Dim myStreamWriter = New StreamWriter(Me.SaveFileDialog1.FileName, False)
                 myStreamWriter.WriteLine(Globals.myRM.GetString("strCSVHeader"))
                 For n As Integer = 0 To .gNumberOfPoints
-                    ' Times are in years: seconds (n × gTimeStep × gDT) divided by 3.15576E+07,
+                    ' Times are in years: seconds (n × gTimeStep × gDT) divided by YEARINSECONDS,
                     ' the seconds in a 365.25-day year; e.g. 365 × 86400 s gives 0.9993 years. The
                     ' fifth column is the same time shifted by dblDelay. Numbers are converted
                     ' with the current culture, so under de or fr they carry a decimal comma;
                     ' fields are separated by semicolons.
-                    myStreamWriter.WriteLine(n * .gTimeStep * .gDT / 3.15576E+07 & "; " & .gConcGW0(n) & "; " & .gFlux(n) & "; " & .gConcGWSource(n) & "; " & (n * .gTimeStep * .gDT / 3.15576E+07 + Me.mySimulationData.dblDelay) & "; " & .gConcGW_Array(n))
+                    myStreamWriter.WriteLine(n * .gTimeStep * .gDT / YEARINSECONDS & "; " & .gConcGW0(n) & "; " & .gFlux(n) & "; " & .gConcGWSource(n) & "; " & (n * .gTimeStep * .gDT / YEARINSECONDS + Me.mySimulationData.dblDelay) & "; " & .gConcGW_Array(n))
                 Next
                 myStreamWriter.Close()
                 Dim myFileName = Me.SaveFileDialog1.FileName
@@ -828,11 +828,11 @@ Public Class frmGraph
                 For j As Integer = 0 To 10
                     For i As Integer = 0 To .gNx
                         ' The columns are time, depth i × gDX, Ctot, Cs, Cw, delayed time and Ca.
-                        myStreamWriter.WriteLine(j * Int(.gNumberOfPoints / 10) * .gTimeStep * .gDT / 3.15576E+07 & "; " & i * .gDX & "; " & _
+                        myStreamWriter.WriteLine(j * Int(.gNumberOfPoints / 10) * .gTimeStep * .gDT / YEARINSECONDS & "; " & i * .gDX & "; " & _
                                                 .gConcProfilesCtot(i, j * Int(.gNumberOfPoints / 10)) & "; " & _
                                                 .gConcProfilesCs(i, j * Int(.gNumberOfPoints / 10)) & "; " & _
                                                 .gConcProfilesCw(i, j * Int(.gNumberOfPoints / 10)) & "; " & _
-                                    (j * Int(.gNumberOfPoints / 10) * .gTimeStep * .gDT / 3.15576E+07 + Me.mySimulationData.dblDelay) _
+                                    (j * Int(.gNumberOfPoints / 10) * .gTimeStep * .gDT / YEARINSECONDS + Me.mySimulationData.dblDelay) _
                                                 & "; " & _
                                                 .gConcProfilesCa(i, j * Int(.gNumberOfPoints / 10)))
                     Next
@@ -858,11 +858,11 @@ Public Class frmGraph
                 myWorksheet.Cells(0, 4) = New Cell(Globals.myRM.GetString("strFileHeaderTime_Obs"))
                 myWorksheet.Cells(0, 5) = New Cell(Globals.myRM.GetString("strFileHeaderConcGround_Obs"))
                 For n As Integer = 0 To .gNumberOfPoints
-                    myWorksheet.Cells(n + 1, 0) = New Cell(n * .gTimeStep * .gDT / 3.15576E+07)
+                    myWorksheet.Cells(n + 1, 0) = New Cell(n * .gTimeStep * .gDT / YEARINSECONDS)
                     myWorksheet.Cells(n + 1, 1) = New Cell(.gConcGW0(n))
                     myWorksheet.Cells(n + 1, 2) = New Cell(.gFlux(n))
                     myWorksheet.Cells(n + 1, 3) = New Cell(.gConcGWSource(n))
-                    myWorksheet.Cells(n + 1, 4) = New Cell(n * .gTimeStep * .gDT / 3.15576E+07 + Me.mySimulationData.dblDelay)
+                    myWorksheet.Cells(n + 1, 4) = New Cell(n * .gTimeStep * .gDT / YEARINSECONDS + Me.mySimulationData.dblDelay)
                     myWorksheet.Cells(n + 1, 5) = New Cell(.gConcGW_Array(n))
                 Next
                 mySpreadsheet.Worksheets.Add(myWorksheet)
@@ -877,7 +877,7 @@ Public Class frmGraph
                     For i As Integer = 0 To .gNx
                         ' Each profile takes gNx + 1 rows after the header; e.g. gNx = 50, j = 2,
                         ' i = 3 lands on row 106.
-                        myWorksheet.Cells(j * (.gNx + 1) + i + 1, 0) = New Cell(j * Int(.gNumberOfPoints / 10) * .gTimeStep * .gDT / 3.15576E+07)
+                        myWorksheet.Cells(j * (.gNx + 1) + i + 1, 0) = New Cell(j * Int(.gNumberOfPoints / 10) * .gTimeStep * .gDT / YEARINSECONDS)
                         myWorksheet.Cells(j * (.gNx + 1) + i + 1, 1) = New Cell(i * .gDX)
                         myWorksheet.Cells(j * (.gNx + 1) + i + 1, 2) = New Cell(.gConcProfilesCtot(i, j * Int(.gNumberOfPoints / 10)))
                         myWorksheet.Cells(j * (.gNx + 1) + i + 1, 3) = New Cell(.gConcProfilesCs(i, j * Int(.gNumberOfPoints / 10)))
