@@ -9,7 +9,7 @@ Module Simulation
     Private myErrorStatus As System.Windows.Forms.ToolStripStatusLabel
     Private SimulationData As SimulationData
 
-    Private sngStart As Date
+    Private StartTime As Date
 
 
     Private Const Cm2toM2 As Double = 0.0001
@@ -34,7 +34,6 @@ Module Simulation
 
     Private Const COEF_DISPERSIVITY_Y As Double = 3.0
     Private Const COEF_DISPERSIVITY_Z As Double = 87.5
-    Private ReadOnly gI As Integer
 
 #Region "Simulation memory"
     Private gDelay As Double
@@ -53,7 +52,6 @@ Module Simulation
     Private gPhi_a() As Double
     Private gGamma() As Double
     Private gKu() As Double
-    Private gDegradation As Boolean
     Private gSo() As Double
     Private gSf() As Double
     Private gFK() As Double
@@ -180,18 +178,18 @@ Module Simulation
         Dim i, k, ii As Integer
         Dim j As Long
         Dim TimeStep As Long
-        Dim aa As Integer
-        Dim dtemp As Double
-        Dim CwTemp As Double
+        Dim SampleIndex As Integer
+        Dim LayerBottomNode As Double
+        Dim SurfaceV As Double
         Dim CwOut As Double
 
         Dim CurrentCalculType As Integer
         CurrentCalculType = Model.ScenarioType
 
 
-        sngStart = Now
+        StartTime = Now
 
-        aa = 0
+        SampleIndex = 0
 
         System.Windows.Forms.Cursor.Current = Cursors.WaitCursor
 
@@ -258,8 +256,8 @@ Module Simulation
 
             ProgressBar.Maximum = lngNumberOfPoints        'Setzt das Maximum der Progressbar
 
-            ' The time dimension is points + 1. Column 0 holds the initial profile, sample aa is
-            ' written to column aa + 1, and the flux arrays take one extra final value.
+            ' The time dimension is points + 1. Column 0 holds the initial profile, each sample is
+            ' written to column SampleIndex + 1, and the flux arrays take one extra final value.
             ConcentrationDim(SimulationData.gNx, lngNumberOfPoints + 1)
 
             ' False means at least one node starts above solubility, between gIsol1 and gIsol2.
@@ -299,14 +297,14 @@ Module Simulation
                 RetardationFactors()
                 VWZ_Evaluation(CurrentCalculType)
 
-                ' This sets the surface condition for the air scenario. With CwTemp = V(0) the
+                ' This sets the surface condition for the air scenario. With SurfaceV = V(0) the
                 ' correction CCo is zero and node 0 sees a mirrored neighbour, so no vapour leaves
                 ' through the surface. With 0 the extra loss is V(0)·Ca(0), as if a node above
                 ' held −Ca(0), i.e. zero concentration half a cell above the surface.
                 If gDiffusionEnabled Then
-                    CwTemp = 0
+                    SurfaceV = 0
                 Else
-                    CwTemp = gV(0)
+                    SurfaceV = gV(0)
                 End If
 
                 For j = 0 To SimulationData.gNt - 1
@@ -340,8 +338,8 @@ Module Simulation
                     Else
 
                         Dim CCo As Double
-                        CLx(0) = CwTemp * Cw(0) + gW(0) * Cw(0) + gZ(0) * Cw(1)
-                        CCo = (Cw(0) - CwTemp / gV(0) * Cw(0)) * gDeltaT / (gDeltaX) ^ 2 * gDa_eff(0) / gRa(0)
+                        CLx(0) = SurfaceV * Cw(0) + gW(0) * Cw(0) + gZ(0) * Cw(1)
+                        CCo = (Cw(0) - SurfaceV / gV(0) * Cw(0)) * gDeltaT / (gDeltaX) ^ 2 * gDa_eff(0) / gRa(0)
                         CLx(0) = CLx(0) - CCo
 
                     End If
@@ -351,11 +349,11 @@ Module Simulation
 
                     'The number of layers is generally small (0-6)
                     For k = 0 To gNumberOfLayer - 1
-                        ' dtemp is the node index of this layer's bottom. For example, a bottom of
-                        ' 1.0 m with Δx 0.05 gives 20. Nodes up to 18 take layer k's coefficients
-                        ' and node 19 is left for the boundary step below.
-                        dtemp = gDepth(k) / gDeltaX
-                        Do While i < dtemp - 1
+                        ' LayerBottomNode is the node index of this layer's bottom. For example, a
+                        ' bottom of 1.0 m with Δx 0.05 gives 20. Nodes up to 18 take layer k's
+                        ' coefficients and node 19 is left for the boundary step below.
+                        LayerBottomNode = gDepth(k) / gDeltaX
+                        Do While i < LayerBottomNode - 1
                             CLx(i) = gV(k) * Cw(i - 1) + gW(k) * Cw(i) + gZ(k) * Cw(i + 1)
                             i = i + 1
                         Loop
@@ -409,13 +407,9 @@ Module Simulation
                     If gTransferDiffusion = True Then
                         'In this case, there is not only Darcy's law takes place (advectif Fluss):
                         If CurrentCalculType = 0 Then
-                            Dim tmpCwWater As Double
-                            tmpCwWater = CLx(i)
-                            CLx(i) = CwDiffusion(tmpCwWater)
+                            CLx(i) = CwDiffusion(CLx(i))
                         Else
-                            Dim tmpCwAir As Double
-                            tmpCwAir = CLx(i)
-                            CLx(i) = CaDiffusion(tmpCwAir)
+                            CLx(i) = CaDiffusion(CLx(i))
                         End If
                     End If
 
@@ -435,27 +429,27 @@ Module Simulation
                         gCgw0 = CwOut * gFcompare / gVolGW    'added on 08/13/07
                         ' With Cw in g/m³ and gFcompare in m³/s, ×1000 gives mg per second and the
                         ' seconds per year make it mg per year.
-                        SimulationData.gFlux(aa) = CwOut * gFcompare * 1000 * YEARINSECONDS ' mg / year
-                        SimulationData.gConcGW0(aa) = CwOut
-                        SimulationData.gConcGWSource(aa) = gCgw0
+                        SimulationData.gFlux(SampleIndex) = CwOut * gFcompare * 1000 * YEARINSECONDS ' mg / year
+                        SimulationData.gConcGW0(SampleIndex) = CwOut
+                        SimulationData.gConcGWSource(SampleIndex) = gCgw0
                         ' TransferConstants returns 4 inside the source footprint. Dividing by 4
                         ' therefore reproduces gCgw0 there and scales it down downstream.
-                        SimulationData.gConcGW_Array(aa) = gCgw0 / 4 * gErrCoef
+                        SimulationData.gConcGW_Array(SampleIndex) = gCgw0 / 4 * gErrCoef
 
                         'Do Events:
                         Dim TimeEstimated As Double
                         Dim TimeInterval As TimeSpan
                         Dim TotalSeconds As Double
 
-                        ProgressBar.Value = aa
+                        ProgressBar.Value = SampleIndex
                         'Evaluation of the estimated time
 
-                        TotalSeconds = (Now - sngStart).TotalSeconds
+                        TotalSeconds = (Now - StartTime).TotalSeconds
 
-                        If aa > 0 Then
+                        If SampleIndex > 0 Then
                             ' Remaining time = samples left × average seconds per sample so far.
-                            ' It is skipped at aa = 0 to avoid dividing by zero.
-                            TimeEstimated = (lngNumberOfPoints - aa) * TotalSeconds / aa
+                            ' It is skipped at SampleIndex = 0 to avoid dividing by zero.
+                            TimeEstimated = (lngNumberOfPoints - SampleIndex) * TotalSeconds / SampleIndex
 
                             ' TimeSpan ticks are 100 ns, so seconds are multiplied by 10,000,000.
                             TimeInterval = New System.TimeSpan(CLng(TimeEstimated) * 10000000)
@@ -477,11 +471,11 @@ Module Simulation
                             ' and Kd.
                             If i * gDeltaX > gDepth(k) Then k = k + 1
 
-                            Concentration(i, aa + 1, CLx(i), CurrentCalculType, k)
+                            Concentration(i, SampleIndex + 1, CLx(i), CurrentCalculType, k)
 
                         Next i
 
-                        aa = aa + 1
+                        SampleIndex = SampleIndex + 1
 
                     End If
 
@@ -495,10 +489,10 @@ Module Simulation
 
                 gCgw0 = CwOut * gFcompare / gVolGW
                 'Save the last value
-                SimulationData.gFlux(aa) = CwOut * gFcompare * 1000 * YEARINSECONDS ' mg / year
-                SimulationData.gConcGW0(aa) = CwOut
-                SimulationData.gConcGWSource(aa) = gCgw0
-                SimulationData.gConcGW_Array(aa) = gCgw0 / 4 * gErrCoef
+                SimulationData.gFlux(SampleIndex) = CwOut * gFcompare * 1000 * YEARINSECONDS ' mg / year
+                SimulationData.gConcGW0(SampleIndex) = CwOut
+                SimulationData.gConcGWSource(SampleIndex) = gCgw0
+                SimulationData.gConcGW_Array(SampleIndex) = gCgw0 / 4 * gErrCoef
 
                 SimulationData.gCtot = gCtot
                 SimulationData.gCs = gCs
@@ -511,7 +505,7 @@ Module Simulation
 ' run.
 L0:
 
-        SimulationData.gSimulationTime = Now - sngStart
+        SimulationData.gSimulationTime = Now - StartTime
 
         ' The delay is the travel time to the observation point at the retarded groundwater
         ' velocity, in years. For example, 100 m at 1e-6 m/s gives 1e8 s ≈ 3.17 years.
@@ -543,16 +537,16 @@ L2:
         On Error GoTo L0
         Dim i, ii, k As Integer
         Dim j As Long
-        Dim aa, bb As Integer
-        Dim MCtot, MCsaturated, myCsaturated, CwTemp As Double
+        Dim ProfileSample, FluxSample As Integer
+        Dim MCtot, MCsaturated, WaterPerStep, CwTemp As Double
 
 
-        Dim CwKd(SimulationData.gNx) As Double 'Array for calculation
+        Dim Cw(SimulationData.gNx) As Double 'Array for calculation
         Dim CLx(SimulationData.gNx) As Double
 
         Dim CurrentC(SimulationData.gNx) As Double
         For i = 0 To SimulationData.gNx
-            CwKd(i) = gCw(i, 0) 'Initial concentration in the liquid phase
+            Cw(i) = gCw(i, 0) 'Initial concentration in the liquid phase
             CurrentC(i) = gCtot(i, 0) 'Initial concentration in pure phase
         Next i
 
@@ -564,7 +558,7 @@ L2:
 
         ' q·Δt is the water volume per area passing a node each step. It scales the mass the
         ' pure-phase front node loses per step.
-        myCsaturated = gInfiltrationRate * gDeltaT
+        WaterPerStep = gInfiltrationRate * gDeltaT
 
         For j = 0 To SimulationData.gNt - 1
             'Spalten der Matrix [L:n+1 I:2...n+1]
@@ -574,16 +568,16 @@ L2:
             Dim InCFR, OutCFR, RCC As Double
 
             InCFR = gInfiltrationRate * gDeltaT * gC_Rainfall
-            OutCFR = gInfiltrationRate * gDeltaT * CwKd(0)
+            OutCFR = gInfiltrationRate * gDeltaT * Cw(0)
 
-            RCC = gDx(0) / gRw(0) * gDeltaT / (gDeltaX) ^ 2 * (CwKd(0) - CwKd(1))
+            RCC = gDx(0) / gRw(0) * gDeltaT / (gDeltaX) ^ 2 * (Cw(0) - Cw(1))
 
-            CLx(0) = CwKd(0) + (InCFR - OutCFR) / (gDeltaX * gRho(0) * gKbw(0)) - RCC
+            CLx(0) = Cw(0) + (InCFR - OutCFR) / (gDeltaX * gRho(0) * gKbw(0)) - RCC
 
             ' This runs while the pure phase starts at the surface. The top node is dissolved by
             ' the rain, and it stays at solubility until its remaining total falls below Kbw·Csol.
             If i = gIsol1 Then
-                MCtot = (gCsolubility - gC_Rainfall) * myCsaturated / (gDeltaX * gRho(0))
+                MCtot = (gCsolubility - gC_Rainfall) * WaterPerStep / (gDeltaX * gRho(0))
                 MCsaturated = (gCsolubility - gC_Rainfall) * gDeltaT / (gDeltaX) ^ 2 * gKbw(0) * gDx(0) / gRw(0)
                 CurrentC(gIsol1) = CurrentC(gIsol1) - MCtot - MCsaturated
 
@@ -608,29 +602,29 @@ L2:
 
             For k = 0 To gNumberOfLayer - 1
 
-                Dim dtemp As Double
+                Dim LayerBottomNode As Double
 
-                dtemp = gDepth(k) / gDeltaX
+                LayerBottomNode = gDepth(k) / gDeltaX
 
                 'For these depends the interface condition, because in this case the value isn't taken
                 'in account
 
-                Do While dtemp < i
+                Do While LayerBottomNode < i
                     k = k + 1
-                    dtemp = gDepth(k) / gDeltaX
+                    LayerBottomNode = gDepth(k) / gDeltaX
                 Loop
 
-                Do While i < dtemp - 1
+                Do While i < LayerBottomNode - 1
                     'Is the appearing depth in the actual layer?
 
                     'In this case, there is not breakthrough condition (normal node)
-                    CLx(i) = gV(k) * CwKd(i - 1) + gW(k) * CwKd(i) + gZ(k) * CwKd(i + 1)
+                    CLx(i) = gV(k) * Cw(i - 1) + gW(k) * Cw(i) + gZ(k) * Cw(i + 1)
 
                     If i = gIsol1 Then
-                        CLx(i) = gV(k) * CwKd(i - 1) + gW(k) * CwKd(i) + gZ(k) * CwKd(i)
+                        CLx(i) = gV(k) * Cw(i - 1) + gW(k) * Cw(i) + gZ(k) * Cw(i)
 
-                        MCtot = myCsaturated * (gCsolubility - CwKd(gIsol1 - 1)) / (gDeltaX * gRho(k))
-                        MCsaturated = (gCsolubility - CwKd(gIsol1 - 1)) * gDeltaT / (gDeltaX) ^ 2 * gKbw(k) * gDx(k) / gRw(k)
+                        MCtot = WaterPerStep * (gCsolubility - Cw(gIsol1 - 1)) / (gDeltaX * gRho(k))
+                        MCsaturated = (gCsolubility - Cw(gIsol1 - 1)) * gDeltaT / (gDeltaX) ^ 2 * gKbw(k) * gDx(k) / gRw(k)
                         CurrentC(gIsol1) = CurrentC(gIsol1) - MCtot - MCsaturated
 
                         If CurrentC(gIsol1) / gKbw(k) < gCsolubility Then
@@ -648,12 +642,12 @@ L2:
 
                 Loop
 
-                CLx(i) = gV(k) * CwKd(i - 1) + gW(k) * CwKd(i) + gZ(k) * CwKd(Min(i + 1, SimulationData.gNx))
+                CLx(i) = gV(k) * Cw(i - 1) + gW(k) * Cw(i) + gZ(k) * Cw(Min(i + 1, SimulationData.gNx))
                 If i = gIsol1 Then
 
-                    CLx(i) = gV(k) * CwKd(i - 1) + gW(k) * CwKd(i) + gZ(k) * CwKd(i)
-                    MCtot = myCsaturated * (gCsolubility - CwKd(gIsol1 - 1)) / (gDeltaX * gRho(k))
-                    MCsaturated = (gCsolubility - CwKd(gIsol1 - 1)) * gDeltaT / (gDeltaX) ^ 2 * gKbw(k) * gDx(k) / gRw(k)
+                    CLx(i) = gV(k) * Cw(i - 1) + gW(k) * Cw(i) + gZ(k) * Cw(i)
+                    MCtot = WaterPerStep * (gCsolubility - Cw(gIsol1 - 1)) / (gDeltaX * gRho(k))
+                    MCsaturated = (gCsolubility - Cw(gIsol1 - 1)) * gDeltaT / (gDeltaX) ^ 2 * gKbw(k) * gDx(k) / gRw(k)
                     CurrentC(gIsol1) = CurrentC(gIsol1) - MCtot - MCsaturated
 
                     If CurrentC(gIsol1) / gKbw(k) < gCsolubility Then
@@ -674,14 +668,12 @@ L2:
             i = SimulationData.gNx
             k = gNumberOfLayer - 1
             'Für i=n+1:
-            CLx(i) = gV(k) * CwKd(i - 1) + gW(k) * CwKd(i) + gZ(k) * CwKd(i)
+            CLx(i) = gV(k) * Cw(i - 1) + gW(k) * Cw(i) + gZ(k) * Cw(i)
 
             If gTransferDiffusion = True Then
                 'No Darcy's Law anymore, but a diffusion process
 
-                Dim tmpCw As Double
-                tmpCw = CLx(i)
-                CLx(i) = CwDiffusion(tmpCw)
+                CLx(i) = CwDiffusion(CLx(i))
             End If
 
             k = 0
@@ -692,15 +684,15 @@ L2:
                     k = k + 1
                 End If
 
-                ' Pure-phase nodes keep CwKd at solubility and keep their depleted CurrentC. All
+                ' Pure-phase nodes keep Cw at solubility and keep their depleted CurrentC. All
                 ' other nodes take the new dissolved value and its total Kbw·Cw.
                 If ii < gIsol1 Then
-                    CwKd(ii) = CLx(ii)
+                    Cw(ii) = CLx(ii)
                     CurrentC(ii) = CLx(ii) * gKbw(k)
                 ElseIf ii <= gIsol2 Then
-                    CwKd(ii) = gCsolubility
+                    Cw(ii) = gCsolubility
                 Else
-                    CwKd(ii) = CLx(ii)
+                    Cw(ii) = CLx(ii)
                     CurrentC(ii) = CLx(ii) * gKbw(k)
                 End If
 
@@ -710,12 +702,12 @@ L2:
 
                 CwTemp = CLx(i)
                 gCgw0 = CwTemp * gFcompare / gVolGW    'added on 08/13/07
-                SimulationData.gFlux(bb) = CwTemp * gFcompare * 1000 * YEARINSECONDS ' mg / year
-                SimulationData.gConcGW0(bb) = CwTemp
-                SimulationData.gConcGWSource(bb) = gCgw0
-                SimulationData.gConcGW_Array(bb) = gCgw0 / 4 * gErrCoef
+                SimulationData.gFlux(FluxSample) = CwTemp * gFcompare * 1000 * YEARINSECONDS ' mg / year
+                SimulationData.gConcGW0(FluxSample) = CwTemp
+                SimulationData.gConcGWSource(FluxSample) = gCgw0
+                SimulationData.gConcGW_Array(FluxSample) = gCgw0 / 4 * gErrCoef
 
-                ProgressBar.Value = bb
+                ProgressBar.Value = FluxSample
 
                 'Do Events:
                 Dim TimeEstimated As Double
@@ -723,10 +715,10 @@ L2:
                 Dim TotalSeconds As Double
 
                 'Evaluation of the estimated time
-                TotalSeconds = (Now - sngStart).TotalSeconds
+                TotalSeconds = (Now - StartTime).TotalSeconds
 
-                If bb > 0 Then
-                    TimeEstimated = (lngNumberOfPoints - bb) * TotalSeconds / bb
+                If FluxSample > 0 Then
+                    TimeEstimated = (lngNumberOfPoints - FluxSample) * TotalSeconds / FluxSample
 
                     TimeInterval = New System.TimeSpan(CLng(TimeEstimated) * 10000000)
 
@@ -735,7 +727,7 @@ L2:
                 End If
 
                 System.Windows.Forms.Application.DoEvents()
-                bb = bb + 1
+                FluxSample = FluxSample + 1
 
                 k = 0
 
@@ -744,10 +736,10 @@ L2:
                         k = k + 1
                     End If
 
-                    ConcentrationTot(i, aa + 1, CurrentC(i), k)
+                    ConcentrationTot(i, ProfileSample + 1, CurrentC(i), k)
                 Next i
 
-                aa = aa + 1
+                ProfileSample = ProfileSample + 1
 
             End If
         Next j
@@ -756,10 +748,10 @@ L2:
 
         gCgw0 = CwTemp * gFcompare / gVolGW
         'Save the last value
-        SimulationData.gFlux(bb) = CwTemp * gFcompare * 1000 * YEARINSECONDS ' mg / year
-        SimulationData.gConcGW0(bb) = CwTemp
-        SimulationData.gConcGWSource(bb) = gCgw0
-        SimulationData.gConcGW_Array(bb) = gCgw0 / 4 * gErrCoef
+        SimulationData.gFlux(FluxSample) = CwTemp * gFcompare * 1000 * YEARINSECONDS ' mg / year
+        SimulationData.gConcGW0(FluxSample) = CwTemp
+        SimulationData.gConcGWSource(FluxSample) = gCgw0
+        SimulationData.gConcGW_Array(FluxSample) = gCgw0 / 4 * gErrCoef
 
         Exit Sub
 L0:
@@ -774,10 +766,10 @@ L0:
         On Error GoTo L0
         Dim i, ii, k As Integer
         Dim j As Long
-        Dim aa, bb As Integer
-        Dim dblTemp As Double
+        Dim ProfileSample, FluxSample As Integer
+        Dim LayerBottomNode As Double
         Dim ToteDiffusionMasse, ToteDiffusionMasse2 As Double
-        Dim CwTemp, CwOut As Double
+        Dim SurfaceV, CwOut As Double
 
         Dim Ca(SimulationData.gNx) As Double  'Arrays for calculation
         Dim CLx(SimulationData.gNx) As Double
@@ -798,9 +790,9 @@ L0:
         ' This has the same surface choice as in Calcul. 0 lets vapour escape through the surface,
         ' while V(0) reflects it.
         If gDiffusionEnabled Then
-            CwTemp = 0
+            SurfaceV = 0
         Else
-            CwTemp = gV(0)
+            SurfaceV = gV(0)
         End If
 
         For j = 0 To SimulationData.gNt - 1
@@ -813,14 +805,14 @@ L0:
             i = 0
             k = 0
 
-            CLx(0) = CwTemp * Ca(0) + gW(0) * Ca(0) + gZ(0) * Ca(1)
+            CLx(0) = SurfaceV * Ca(0) + gW(0) * Ca(0) + gZ(0) * Ca(1)
 
             ' The pure phase starting at node 0 dissolves from both ends. The top face loses to
             ' the surface condition and the bottom face to node gIsol2 + 1.
             If i = gIsol1 Then
                 'in this case the Interface Condition have to be considered in the computing formula
 
-                ToteDiffusionMasse = (Ca(0) - CwTemp / gV(0) * Ca(0)) * gDeltaT / (gDeltaX) ^ 2 * gKbw(0) / gKh * gDa_eff(0) / gRa(0)
+                ToteDiffusionMasse = (Ca(0) - SurfaceV / gV(0) * Ca(0)) * gDeltaT / (gDeltaX) ^ 2 * gKbw(0) / gKh * gDa_eff(0) / gRa(0)
                 CtotTemp(gIsol1) = CtotTemp(gIsol1) - ToteDiffusionMasse
                 ' The bottom face can lie in a deeper layer than the top one. Its diffusivity,
                 ' retardation and Kbw come from the layer of gIsol2.
@@ -853,16 +845,16 @@ L0:
             End If
 
             For k = 0 To gNumberOfLayer - 1
-                dblTemp = gDepth(k) / gDeltaX
+                LayerBottomNode = gDepth(k) / gDeltaX
 
                 'For these depends the interface condition, because in this case the value isn't taken
                 'in account
-                Do While dblTemp < i
+                Do While LayerBottomNode < i
                     k = k + 1
-                    dblTemp = gDepth(k) / gDeltaX
+                    LayerBottomNode = gDepth(k) / gDeltaX
                 Loop
 
-                Do While i < dblTemp - 1
+                Do While i < LayerBottomNode - 1
                     'Is the appearing depth in the actual layer?
                     'In this case, there is not breakthrough condition (normal node)
                     CLx(i) = gV(k) * Ca(i - 1) + gW(k) * Ca(i) + gZ(k) * Ca(i + 1)
@@ -901,7 +893,7 @@ L0:
 
                 ' The two-node interface update applies at the last node of layer k, reached without
                 ' a pure-phase jump, unless it is the pure-phase front or the profile bottom.
-                If i <> SimulationData.gNx And i < dblTemp And i <> gIsol1 Then
+                If i <> SimulationData.gNx And i < LayerBottomNode And i <> gIsol1 Then
                     'This is a breakthrough condition!
                     DiffFactor1 = gDa_eff(k) / gRa(k) * gDeltaT / (gDeltaX) ^ 2
                     DiffFactor2 = gDa_eff(k + 1) / gRa(k + 1) * gDeltaT / (gDeltaX) ^ 2
@@ -960,11 +952,9 @@ L0:
             'Here, no Dirichlet condition, but a diffusion process following Fick's Law
 
             CLx(i) = gV(k) * Ca(i - 1) + gW(k) * Ca(i) + gZ(k) * Ca(i)
-            Dim tmpCLx As Double
-            tmpCLx = CLx(i)
             ' In the air scenario the bottom always takes the groundwater diffusion loss. There is
             ' no recharge to carry vapour out.
-            CLx(i) = CaDiffusion(tmpCLx)
+            CLx(i) = CaDiffusion(CLx(i))
 
             k = 0
 
@@ -992,12 +982,12 @@ L0:
                 CwOut = CLx(i) / gKh
 
                 gCgw0 = CwOut * gFcompare / gVolGW    'added on 08/13/07
-                SimulationData.gFlux(bb) = CwOut * gFcompare * 1000 * YEARINSECONDS ' mg / year
-                SimulationData.gConcGW0(bb) = CwOut
-                SimulationData.gConcGWSource(bb) = gCgw0
-                SimulationData.gConcGW_Array(bb) = gCgw0 / 4 * gErrCoef
+                SimulationData.gFlux(FluxSample) = CwOut * gFcompare * 1000 * YEARINSECONDS ' mg / year
+                SimulationData.gConcGW0(FluxSample) = CwOut
+                SimulationData.gConcGWSource(FluxSample) = gCgw0
+                SimulationData.gConcGW_Array(FluxSample) = gCgw0 / 4 * gErrCoef
 
-                ProgressBar.Value = bb
+                ProgressBar.Value = FluxSample
 
                 'Do Events:
                 Dim TimeEstimated As Double
@@ -1006,10 +996,10 @@ L0:
 
                 'Evaluation of the estimated time
 
-                TotalSeconds = (Now - sngStart).TotalSeconds
+                TotalSeconds = (Now - StartTime).TotalSeconds
 
-                If bb > 0 Then
-                    TimeEstimated = (lngNumberOfPoints - bb) * TotalSeconds / bb
+                If FluxSample > 0 Then
+                    TimeEstimated = (lngNumberOfPoints - FluxSample) * TotalSeconds / FluxSample
 
                     TimeInterval = New System.TimeSpan(CLng(TimeEstimated) * 10000000)
 
@@ -1019,7 +1009,7 @@ L0:
 
                 System.Windows.Forms.Application.DoEvents()
 
-                bb = bb + 1
+                FluxSample = FluxSample + 1
 
                 k = 0
 
@@ -1028,10 +1018,10 @@ L0:
                     If i * gDeltaX > gDepth(k) Then
                         k = k + 1
                     End If
-                    ConcentrationTot(i, aa + 1, CtotTemp(i), k)
+                    ConcentrationTot(i, ProfileSample + 1, CtotTemp(i), k)
                 Next i
 
-                aa = aa + 1
+                ProfileSample = ProfileSample + 1
 
             End If
 
@@ -1041,10 +1031,10 @@ L0:
 
         gCgw0 = CwOut * gFcompare / gVolGW
         'Save the last value
-        SimulationData.gFlux(bb) = CwOut * gFcompare * 1000 * YEARINSECONDS ' mg / year
-        SimulationData.gConcGW0(bb) = CwOut
-        SimulationData.gConcGWSource(bb) = gCgw0
-        SimulationData.gConcGW_Array(bb) = gCgw0 / 4 * gErrCoef
+        SimulationData.gFlux(FluxSample) = CwOut * gFcompare * 1000 * YEARINSECONDS ' mg / year
+        SimulationData.gConcGW0(FluxSample) = CwOut
+        SimulationData.gConcGWSource(FluxSample) = gCgw0
+        SimulationData.gConcGW_Array(FluxSample) = gCgw0 / 4 * gErrCoef
 
         Exit Sub
 L0:
@@ -1065,11 +1055,11 @@ L0:
 
         Dim i, k, ii As Integer
         Dim j, NumberOfPoints, TimeStep As Long
-        Dim aa As Integer
-        Dim Temp, Cw0Flux As Double
+        Dim SampleIndex As Integer
+        Dim CwOut, CwOutFlux As Double
         Dim CurrentC(), CurrentCFlux() As Double
-        Dim Cw0(), CwTemp() As Double
-        Dim myCsaturated, myCsaturatedFlux, ToteDiffusionMasse1, ToteDiffusionMasse2 As Double
+        Dim CLx(), CLxFlux() As Double
+        Dim InCFR, InCFRFlux, OutCFR, OutCFRFlux As Double
 
         ' Each domain's recharge must stay below the saturated conductivity of its soil, or the run
         ' stops as Calcul's does.
@@ -1118,7 +1108,7 @@ L0:
         ' dispersivity fit.
         TempDepth = gFluxInfiltrationRate * gTimeInSeconds / (gFluxRw * gFluxPhi_w)
 
-        TempDepth = IIf(CDbl(TempDepth) > CDbl(gDepth(gNumberOfLayer - 1)), gDepth(gNumberOfLayer - 1), TempDepth)
+        TempDepth = IIf(TempDepth > gDepth(gNumberOfLayer - 1), gDepth(gNumberOfLayer - 1), TempDepth)
 
         If TempDepth < 1 Then
             TempDepth = 1
@@ -1127,9 +1117,9 @@ L0:
         Dim TemppDw, TemppDx As Double
 
         If TempDepth <= 2 Then
-            TemppDx = Exp(-4.933 + 3.811 * Log(CDbl(TempDepth)))
+            TemppDx = Exp(-4.933 + 3.811 * Log(TempDepth))
         Else
-            TemppDx = Exp(-2.727 + 0.584 * Log(CDbl(TempDepth)))
+            TemppDx = Exp(-2.727 + 0.584 * Log(TempDepth))
         End If
 
         TemppDw = TemppDx * gFluxInfiltrationRate
@@ -1203,7 +1193,7 @@ L0:
         gFluxW = 1 - gFluxK * gDeltaT - 2 * TempW
         gFluxZ = TempW - gFluxInfiltrationRate / (2 * gFluxPhi_w * gFluxRw) * (gDeltaT / gDeltaX)
 
-        'Concentrations are computed at each iteration in gC(i, aa), aa=0, ..., gNt
+        'Concentrations are computed at each iteration in gC(i, SampleIndex), SampleIndex=0, ..., gNt
         ConcentrationDim(SimulationData.gNx, NumberOfPoints + 1)
 
         ReDim mCwMicroInit(SimulationData.gNx)
@@ -1236,8 +1226,8 @@ L0:
         Else
             ReDim CurrentC(SimulationData.gNx)
             ReDim CurrentCFlux(SimulationData.gNx)
-            ReDim Cw0(SimulationData.gNx)
-            ReDim CwTemp(SimulationData.gNx)
+            ReDim CLx(SimulationData.gNx)
+            ReDim CLxFlux(SimulationData.gNx)
 
             For i = 0 To SimulationData.gNx
 
@@ -1259,37 +1249,37 @@ L0:
                 i = 0
                 k = 0
 
-                myCsaturated = gInfiltrationRate * gDeltaT * gC_Rainfall
-                myCsaturatedFlux = gFluxInfiltrationRate * gDeltaT * gC_Rainfall
+                InCFR = gInfiltrationRate * gDeltaT * gC_Rainfall
+                InCFRFlux = gFluxInfiltrationRate * gDeltaT * gC_Rainfall
 
-                ToteDiffusionMasse1 = gInfiltrationRate * gDeltaT * CurrentC(0)
-                ToteDiffusionMasse2 = gFluxInfiltrationRate * gDeltaT * CurrentCFlux(0)
+                OutCFR = gInfiltrationRate * gDeltaT * CurrentC(0)
+                OutCFRFlux = gFluxInfiltrationRate * gDeltaT * CurrentCFlux(0)
 
                 IntFactor1 = gDx(0) / gRw(0) * gDeltaT / (gDeltaX) ^ 2 * (CurrentC(0) - CurrentC(1))
                 FluxFactor1 = gFluxDx / gFluxRw * gDeltaT / (gDeltaX) ^ 2 * (CurrentCFlux(0) - CurrentCFlux(1))
 
                 ' Each domain gets its own flux top boundary, with its share of the rain.
-                Cw0(0) = CurrentC(0) + (myCsaturated - ToteDiffusionMasse1) / (gDeltaX * gRho(0) * gKbw(0)) - IntFactor1
-                CwTemp(0) = CurrentCFlux(0) + (myCsaturatedFlux - ToteDiffusionMasse2) / (gDeltaX * gFluxRho * gFluxKbw) - FluxFactor1
+                CLx(0) = CurrentC(0) + (InCFR - OutCFR) / (gDeltaX * gRho(0) * gKbw(0)) - IntFactor1
+                CLxFlux(0) = CurrentCFlux(0) + (InCFRFlux - OutCFRFlux) / (gDeltaX * gFluxRho * gFluxKbw) - FluxFactor1
 
                 i = 1
 
                 'The number of layers is generally small (0-6)
 
                 For k = 0 To gNumberOfLayer - 1
-                    Dim dtemp As Double
-                    dtemp = gDepth(k) / gDeltaX
-                    Do While i < dtemp - 1
+                    Dim LayerBottomNode As Double
+                    LayerBottomNode = gDepth(k) / gDeltaX
+                    Do While i < LayerBottomNode - 1
 
-                        Cw0(i) = gV(k) * CurrentC(i - 1) + gW(k) * CurrentC(i) + gZ(k) * CurrentC(i + 1)
-                        CwTemp(i) = gFluxV * CurrentCFlux(i - 1) + gFluxW * CurrentCFlux(i) + gFluxZ * CurrentCFlux(i + 1)
+                        CLx(i) = gV(k) * CurrentC(i - 1) + gW(k) * CurrentC(i) + gZ(k) * CurrentC(i + 1)
+                        CLxFlux(i) = gFluxV * CurrentCFlux(i - 1) + gFluxW * CurrentCFlux(i) + gFluxZ * CurrentCFlux(i + 1)
 
                         i = i + 1
                     Loop
 
                     If i <> SimulationData.gNx Then
-                        Cw0(i) = gV(k) * CurrentC(i - 1) + gW(k) * CurrentC(i) + gZ(k) * CurrentC(i + 1)
-                        CwTemp(i) = gFluxV * CurrentCFlux(i - 1) + gFluxW * CurrentCFlux(i) + gFluxZ * CurrentCFlux(i + 1)
+                        CLx(i) = gV(k) * CurrentC(i - 1) + gW(k) * CurrentC(i) + gZ(k) * CurrentC(i + 1)
+                        CLxFlux(i) = gFluxV * CurrentCFlux(i - 1) + gFluxW * CurrentCFlux(i) + gFluxZ * CurrentCFlux(i + 1)
 
                     End If
                     i = i + 1
@@ -1298,36 +1288,36 @@ L0:
                 i = SimulationData.gNx
                 k = gNumberOfLayer - 1
 
-                Cw0(i) = gV(k) * CurrentC(i - 1) + gW(k) * CurrentC(i) + gZ(k) * CurrentC(i)
-                CwTemp(i) = gFluxV * CurrentCFlux(i - 1) + gFluxW * CurrentCFlux(i) + gFluxZ * CurrentCFlux(i)
+                CLx(i) = gV(k) * CurrentC(i - 1) + gW(k) * CurrentC(i) + gZ(k) * CurrentC(i)
+                CLxFlux(i) = gFluxV * CurrentCFlux(i - 1) + gFluxW * CurrentCFlux(i) + gFluxZ * CurrentCFlux(i)
 
-                'Hier werden CwTemp und Cw0 gleich CurrentC und CurrentCFlux gesetzt
+                'Hier werden CurrentC und CurrentCFlux gleich CLx und CLxFlux gesetzt
                 '(weil CurrentC(i), i=0, ..., gnX gebraucht wird)
                 For ii = 0 To SimulationData.gNx
-                    CurrentC(ii) = Cw0(ii)
-                    CurrentCFlux(ii) = CwTemp(ii)
+                    CurrentC(ii) = CLx(ii)
+                    CurrentCFlux(ii) = CLxFlux(ii)
                 Next ii
 
                 'Hier werden die Werte gespeichert
                 If (j Mod TimeStep = 0) Then  'Keep only the values of certain iterations depending on Timestep
 
-                    Temp = Cw0(i)
-                    Cw0Flux = CwTemp(i)
+                    CwOut = CLx(i)
+                    CwOutFlux = CLxFlux(i)
 
                     ' gFMicro and gFMacro are the water flows of each domain over the source area.
                     ' Mass flux is the sum of each concentration times its flow.
-                    gCgw0 = (Temp * gFMicro + Cw0Flux * gFMacro) / gVolGW    'added on 08/13/07
-                    SimulationData.gFlux(aa) = ((Temp * gFMicro + Cw0Flux * gFMacro) * 1000 * YEARINSECONDS) ' mg / year
+                    gCgw0 = (CwOut * gFMicro + CwOutFlux * gFMacro) / gVolGW    'added on 08/13/07
+                    SimulationData.gFlux(SampleIndex) = ((CwOut * gFMicro + CwOutFlux * gFMacro) * 1000 * YEARINSECONDS) ' mg / year
 
                     ' The water-content-weighted mix of both domains is the concentration reaching
                     ' groundwater. For example, share 0.1, φw 0.3 and 0.2, C 1 and 5 give (0.27 +
                     ' 0.1) / 0.29 ≈ 1.28.
-                    SimulationData.gConcGW0(aa) = ((1 - gPercentSoil) * gPhi_w(gNumberOfLayer - 1) * Temp + gPercentSoil * gFluxPhi_w * Cw0Flux) / ((1 - gPercentSoil) * gPhi_w(gNumberOfLayer - 1) + gPercentSoil * gFluxPhi_w)
+                    SimulationData.gConcGW0(SampleIndex) = ((1 - gPercentSoil) * gPhi_w(gNumberOfLayer - 1) * CwOut + gPercentSoil * gFluxPhi_w * CwOutFlux) / ((1 - gPercentSoil) * gPhi_w(gNumberOfLayer - 1) + gPercentSoil * gFluxPhi_w)
 
-                    SimulationData.gConcGWSource(aa) = gCgw0
-                    SimulationData.gConcGW_Array(aa) = gCgw0 / 4 * gErrCoef
+                    SimulationData.gConcGWSource(SampleIndex) = gCgw0
+                    SimulationData.gConcGW_Array(SampleIndex) = gCgw0 / 4 * gErrCoef
 
-                    ProgressBar.Value = aa
+                    ProgressBar.Value = SampleIndex
 
                     'Do Events:
                     Dim TimeEstimated As Double
@@ -1335,10 +1325,10 @@ L0:
                     Dim TotalSeconds As Double
 
                     'Evaluation of the estimated time
-                    TotalSeconds = (Now - sngStart).TotalSeconds
+                    TotalSeconds = (Now - StartTime).TotalSeconds
 
-                    If aa > 0 Then
-                        TimeEstimated = (NumberOfPoints - aa) * TotalSeconds / aa
+                    If SampleIndex > 0 Then
+                        TimeEstimated = (NumberOfPoints - SampleIndex) * TotalSeconds / SampleIndex
 
                         TimeInterval = New System.TimeSpan(CLng(TimeEstimated) * 10000000)
 
@@ -1357,26 +1347,26 @@ L0:
                             k = k + 1
                         End If
 
-                        ConcentrationFlux(i, aa + 1, Cw0(i), CwTemp(i), k)
+                        ConcentrationFlux(i, SampleIndex + 1, CLx(i), CLxFlux(i), k)
 
                     Next i
 
-                    aa = aa + 1
+                    SampleIndex = SampleIndex + 1
 
                 End If
 
             Next j
 
-            Temp = Cw0(SimulationData.gNx)
-            Cw0Flux = CwTemp(SimulationData.gNx)
+            CwOut = CLx(SimulationData.gNx)
+            CwOutFlux = CLxFlux(SimulationData.gNx)
 
-            gCgw0 = (Temp * gFMicro + Cw0Flux * gFMacro) / gVolGW
+            gCgw0 = (CwOut * gFMicro + CwOutFlux * gFMacro) / gVolGW
             'Save the last value
-            SimulationData.gFlux(aa) = (Temp * gFMicro + Cw0Flux * gFMacro) * 1000 * YEARINSECONDS ' mg / year
-            SimulationData.gConcGW0(aa) = ((1 - gPercentSoil) * gPhi_w(gNumberOfLayer - 1) * Temp + gPercentSoil * gFluxPhi_w * Cw0Flux) / ((1 - gPercentSoil) * gPhi_w(gNumberOfLayer - 1) + gPercentSoil * gFluxPhi_w)
+            SimulationData.gFlux(SampleIndex) = (CwOut * gFMicro + CwOutFlux * gFMacro) * 1000 * YEARINSECONDS ' mg / year
+            SimulationData.gConcGW0(SampleIndex) = ((1 - gPercentSoil) * gPhi_w(gNumberOfLayer - 1) * CwOut + gPercentSoil * gFluxPhi_w * CwOutFlux) / ((1 - gPercentSoil) * gPhi_w(gNumberOfLayer - 1) + gPercentSoil * gFluxPhi_w)
 
-            SimulationData.gConcGWSource(aa) = gCgw0
-            SimulationData.gConcGW_Array(aa) = gCgw0 / 4 * gErrCoef
+            SimulationData.gConcGWSource(SampleIndex) = gCgw0
+            SimulationData.gConcGW_Array(SampleIndex) = gCgw0 / 4 * gErrCoef
 
             SimulationData.gTimeStep = TimeStep
 
@@ -1552,16 +1542,14 @@ L0:
     End Sub
 
 
-    Sub ConcentrationFlux(ByVal intX As Integer, ByVal intT As Integer, ByVal dblCwMicro As Double, ByVal dblCwMacro As Double, ByVal intLayerIndex As Integer)
+    Sub ConcentrationFlux(ByVal intX As Integer, ByVal intT As Integer, ByVal CwMicro As Double, ByVal CwMacro As Double, ByVal intLayerIndex As Integer)
         On Error GoTo L0
         'this routine completes also the boundary conditions
 
-        Dim CwMicro As Double = dblCwMicro
         Dim CtotMicro As Double = gKbw(intLayerIndex) * CwMicro
         Dim CsMicro As Double = gKd(intLayerIndex) * CwMicro
         Dim CaMicro As Double = gKh * CwMicro
 
-        Dim CwMacro As Double = dblCwMacro
         Dim CtotMacro As Double = gFluxKbw * CwMacro
         Dim CsMacro As Double = gFluxKd * CwMacro
         Dim CaMacro As Double = gKh * CwMacro
@@ -1888,8 +1876,8 @@ L0:
 
     Function Erf0_1(ByVal x As Double) As Double
         Dim m As Long
-        Dim temp As Double
-        Dim temp1, temp2 As Double
+        Dim term As Double
+        Dim numerator, denominator As Double
 
         Erf0_1 = 0
         m = 0
@@ -1897,12 +1885,12 @@ L0:
         ' Terms m = 0…16 of the erf Taylor series are summed. For |x| < 1 the first dropped term
         ' is below x^35/(35·16!) ≈ 1.4e-15.
         Do
-            temp1 = x ^ (2 * m + 1)
+            numerator = x ^ (2 * m + 1)
 
-            temp2 = (2 * m + 1) * Fact(m)
-            temp = (-1) ^ m * temp1 / temp2
+            denominator = (2 * m + 1) * Fact(m)
+            term = (-1) ^ m * numerator / denominator
 
-            Erf0_1 = Erf0_1 + temp
+            Erf0_1 = Erf0_1 + term
 
             m = m + 1
 
@@ -1913,7 +1901,7 @@ L0:
 
     Function ConcentrationInitiale() As Boolean
         On Error GoTo L0
-        Dim dblDepth, dblCtot_Sum As Double
+        Dim dblDepth, dblMassMean As Double
         Dim k, ii, ik, i, j, jk As Integer
         Dim blnSolubility As Boolean
 
@@ -1977,13 +1965,13 @@ L0:
 
             ' This is the averaged mass per volume. Each node's Ctot is then that value divided by
             ' its own layer density, so the total mass is unchanged.
-            dblCtot_Sum = dblSum / (jk - ik + 1)
+            dblMassMean = dblSum / (jk - ik + 1)
 
             gIsol1 = SimulationData.gNx
 
             For i = ik To jk
                 ii = WhichLayer(i)
-                gCtot(i, 0) = dblCtot_Sum / gRho(ii)
+                gCtot(i, 0) = dblMassMean / gRho(ii)
                 ConcentrationTot(i, 0, gCtot(i, 0), ii)
                 If gCtot(i, 0) / gKbw(ii) >= gCsolubility Then
                     ConcentrationInitiale = False
@@ -2101,28 +2089,28 @@ L0:
         'Evaluate and execute Transfer (Diffusion) function in groundwater
         TransferConstants(gXobs, gYobs, gZobs)
 
-        Dim gFgw As Double  'Flux in groundwater
+        Dim Fgw As Double  'Flux in groundwater
 
-        gFgw = gVgw * gGWn * gZs * Sqrt(gGWA)
+        Fgw = gVgw * gGWn * gZs * Sqrt(gGWA)
 
         If intCalculType = 0 Then 'Soil Water Transfer
-            Dim gF_Rainfall As Double 'Masse of pollutants transported with rainfall
+            Dim FRainfall As Double 'Water flow of the rainfall over the source area
 
-            gF_Rainfall = gInfiltrationRate * gGWA
+            FRainfall = gInfiltrationRate * gGWA
 
             ' The larger of recharge flow and diffusive groundwater uptake sets the outflow. Only
             ' when uptake is larger does the bottom node take the extra diffusion loss.
-            If gF_Rainfall > gFgw Then
-                gFcompare = gF_Rainfall
+            If FRainfall > Fgw Then
+                gFcompare = FRainfall
                 gTransferDiffusion = False ' set on false because Darcy's law is considered
 
             Else
-                gFcompare = gFgw
+                gFcompare = Fgw
                 gTransferDiffusion = True
             End If
         Else     'Soil Air Transfer
             'Diffusion is only considered
-            gFcompare = gFgw
+            gFcompare = Fgw
             gTransferDiffusion = True
         End If
 
@@ -2477,7 +2465,7 @@ L0:
 L0:
     End Sub
 
-    Sub DispersionDiffusionCoef(ByVal dblMpollutant As Double, ByRef dblDensity() As Double)
+    Sub DispersionDiffusionCoef(ByVal dblMpollutant As Double, ByRef dblPorosity() As Double)
         On Error GoTo L0
         Dim i As Integer
         ' Reference diffusivities are scaled by the square root of the molar-mass ratio. The
@@ -2489,8 +2477,8 @@ L0:
         ReDim gDw_eff(gNumberOfLayer - 1)
         For i = 0 To gNumberOfLayer - 1
             ' convert to m^2 / s
-            gDa_eff(i) = Cm2toM2 * gDa * gPhi_a(i) ^ (10 / 3) / (dblDensity(i) ^ 2)
-            gDw_eff(i) = Cm2toM2 * gDw * gPhi_w(i) ^ (10 / 3) / (dblDensity(i) ^ 2)
+            gDa_eff(i) = Cm2toM2 * gDa * gPhi_a(i) ^ (10 / 3) / (dblPorosity(i) ^ 2)
+            gDw_eff(i) = Cm2toM2 * gDw * gPhi_w(i) ^ (10 / 3) / (dblPorosity(i) ^ 2)
         Next i
 L0:
     End Sub
@@ -2508,7 +2496,7 @@ L0:
         TempDepth = dblInfiltrationRate * dblTime / (dblMeanRw * dblPhi_w_mean)
 
 
-        If CDbl(TempDepth) > CDbl(dblDistance) Then  'In this case, depth is deeper than the contaminated profile zone
+        If TempDepth > dblDistance Then  'In this case, depth is deeper than the contaminated profile zone
             TempDepth = dblDistance
         End If
 
@@ -2521,9 +2509,9 @@ L0:
         ' The two branches meet near 2 m (≈ 0.10). For example, 1 m gives ≈ 0.0072 and 10 m gives
         ' ≈ 0.25.
         If TempDepth <= 2 Then
-            TemppDx = Exp(-4.933 + 3.811 * Log(CDbl(TempDepth)))
+            TemppDx = Exp(-4.933 + 3.811 * Log(TempDepth))
         Else
-            TemppDx = Exp(-2.727 + 0.584 * Log(CDbl(TempDepth)))
+            TemppDx = Exp(-2.727 + 0.584 * Log(TempDepth))
         End If
 
         TemppDw = TemppDx * dblInfiltrationRate
@@ -2628,11 +2616,8 @@ L0:
         If intCalculType = 0 Then
             'Mapping Soil-Water-Transport
 
-            Dim Temp As Double
-
-            Temp = gKbw(0) * (gRho(0) / gPhi_w(0))
             'Calculations at the top layer:
-            Dt1 = DeltaX * Temp / (gInfiltrationRate / gPhi_w(0))
+            Dt1 = DeltaX * (gKbw(0) * (gRho(0) / gPhi_w(0))) / (gInfiltrationRate / gPhi_w(0))
             dblDepth = gDepth(gNumberOfLayer - 1)
 
             If dblDepth <= 2 Then
@@ -2690,10 +2675,6 @@ L0:
 
         Return i
 
-    End Function
-
-    Function LoadResString(ByVal index As Integer) As String
-        Return ""
     End Function
 
 #End Region
