@@ -150,7 +150,6 @@ Public Module Globals
         Public gNumberOfPoints As Long
         Public gTimeStep As Long
         Public dblDelay As Double
-        Public gDeltaT As Double
         Public gConcGW_Array As Double()
         Public gConcProfilesCtot As Double(,)
         Public gConcProfilesCs As Double(,)

@@ -1088,7 +1088,6 @@ Partial Class frmGraph
     Friend WithEvents FrmGraphBindingSource As System.Windows.Forms.BindingSource
     Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents rtbTiefe1 As TransSim.RichTextBoxEx
     Friend WithEvents txtNone As System.Windows.Forms.TextBox
     Friend WithEvents lblModel As System.Windows.Forms.Label
     Friend WithEvents myInfoBox As System.Windows.Forms.Label

@@ -27,8 +27,7 @@ Public Class frmGraph
     ''' This is the smallest X (time) among the time series. It starts at 1e99 so the first series
     ''' replaces it, and it only ever decreases.
     ''' </summary>
-    Private myConcMin As Double = 1.0e99
-    Private myModels As TransSim.TransSimDataSet.tblModelDataTable
+    Private myTimeMin As Double = 1.0e99
 
     ''' <summary>
     ''' The print fields below keep their state between the PrintPage calls of one print job;
@@ -269,7 +268,7 @@ Public Class frmGraph
             .BorderDashStyle = ChartDashStyle.DashDotDot
             .BorderWidth = 1
             ' Areas are visited in the designer's order: ChartGW0, ChartFlux, ChartSource,
-            ' ChartTransfer, ChartProfil. myConcMin is never reset here, so every time axis starts
+            ' ChartTransfer, ChartProfil. myTimeMin is never reset here, so every time axis starts
             ' at the smallest X seen in any time series so far.
             For Each myArea As ChartArea In .ChartAreas
                 Select Case myArea.Name
@@ -289,7 +288,7 @@ Public Class frmGraph
                         myChart.Legends(mySeries.Legend).LegendStyle = DataVisualization.Charting.LegendStyle.Row
                         myChart.Legends(mySeries.Legend).Position = New ElementPosition(myArea.Position.X, myArea.Position.Y - 10, myArea.Position.Width, 15)
 
-                        ' FormatChartArea runs after SetSeries so that myConcMin already includes
+                        ' FormatChartArea runs after SetSeries so that myTimeMin already includes
                         ' this series' first X value.
                         FormatChartArea(myArea)
                         myArea.AxisX.Title = Globals.myRM.GetString("strChartAxisTime")
@@ -333,11 +332,11 @@ Public Class frmGraph
 
     Private Sub FormatChartArea(ByVal myArea As ChartArea)
         myArea.Area3DStyle.Enable3D = False
-        ' The minimum is set to 0 first; time charts then overwrite it with myConcMin, while
+        ' The minimum is set to 0 first; time charts then overwrite it with myTimeMin, while
         ' profile charts keep 0.
         myArea.AxisX.Minimum = 0.0
         If Not myArea.Name = "ChartProfil" Then
-            myArea.AxisX.Minimum = myConcMin
+            myArea.AxisX.Minimum = myTimeMin
             myArea.AxisY.LabelStyle.Format = "0.0E+00"
             myArea.Position.Width = 45.0
         Else
@@ -365,18 +364,16 @@ Public Class frmGraph
         With mySeries
             ' This adds gNumberOfPoints + 1 points (index 0 to gNumberOfPoints inclusive), so
             ' myData needs at least that many entries. With no points the series stays empty and
-            ' myConcMin is left untouched.
+            ' myTimeMin is left untouched.
             If mySimulationData.gNumberOfPoints > 0 Then
-                Dim myOutput As Double
                 For myIndex As Integer = 0 To mySimulationData.gNumberOfPoints
                     ' The run is spread evenly over ScenarioTime years; e.g. with ScenarioTime 100
                     ' and 200 points, index 50 gives 25 years plus Xoffset.
-                    myOutput = myModelData.ScenarioTime * myIndex / mySimulationData.gNumberOfPoints + Xoffset
-                    .Points.AddXY(myOutput, myData(myIndex))
+                    .Points.AddXY(myModelData.ScenarioTime * myIndex / mySimulationData.gNumberOfPoints + Xoffset, myData(myIndex))
                 Next
                 ' X rises with the index, so the minimum X is the first point, Xoffset.
                 If Not .Points.FindMinByValue("X", 0) Is Nothing Then
-                    If .Points.FindMinByValue("X", 0).XValue < myConcMin Then myConcMin = .Points.FindMinByValue("X", 0).XValue
+                    If .Points.FindMinByValue("X", 0).XValue < myTimeMin Then myTimeMin = .Points.FindMinByValue("X", 0).XValue
                 End If
             End If
         End With
@@ -414,7 +411,6 @@ Public Class frmGraph
         Dim myColors As String() = {"Black", "Gold", "DarkGreen", "Aqua", "Magenta", _
                                     "DeepSkyBlue", "DarkGoldenrod", "Pink", "Navy", "Lime", "Red"}
         Dim iStep As Integer
-        myConcMax = 0.0
         '1st remove old profiles
         For i As Integer = myChart.Series.Count - 1 To 0 Step -1
             If myChart.Series(i).ChartArea = "ChartProfil" Then
@@ -429,21 +425,21 @@ Public Class frmGraph
         ' 0, 20, …, 200. Below 10 points the step is 0 and all eleven profiles show column 0.
         iStep = Int(mySimulationData.gNumberOfPoints / 10)
         For ii As Integer = 0 To 10
-            Dim mySeries2 As DataVisualization.Charting.Series = SetProfileSeries(myData, iStep * ii)
-            myChart.Series.Add(mySeries2)
-            mySeries2.Legend = "LegendProfil"
-            mySeries2.ChartArea = "ChartProfil"
-            mySeries2.ChartType = DataVisualization.Charting.SeriesChartType.Line
+            Dim mySeries As DataVisualization.Charting.Series = SetProfileSeries(myData, iStep * ii)
+            myChart.Series.Add(mySeries)
+            mySeries.Legend = "LegendProfil"
+            mySeries.ChartArea = "ChartProfil"
+            mySeries.ChartType = DataVisualization.Charting.SeriesChartType.Line
             ' The initial profile is drawn thicker.
             If ii = 0 Then
-                mySeries2.BorderWidth = 3
+                mySeries.BorderWidth = 3
             Else
-                mySeries2.BorderWidth = 1
+                mySeries.BorderWidth = 1
             End If
             ' The legend label is ii tenths of ScenarioTime, e.g. "30" for ii = 3 with
             ' ScenarioTime 100.
-            mySeries2.Name = (ii * myModelData.ScenarioTime / 10) & " " & Globals.myRM.GetString("strLegendYears")
-            mySeries2.Color = Color.FromName(myColors(ii))
+            mySeries.Name = (ii * myModelData.ScenarioTime / 10) & " " & Globals.myRM.GetString("strLegendYears")
+            mySeries.Color = Color.FromName(myColors(ii))
         Next
     End Sub
 
@@ -654,15 +650,12 @@ Public Class frmGraph
         Dim colPos(myGridView.Columns.Count) As Integer
         Dim ColWidths(myGridView.Columns.Count) As Integer
         Dim ColTypes As New ArrayList()
-        Dim TotalColumnWidths As Integer = 0
-        Dim nColwidth As Integer
         Dim nTopOffset As Integer = myTop
         Dim nLeftOffset As Integer = myLeft
 
         Dim Btn As New Button()
         Dim ChkB As New CheckBox()
         Dim Image As Bitmap
-        Dim CellString As String
 
         ' Grids are told apart by Name. The matching header is printed again on every page the
         ' grid continues on, with the "continued" suffix once nRowPos > 0.
@@ -672,23 +665,13 @@ Public Class frmGraph
             nTopOffset = PrintSchadstoff(nTopOffset, e) + 20
         End If
 
-        Dim CenterAlign As New StringFormat()
-        ' Despite the name, text is right-aligned, vertically centered and cut with an ellipsis
-        ' when it is too wide.
-        CenterAlign.Alignment = StringAlignment.Far
-        CenterAlign.LineAlignment = StringAlignment.Center
-        CenterAlign.Trimming = StringTrimming.EllipsisCharacter
-
-        Dim CenterAlign2 As New StringFormat()
-        CenterAlign2.LineAlignment = StringAlignment.Center
-        CenterAlign2.FormatFlags = StringFormatFlags.NoWrap
-        CenterAlign2.Trimming = StringTrimming.EllipsisCharacter
+        Dim RightAlign As New StringFormat()
+        ' Text is right-aligned, vertically centered and cut with an ellipsis when it is too wide.
+        RightAlign.Alignment = StringAlignment.Far
+        RightAlign.LineAlignment = StringAlignment.Center
+        RightAlign.Trimming = StringTrimming.EllipsisCharacter
 
         ColTypes.Clear()
-
-        For Each GridCol As DataGridViewColumn In myGridView.Columns
-            TotalColumnWidths += GridCol.Width
-        Next
 
         i = 0
         For Each GridCol As DataGridViewColumn In myGridView.Columns
@@ -705,7 +688,7 @@ Public Class frmGraph
         If myGridView.ColumnHeadersVisible Then
             i = 0
             For Each GridCol As DataGridViewColumn In myGridView.Columns
-                e.Graphics.DrawString(GridCol.HeaderText, GridCol.InheritedStyle.Font, New SolidBrush(GridCol.InheritedStyle.ForeColor), New RectangleF(colPos(i), nTopOffset, ColWidths(i), nTotalHeight), CenterAlign)
+                e.Graphics.DrawString(GridCol.HeaderText, GridCol.InheritedStyle.Font, New SolidBrush(GridCol.InheritedStyle.ForeColor), New RectangleF(colPos(i), nTopOffset, ColWidths(i), nTotalHeight), RightAlign)
                 i += 1
             Next
             nTopOffset += nTotalHeight
@@ -749,7 +732,7 @@ Public Class frmGraph
                 If ColTypes.Item(i) Is GetType(DataGridViewTextBoxColumn) OrElse ColTypes.Item(i) Is GetType(DataGridViewLinkColumn) Then
                     ' A DBNull value prints as an empty string.
                     Using myBrush As New SolidBrush(GridCell.InheritedStyle.ForeColor)
-                        e.Graphics.DrawString(GridCell.Value.ToString, GridCell.InheritedStyle.Font, myBrush, New RectangleF(colPos(i), nTopOffset, ColWidths(i), nTotalHeight), CenterAlign)
+                        e.Graphics.DrawString(GridCell.Value.ToString, GridCell.InheritedStyle.Font, myBrush, New RectangleF(colPos(i), nTopOffset, ColWidths(i), nTotalHeight), RightAlign)
                     End Using
 
                 ElseIf ColTypes.Item(i) Is GetType(DataGridViewButtonColumn) Then
@@ -770,7 +753,7 @@ Public Class frmGraph
                     If Not GridCell.Value Is Nothing Then
                         ' FormattedValue prints the display text (USCS or ConcType) rather than
                         ' the stored ID; an empty value leaves the cell blank.
-                        e.Graphics.DrawString(GridCell.FormattedValue.ToString, GridCell.InheritedStyle.Font, New SolidBrush(GridCell.InheritedStyle.ForeColor), New RectangleF(colPos(i), nTopOffset, ColWidths(i), nTotalHeight), CenterAlign)
+                        e.Graphics.DrawString(GridCell.FormattedValue.ToString, GridCell.InheritedStyle.Font, New SolidBrush(GridCell.InheritedStyle.ForeColor), New RectangleF(colPos(i), nTopOffset, ColWidths(i), nTotalHeight), RightAlign)
                     End If
                 ElseIf ColTypes.Item(i) Is GetType(DataGridViewImageColumn) Then
                     Dim imageCell As DataGridViewImageCell = GridCell
@@ -892,10 +875,9 @@ Public Class frmGraph
     End Sub
 
     Private Sub ToolStripComboBoxConcentration_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripComboBoxConcentration.SelectedIndexChanged
-        Dim mySelectedIndex = Me.ToolStripComboBoxConcentration.SelectedIndex
         ' Indices follow the four designer items in order Ctot, Cs, Cw, Ca, and the profile axis
         ' title is taken from the item text.
-        Select Case mySelectedIndex
+        Select Case Me.ToolStripComboBoxConcentration.SelectedIndex
             Case 0
                 DrawProfiles(myChart, Me.mySimulationData.gConcProfilesCtot)
             Case 1
