@@ -171,9 +171,9 @@ Public Class frmDatabase
         ' Mono's grid deletes the selected row on the Delete key without raising UserDeletingRow: the check
         ' runs here, and a refused row is unselected, so the key deletes nothing.
         If (e.KeyCode = Keys.Delete AndAlso dgvPollutant.SelectedRows.Count = 1 AndAlso Not dgvPollutant.SelectedRows(0).IsNewRow) Then
-            Dim deleting As New DataGridViewRowCancelEventArgs(dgvPollutant.SelectedRows(0))
-            dgvPollutant_UserDeletingRow(sender, deleting)
-            If deleting.Cancel Then
+            Dim deletingArgs As New DataGridViewRowCancelEventArgs(dgvPollutant.SelectedRows(0))
+            dgvPollutant_UserDeletingRow(sender, deletingArgs)
+            If deletingArgs.Cancel Then
                 dgvPollutant.ClearSelection()
                 e.Handled = True
             End If

@@ -166,14 +166,4 @@ Partial Public Class frmMain
 
     End Sub
 
-
-    Private Sub FillByToolStripButton_Click(sender As System.Object, e As System.EventArgs)
-        Try
-            Me.TblSoilTypeTableAdapter.Fill(Me.TransSimDataSet.tblSoilType)
-        Catch ex As System.Exception
-            System.Windows.Forms.MessageBox.Show(ex.Message)
-        End Try
-
-    End Sub
-
 End Class

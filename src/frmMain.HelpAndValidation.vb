@@ -74,24 +74,24 @@ Partial Public Class frmMain
     End Sub
 
     ''' <summary>
-    ''' Accepts only a number from 0 to 1 inclusive; empty text is rejected. myCancel starts True
+    ''' Accepts only a number from 0 to 1 inclusive; empty text is rejected. myValid starts True
     ''' and is cleared on any failure, so True means the value passed.
     ''' </summary>
     Private Sub Validate_0to1(ByVal sender As System.Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles SceInfiltrationTextBox.Validating, _
         GWFocTextBox.Validating, ScePFInfiltrationTextBox.Validating, ScePFFluxFocTextBox.Validating, ScePFSoilTextBox.Validating
-        Dim myCancel As Boolean = True
-        If CType(sender, TextBox).Text = "" Then myCancel = False
-        If Not IsNumeric(CType(sender, TextBox).Text) Then myCancel = False
+        Dim myValid As Boolean = True
+        If CType(sender, TextBox).Text = "" Then myValid = False
+        If Not IsNumeric(CType(sender, TextBox).Text) Then myValid = False
         If IsNumeric(CType(sender, TextBox).Text) Then
             ' The text is converted to Double for the comparison; the IsNumeric test above keeps
             ' that conversion from failing.
-            If CType(sender, TextBox).Text < 0 Or CType(sender, TextBox).Text > 1 Then myCancel = False
+            If CType(sender, TextBox).Text < 0 Or CType(sender, TextBox).Text > 1 Then myValid = False
         End If
 
         ' On failure: error icon, red background, focus back to the control, and its tab is
         ' brought forward. The tab switch only happens when the control sits directly on a
         ' TabPage; inside a GroupBox the tab stays as it is.
-        If Not myCancel Then
+        If Not myValid Then
             myErrProvider.SetError(CType(sender, TextBox), myRM.GetString("strValueBetween0And1"))
             CType(sender, TextBox).BackColor = Color.Tomato
             CType(sender, TextBox).Focus()
@@ -108,14 +108,14 @@ Partial Public Class frmMain
     ''' </summary>
     Private Sub Validate_gt0(ByVal sender As System.Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles SceTimeTextBox.Validating, _
         GWvTextBox.Validating, ScePrecipitationTextBox.Validating, ContAreaTextBox.Validating, GWMixZoneTextBox.Validating
-        Dim myCancel As Boolean = True
-        If CType(sender, TextBox).Text = "" Then myCancel = False
-        If Not IsNumeric(CType(sender, TextBox).Text) Then myCancel = False
+        Dim myValid As Boolean = True
+        If CType(sender, TextBox).Text = "" Then myValid = False
+        If Not IsNumeric(CType(sender, TextBox).Text) Then myValid = False
         If IsNumeric(CType(sender, TextBox).Text) Then
-            If CType(sender, TextBox).Text <= 0 Then myCancel = False
+            If CType(sender, TextBox).Text <= 0 Then myValid = False
         End If
 
-        If Not myCancel Then
+        If Not myValid Then
             myErrProvider.SetError(CType(sender, TextBox), myRM.GetString("strValueGreater0"))
             CType(sender, TextBox).BackColor = Color.Tomato
             CType(sender, TextBox).Focus()
@@ -132,14 +132,14 @@ Partial Public Class frmMain
     Private Sub Validate_geq0(ByVal sender As System.Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles SceXobsTextBox.Validating, _
         SceZobsTextBox.Validating, ScePFFluxKdTextBox.Validating, GWKdTextBox.Validating, _
         ContPrecipitationTextBox.Validating, SceTimeTextBox.Validating, SceYobsTextBox.Validating, GWWkTextBox.Validating
-        Dim myCancel As Boolean = True
-        If CType(sender, TextBox).Text = "" Then myCancel = False
-        If Not IsNumeric(CType(sender, TextBox).Text) Then myCancel = False
+        Dim myValid As Boolean = True
+        If CType(sender, TextBox).Text = "" Then myValid = False
+        If Not IsNumeric(CType(sender, TextBox).Text) Then myValid = False
         If IsNumeric(CType(sender, TextBox).Text) Then
-            If CType(sender, TextBox).Text < 0 Then myCancel = False
+            If CType(sender, TextBox).Text < 0 Then myValid = False
         End If
 
-        If Not myCancel Then
+        If Not myValid Then
             myErrProvider.SetError(CType(sender, TextBox), myRM.GetString("strValueGreaterEqual0"))
             CType(sender, TextBox).BackColor = Color.Tomato
             CType(sender, TextBox).Focus()
@@ -154,12 +154,12 @@ Partial Public Class frmMain
     ''' Accepts any number; only empty or non-numeric text is rejected.
     ''' </summary>
     Private Sub Validate_numeric(ByVal sender As System.Object, ByVal e As System.ComponentModel.CancelEventArgs)
-        Dim myCancel As Boolean = True
+        Dim myValid As Boolean = True
 
-        If CType(sender, TextBox).Text = "" Then myCancel = False
-        If Not IsNumeric(CType(sender, TextBox).Text) Then myCancel = False
+        If CType(sender, TextBox).Text = "" Then myValid = False
+        If Not IsNumeric(CType(sender, TextBox).Text) Then myValid = False
 
-        If Not myCancel Then
+        If Not myValid Then
             myErrProvider.SetError(CType(sender, TextBox), myRM.GetString("strMissingValue"))
             CType(sender, TextBox).BackColor = Color.Tomato
             CType(sender, TextBox).Focus()
@@ -173,10 +173,10 @@ Partial Public Class frmMain
     ''' The model name must not be empty; any text is accepted.
     ''' </summary>
     Private Sub Validate_empty(ByVal sender As System.Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles ModelNameTextBox.Validating
-        Dim myCancel As Boolean = True
-        If CType(sender, TextBox).Text = "" Then myCancel = False
+        Dim myValid As Boolean = True
+        If CType(sender, TextBox).Text = "" Then myValid = False
 
-        If Not myCancel Then
+        If Not myValid Then
             myErrProvider.SetError(CType(sender, TextBox), myRM.GetString("strMissingName"))
             CType(sender, TextBox).BackColor = Color.Tomato
             CType(sender, TextBox).Focus()
@@ -188,12 +188,12 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub Validate_emptyList(ByVal sender As System.Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles ContaminantNameComboBox.Validating, SceTypeComboBox.Validating, ScePFLayerNameComboBox.Validating, IDSoilTypeComboBox.Validating
-        Dim myCancel As Boolean = True
+        Dim myValid As Boolean = True
         ' Nothing or -1 means no selection. Or evaluates both sides, and CInt(Nothing) yields 0,
         ' so a missing selection does not throw here.
-        If CType(sender, ComboBox).SelectedValue Is Nothing Or CInt(CType(sender, ComboBox).SelectedValue) = -1 Then myCancel = False
+        If CType(sender, ComboBox).SelectedValue Is Nothing Or CInt(CType(sender, ComboBox).SelectedValue) = -1 Then myValid = False
 
-        If Not myCancel Then
+        If Not myValid Then
             myErrProvider.SetError(CType(sender, ComboBox), myRM.GetString("strSelectValue"))
             CType(sender, ComboBox).BackColor = Color.Tomato
             CType(sender, ComboBox).Focus()
@@ -296,16 +296,16 @@ Partial Public Class frmMain
                     myResult = myErrProvider.GetError(myControl) = ""
 
                     If myControl.Controls.Count > 0 Then
-                        For Each myContainer As Control In myControl.Controls
-                            myContainer.Select()
-                            If myResult And myContainer.Enabled And (TypeOf myContainer Is TextBox Or TypeOf myContainer Is ComboBox) Then
+                        For Each myChild As Control In myControl.Controls
+                            myChild.Select()
+                            If myResult And myChild.Enabled And (TypeOf myChild Is TextBox Or TypeOf myChild Is ComboBox) Then
                                 ' Moves focus off the child so its own Validating runs before its
                                 ' error is read.
-                                Me.SelectNextControl(myContainer, True, True, True, True)
-                                myResult = myErrProvider.GetError(myContainer) = ""
+                                Me.SelectNextControl(myChild, True, True, True, True)
+                                myResult = myErrProvider.GetError(myChild) = ""
                             End If
-                            If (myResult And TypeOf myContainer Is DataGridView) Then
-                                myResult = CheckDataGridView(CType(myContainer, DataGridView))
+                            If (myResult And TypeOf myChild Is DataGridView) Then
+                                myResult = CheckDataGridView(CType(myChild, DataGridView))
                             End If
                             If Not myResult Then Return myResult
                         Next

@@ -13,11 +13,9 @@ Partial Public Class frmMain
         Call PopulateTree(0)
 
         'Translate comboboxes
-        Dim strStartUI As String
         ' Throws if myUICult is shorter than two characters. A culture other than de or fr keeps
         ' the designer's DisplayMember and ImageList.
-        strStartUI = myUICult.Substring(0, 2)
-        Select Case strStartUI
+        Select Case myUICult.Substring(0, 2)
             Case "de"
                 Me.ContaminantNameComboBox.DisplayMember = "Deutsch"
                 Me.myTabControl.ImageList = Me.myImageList

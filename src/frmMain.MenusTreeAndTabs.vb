@@ -44,10 +44,8 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub BeispielmodelleWiederherstellenToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles BeispielmodelleWiederherstellenToolStripMenuItem.Click
-        Dim myResult As MsgBoxResult
         ' Answering No leaves every table untouched.
-        myResult = MsgBox(myRM.GetString("strOverwriteExampleModels"), MsgBoxStyle.YesNo, My.Application.Info.Title)
-        If myResult = MsgBoxResult.No Then Exit Sub
+        If MsgBox(myRM.GetString("strOverwriteExampleModels"), MsgBoxStyle.YesNo, My.Application.Info.Title) = MsgBoxResult.No Then Exit Sub
 
         'tblModel r e s e t
         With TransSimDataSet
@@ -140,16 +138,16 @@ Français: Pollution au Per sur un site de nettoyage chimique
         End With
         TblScenarioTableAdapter.Update(TransSimDataSet.tblScenario)
 
-        ' The grid is unbound while the layer rows of models 41 and 42 are removed and rebuilt. It
+        ' The grid is unbound while the layer layerRows of models 41 and 42 are removed and rebuilt. It
         ' is rebound after the reload.
         dgvSoil.DataSource = Nothing
 
         ''tblLayer d e l e t e
-        Dim rows() As DataRow = TransSimDataSet.tblLayer.Select("IDModel=41 OR IDModel=42")
-        For i As Integer = 0 To rows.Length - 1
-            rows(i).Delete()
+        Dim layerRows() As DataRow = TransSimDataSet.tblLayer.Select("IDModel=41 OR IDModel=42")
+        For i As Integer = 0 To layerRows.Length - 1
+            layerRows(i).Delete()
         Next
-        ' Update must run before AcceptChanges. AcceptChanges removes deleted rows from the table,
+        ' Update must run before AcceptChanges. AcceptChanges removes deleted layerRows from the table,
         ' and their DELETE would then never reach the database.
         TblLayerTableAdapter.Update(TransSimDataSet.tblLayer)
         TransSimDataSet.tblLayer.AcceptChanges()
@@ -179,9 +177,9 @@ Français: Pollution au Per sur un site de nettoyage chimique
         TblContaminationLayersBindingSource.EndEdit()
         dgvContamination.EndEdit()
 
-        Dim rows1() As DataRow = TransSimDataSet.tblContaminationLayers.Select("IDModel=41 OR IDModel=42")
-        For i As Integer = 0 To rows1.Length - 1
-            rows1(i).Delete()
+        Dim contaminationLayerRows() As DataRow = TransSimDataSet.tblContaminationLayers.Select("IDModel=41 OR IDModel=42")
+        For i As Integer = 0 To contaminationLayerRows.Length - 1
+            contaminationLayerRows(i).Delete()
         Next
         TblContaminationLayersTableAdapter.Update(TransSimDataSet.tblContaminationLayers)
         TransSimDataSet.tblContaminationLayers.AcceptChanges()
@@ -224,10 +222,6 @@ Français: Pollution au Per sur un site de nettoyage chimique
 
     Private Sub BeispieleToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles BeispieleMenuItem.Click
         Process.Start(System.AppDomain.CurrentDomain.BaseDirectory & "Files\" & myUICult & "\Anwendungsbeispiele" & CStr(IIf(myUICult = "fr-CH", "_f", "")) & ".pdf")
-    End Sub
-
-    Private Sub ToolStripMenuItem2_Click(sender As Object, e As EventArgs)
-        Process.Start(System.AppDomain.CurrentDomain.BaseDirectory & "Files\" & myUICult & "\Handbuch" & CStr(IIf(myUICult = "fr-CH", "_f", "")) & ".pdf")
     End Sub
 
     Private Sub ToolStripMenuItem3_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem3.Click
@@ -305,7 +299,7 @@ Français: Pollution au Per sur un site de nettoyage chimique
     Private Sub PopulateTree(Optional myTag As Long = 0)
         Dim myMainNode As New TreeNode
         Dim mySubNode As New TreeNode()
-        Dim myImage As Short
+        Dim myGroup As Short
 
         If myTag = 0 Then
             ' A tag of 0 means no model was requested, and it is replaced by this marker value.
@@ -332,12 +326,12 @@ Français: Pollution au Per sur un site de nettoyage chimique
             ' selected.
             myMainNode = New TreeNode(CStr(datrow("ModelName"))) With {.Name = "Model", .Tag = datrow("ID")}
             If CLng(datrow("ID")) < intIndexEigeneModelle Then
-                myImage = 0
+                myGroup = 0
             Else
-                myImage = 1
+                myGroup = 1
             End If
-            ' myImage picks the group node here: 0 is Examples and 1 is own models.
-            myTreeView.Nodes(0).Nodes(myImage).Nodes.Add(myMainNode)
+            ' myGroup picks the group node here: 0 is Examples and 1 is own models.
+            myTreeView.Nodes(0).Nodes(myGroup).Nodes.Add(myMainNode)
             'Subnode Boden
             mySubNode = New TreeNode(myRM.GetString("strNodeSoil")) With {.Name = "Soil", .Tag = datrow("ID")}
             myMainNode.Nodes.Add(mySubNode)
@@ -397,19 +391,19 @@ Français: Pollution au Per sur un site de nettoyage chimique
     'TABCONTROL===========================================================================================
 
     Private Sub MyTabControl_MouseMove(ByVal sender As Object, ByVal e As MouseEventArgs) Handles myTabControl.MouseMove
-        Dim CurrentlySelectedIndex As Integer
+        Dim hoveredIndex As Integer
         ' This acts only while the pointer is within the tab header height.
         If (e.Y <= myTabControl.ItemSize.Height) Then
             ' If the pointer is over no tab, the index stays 0 and the first tab is drawn
             ' highlighted.
-            For abc As Integer = 0 To myTabControl.TabPages.Count - 1
-                If myTabControl.GetTabRect(abc).Contains(e.X, e.Y) Then
-                    CurrentlySelectedIndex = abc
+            For i As Integer = 0 To myTabControl.TabPages.Count - 1
+                If myTabControl.GetTabRect(i).Contains(e.X, e.Y) Then
+                    hoveredIndex = i
                     Exit For
                 End If
             Next
             For j As Integer = 0 To myTabControl.TabPages.Count - 1
-                If (j = CurrentlySelectedIndex) Then
+                If (j = hoveredIndex) Then
                     ' Tab j uses image 2j normally and 2j+1 highlighted. For example, tab 2 uses 4
                     ' and 5. Assigning only on change avoids a redraw on every mouse move.
                     If myTabControl.TabPages(j).ImageIndex <> (j * 2) + 1 Then
@@ -462,21 +456,19 @@ Français: Pollution au Per sur un site de nettoyage chimique
 
         If myTabControl.TabPages(e.Index).ImageIndex >= 0 Then
 
-            Dim myImageList As New ImageList
-            Dim image1 As Image
+            Dim tabImages As New ImageList
 
             ' Only the "de" and "fr" prefixes select an image list, and myUICult needs at least
             ' two characters. For example, fr-CH uses myImageList_fr.
             Select Case myUICult.Substring(0, 2)
                 Case "de"
-                    myImageList = Me.myImageList
+                    tabImages = Me.myImageList
                 Case "fr"
-                    myImageList = Me.myImageList_fr
+                    tabImages = Me.myImageList_fr
             End Select
 
-            image1 = myImageList.Images(myTabControl.TabPages(e.Index).ImageIndex)
             ' The image is offset 5 px right and 10 px down from the tab's corner, below the text.
-            e.Graphics.DrawImage(image1, e.Bounds.X + 5, e.Bounds.Y + 10)
+            e.Graphics.DrawImage(tabImages.Images(myTabControl.TabPages(e.Index).ImageIndex), e.Bounds.X + 5, e.Bounds.Y + 10)
         End If
     End Sub
 
@@ -596,8 +588,8 @@ Français: Pollution au Per sur un site de nettoyage chimique
         Dim i As Integer = NewListRowIndex(myList)
         If i > 0 AndAlso IsDBNull(myList(i)("ID")) Then
             myList(i)("IDModel") = myList(i - 1)("IDModel")
-            ' The new layer gets its ID from getMaxLayerID before the row is written.
-            myList(i)("ID") = If(dgv Is dgvSoil, getMaxLayerID(), getMaxContLayerID())
+            ' The new layer gets its ID from getNextLayerID before the row is written.
+            myList(i)("ID") = If(dgv Is dgvSoil, getNextLayerID(), getNextContLayerID())
         End If
     End Sub
 
@@ -702,10 +694,10 @@ Français: Pollution au Per sur un site de nettoyage chimique
         ' row above, the row is removed from the list and nothing is left selected for the grid to delete.
         Dim dgv As DataGridView = CType(sender, DataGridView)
         If e.KeyCode = Keys.Delete AndAlso dgv.SelectedRows.Count = 1 AndAlso Not dgv.SelectedRows(0).IsNewRow Then
-            Dim deleting As New DataGridViewRowCancelEventArgs(dgv.SelectedRows(0))
-            DgvSoil_UserDeletingRow(sender, deleting)
-            If Not deleting.Cancel Then
-                Dim myIndex As Integer = deleting.Row.Index
+            Dim deletingArgs As New DataGridViewRowCancelEventArgs(dgv.SelectedRows(0))
+            DgvSoil_UserDeletingRow(sender, deletingArgs)
+            If Not deletingArgs.Cancel Then
+                Dim myIndex As Integer = deletingArgs.Row.Index
                 dgv.CurrentCell = dgv(dgv.CurrentCell.ColumnIndex, myIndex - 1)
                 CType(dgv.DataSource, BindingSource).RemoveAt(myIndex)
             End If

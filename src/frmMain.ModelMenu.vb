@@ -45,12 +45,12 @@ Partial Public Class frmMain
         Dim newRow As TransSimDataSet.tblModelRow = CType(Me.TransSimDataSet.tblModel.NewRow, TransSimDataSet.tblModelRow)
         ' The suffix gives the row a name unique enough to find it again by name after the save
         ' and reload, since the ID the database keeps is only known after Fill.
-        Dim nameFromDatabase As String = newName & "___" & Now()
-        newRow.ModelName = nameFromDatabase
+        Dim provisionalName As String = newName & "___" & Now()
+        newRow.ModelName = provisionalName
         newRow.ModelDescription = newDescription
         ' Local ID of max plus one, so the new row doesn't clash with a key already in the DataSet
         ' before saving.
-        newRow.ID = Me.getMaxModelID
+        newRow.ID = Me.getNextModelID
         Me.TransSimDataSet.tblModel.Rows.Add(newRow)
         Me.TblModelBindingSource.EndEdit()
         Me.TableAdapterManager.UpdateAll(Me.TransSimDataSet)
@@ -59,11 +59,11 @@ Partial Public Class frmMain
         Me.TblModelTableAdapter.Fill(Me.TransSimDataSet.tblModel)
         ' Apostrophes are doubled because the name is placed inside a quoted literal of a
         ' DataTable filter expression.
-        Dim newModelID As Long = CType(Me.TransSimDataSet.tblModel.Select("ModelName='" & nameFromDatabase.Replace("'", "''") & "'")(0).Item("ID"), Long)
+        Dim newModelID As Long = CType(Me.TransSimDataSet.tblModel.Select("ModelName='" & provisionalName.Replace("'", "''") & "'")(0).Item("ID"), Long)
         ' Renames the row back to the text before the first "___". InStr is 1-based, so
         ' subtracting 1 gives the prefix length: for "Model A___…" InStr returns 8 and the kept
         ' name is "Model A". A name that itself contains "___" is cut at its first occurrence.
-        Me.TblModelTableAdapter.Update(nameFromDatabase.Substring(0, (InStr(nameFromDatabase, "___", CompareMethod.Text) - 1)), newDescription, newModelID, nameFromDatabase, newDescription, newModelID)
+        Me.TblModelTableAdapter.Update(provisionalName.Substring(0, (InStr(provisionalName, "___", CompareMethod.Text) - 1)), newDescription, newModelID, provisionalName, newDescription, newModelID)
         Me.Validate()
         Me.TblModelBindingSource.EndEdit()
         Me.TableAdapterManager.UpdateAll(Me.TransSimDataSet)
@@ -75,69 +75,64 @@ Partial Public Class frmMain
     ''' </summary>
     ''' <remarks>Used in routine ModellImportierenToolStripMenuItem_Click.</remarks>
     Private Sub AddNewModel(ByVal myModel As TransSimModel)
-        Dim myTransSimDataSet As TransSimDataSet = Me.TransSimDataSet
         ' Progress steps 6 to 9 continue the 0 to 10 range set up in ImportFile; they are only set
         ' while the bar is visible.
         If myProgressBar.Visible = True Then myProgressBar.Value = 6
         For i As Integer = 0 To myModel.NumberOfLayers - 1
             ' Object-array values are matched to the typed table's columns by position, so this
             ' order must follow the column order of tblLayer.
-            myTransSimDataSet.tblLayer.Rows.Add(New Object() {myModel.ModelID, myModel.LayerDepth(i), myModel.LayerFoc(i), myModel.LayerKd(i), myModel.LayerK(i), myModel.LayerSoilType(i), getMaxLayerID})
-            ' Each row is saved, accepted and reloaded inside the loop so that getMaxLayerID on
+            Me.TransSimDataSet.tblLayer.Rows.Add(New Object() {myModel.ModelID, myModel.LayerDepth(i), myModel.LayerFoc(i), myModel.LayerKd(i), myModel.LayerK(i), myModel.LayerSoilType(i), getNextLayerID})
+            ' Each row is saved, accepted and reloaded inside the loop so that getNextLayerID on
             ' the next pass sees the row just written and returns a new ID.
-            Me.TblLayerTableAdapter.Update(myTransSimDataSet.tblLayer)
-            myTransSimDataSet.tblLayer.AcceptChanges()
-            Me.TblLayerTableAdapter.Fill(myTransSimDataSet.tblLayer)
+            Me.TblLayerTableAdapter.Update(Me.TransSimDataSet.tblLayer)
+            Me.TransSimDataSet.tblLayer.AcceptChanges()
+            Me.TblLayerTableAdapter.Fill(Me.TransSimDataSet.tblLayer)
         Next
         If myProgressBar.Visible = True Then myProgressBar.Value = 7
-        Me.TblLayerTableAdapter.Update(myTransSimDataSet.tblLayer)
-        myTransSimDataSet.tblLayer.AcceptChanges()
-        Me.TblLayerTableAdapter.Fill(myTransSimDataSet.tblLayer)
-        myTransSimDataSet.tblGroundwater.Rows.Add(myModel.GroundwaterIndex, 0, myModel.GroundwaterFoc, myModel.GroundwaterKd, myModel.GroundwaterMixZone, myModel.GroundwaterWk, myModel.ModelID, myModel.GroundwaterV)
-        Me.TblGroundwaterTableAdapter.Update(myTransSimDataSet.tblGroundwater)
-        myTransSimDataSet.tblGroundwater.AcceptChanges()
+        Me.TblLayerTableAdapter.Update(Me.TransSimDataSet.tblLayer)
+        Me.TransSimDataSet.tblLayer.AcceptChanges()
+        Me.TblLayerTableAdapter.Fill(Me.TransSimDataSet.tblLayer)
+        Me.TransSimDataSet.tblGroundwater.Rows.Add(myModel.GroundwaterIndex, 0, myModel.GroundwaterFoc, myModel.GroundwaterKd, myModel.GroundwaterMixZone, myModel.GroundwaterWk, myModel.ModelID, myModel.GroundwaterV)
+        Me.TblGroundwaterTableAdapter.Update(Me.TransSimDataSet.tblGroundwater)
+        Me.TransSimDataSet.tblGroundwater.AcceptChanges()
         Me.GWvTextBox.Text = myModel.GroundwaterV.ToString
-        Me.TblGroundwaterTableAdapter.Fill(myTransSimDataSet.tblGroundwater)
-        myTransSimDataSet.tblContamination.Rows.Add(myModel.ContaminationPrecipitation, myModel.ContaminationArea, myModel.ContaminantIndex, myModel.ModelID)
-        Me.TblContaminationTableAdapter.Update(myTransSimDataSet.tblContamination)
-        myTransSimDataSet.tblContamination.AcceptChanges()
-        Me.TblContaminationTableAdapter.Fill(myTransSimDataSet.tblContamination)
+        Me.TblGroundwaterTableAdapter.Fill(Me.TransSimDataSet.tblGroundwater)
+        Me.TransSimDataSet.tblContamination.Rows.Add(myModel.ContaminationPrecipitation, myModel.ContaminationArea, myModel.ContaminantIndex, myModel.ModelID)
+        Me.TblContaminationTableAdapter.Update(Me.TransSimDataSet.tblContamination)
+        Me.TransSimDataSet.tblContamination.AcceptChanges()
+        Me.TblContaminationTableAdapter.Fill(Me.TransSimDataSet.tblContamination)
         For i As Integer = 0 To myModel.NumberOfContaminations - 1
-            myTransSimDataSet.tblContaminationLayers.Rows.Add(New Object() {myModel.ModelID, myModel.ContaminationFrom(i), myModel.ContaminationTo(i), myModel.ContaminationConcentration(i), myModel.ContaminationType(i), getMaxContLayerID})
-            ' Saved per row for the same reason as the layers: getMaxContLayerID must see the
+            Me.TransSimDataSet.tblContaminationLayers.Rows.Add(New Object() {myModel.ModelID, myModel.ContaminationFrom(i), myModel.ContaminationTo(i), myModel.ContaminationConcentration(i), myModel.ContaminationType(i), getNextContLayerID})
+            ' Saved per row for the same reason as the layers: getNextContLayerID must see the
             ' previous row.
-            Me.TblContaminationLayersTableAdapter.Update(myTransSimDataSet.tblContaminationLayers)
-            myTransSimDataSet.tblContaminationLayers.AcceptChanges()
-            Me.TblContaminationLayersTableAdapter.Fill(myTransSimDataSet.tblContaminationLayers)
+            Me.TblContaminationLayersTableAdapter.Update(Me.TransSimDataSet.tblContaminationLayers)
+            Me.TransSimDataSet.tblContaminationLayers.AcceptChanges()
+            Me.TblContaminationLayersTableAdapter.Fill(Me.TransSimDataSet.tblContaminationLayers)
         Next
-        If myProgressBar.Visible AndAlso myProgressBar.Visible Then myProgressBar.Value = 8
-        Me.TblContaminationLayersTableAdapter.Update(myTransSimDataSet.tblContaminationLayers)
+        If myProgressBar.Visible = True Then myProgressBar.Value = 8
+        Me.TblContaminationLayersTableAdapter.Update(Me.TransSimDataSet.tblContaminationLayers)
         ' Positional like the other Rows.Add calls; the empty string and VariantType.Null fill
         ' columns this routine doesn't set, and all values must stay in tblScenario column order.
-        myTransSimDataSet.tblScenario.Rows.Add(New Object() {myModel.Precipitation, myModel.Infiltration, myModel.ScenarioTime, myModel.ScenarioXobs, myModel.ScenarioYobs, myModel.ScenarioZobs, myModel.ScenarioPrecision, myModel.ScenarioPreferentialFlux, myModel.ScenarioPFInfiltration, myModel.ScenarioPFSoil, myModel.ScenarioPFLayerType, myModel.ScenarioPFFluxFoc, myModel.ScenarioPFFluxKd, myModel.DiffusionUpwards, "", myModel.ScenarioType, myModel.ModelID, VariantType.Null})
+        Me.TransSimDataSet.tblScenario.Rows.Add(New Object() {myModel.Precipitation, myModel.Infiltration, myModel.ScenarioTime, myModel.ScenarioXobs, myModel.ScenarioYobs, myModel.ScenarioZobs, myModel.ScenarioPrecision, myModel.ScenarioPreferentialFlux, myModel.ScenarioPFInfiltration, myModel.ScenarioPFSoil, myModel.ScenarioPFLayerType, myModel.ScenarioPFFluxFoc, myModel.ScenarioPFFluxKd, myModel.DiffusionUpwards, "", myModel.ScenarioType, myModel.ModelID, VariantType.Null})
         Me.TblScenarioTableAdapter.Update(Me.TransSimDataSet.tblScenario)
-        myTransSimDataSet.tblScenario.AcceptChanges()
-        Me.TblScenarioTableAdapter.Fill(myTransSimDataSet.tblScenario)
+        Me.TransSimDataSet.tblScenario.AcceptChanges()
+        Me.TblScenarioTableAdapter.Fill(Me.TransSimDataSet.tblScenario)
         If myProgressBar.Visible = True Then myProgressBar.Value = 9
-        myTransSimDataSet = Nothing
         Me.TableAdapterManager.UpdateAll(Me.TransSimDataSet)
     End Sub
-    Private Function getMaxModelID() As Long
+    Private Function getNextModelID() As Long
         ' Sorts every row by ID and takes the last one plus one. With an empty table, UBound
         ' returns -1 and indexing the array throws.
-        Dim getMaxIDRowList As DataRow() = Me.TransSimDataSet.tblModel.Select("1=1", "ID")
-        Dim getMaxID As Long = CType(getMaxIDRowList(UBound(getMaxIDRowList))("ID"), Long) + 1
-        Return getMaxID
+        Dim myRows As DataRow() = Me.TransSimDataSet.tblModel.Select("1=1", "ID")
+        Return CType(myRows(UBound(myRows))("ID"), Long) + 1
     End Function
-    Private Function getMaxLayerID() As Long
-        Dim getMaxIDRowList As DataRow() = Me.TransSimDataSet.tblLayer.Select("1=1", "ID")
-        Dim getMaxID As Long = CType(getMaxIDRowList(UBound(getMaxIDRowList))("ID"), Long) + 1
-        Return getMaxID
+    Private Function getNextLayerID() As Long
+        Dim myRows As DataRow() = Me.TransSimDataSet.tblLayer.Select("1=1", "ID")
+        Return CType(myRows(UBound(myRows))("ID"), Long) + 1
     End Function
-    Private Function getMaxContLayerID() As Long
-        Dim getMaxIDRowList As DataRow() = Me.TransSimDataSet.tblContaminationLayers.Select("1=1", "ID")
-        Dim getMaxID As Long = CType(getMaxIDRowList(UBound(getMaxIDRowList))("ID"), Long) + 1
-        Return getMaxID
+    Private Function getNextContLayerID() As Long
+        Dim myRows As DataRow() = Me.TransSimDataSet.tblContaminationLayers.Select("1=1", "ID")
+        Return CType(myRows(UBound(myRows))("ID"), Long) + 1
     End Function
     Private Sub ImportFile(ByVal myFilename As String)
         myProgressBar.Minimum = 0
@@ -163,35 +158,35 @@ Partial Public Class frmMain
             newModel.initializeLayers(CType(myStreamReader.ReadLine(), Integer))
             Dim rowsArray() As DataRow
             For i As Integer = 0 To newModel.NumberOfLayers - 1
-                data = CType(myStreamReader.ReadLine(), String).Split(CType(",", Char))
+                data = myStreamReader.ReadLine().Split(","c)
                 ' The file quotes the soil code in double quotes; replacing them with single
                 ' quotes turns it into a string literal for the filter, e.g. "XX" becomes
                 ' USCS='XX'. If there is no match, rowsArray(0) throws, and the Catch below
                 ' reports it.
                 rowsArray = Me.TransSimDataSet.Tables("tblSoilType").Select("USCS=" & data(0).Replace("""", "'"))
                 newModel.LayerSoilType(i) = CType(rowsArray(0).Item("ID"), Integer)
-                newModel.LayerDepth(i) = CType(data(1).Replace(CType("""", String), ""), Double)
-                newModel.LayerFoc(i) = CType(data(2).Replace(CType("""", String), ""), Double)
-                newModel.LayerKd(i) = CType(data(3).Replace(CType("""", String), ""), Double)
-                newModel.LayerK(i) = CType(data(4).Replace(CType("""", String), ""), Double)
+                newModel.LayerDepth(i) = CType(data(1).Replace("""", ""), Double)
+                newModel.LayerFoc(i) = CType(data(2).Replace("""", ""), Double)
+                newModel.LayerKd(i) = CType(data(3).Replace("""", ""), Double)
+                newModel.LayerK(i) = CType(data(4).Replace("""", ""), Double)
             Next i
             myProgressBar.Value = 1
-            data = CType(myStreamReader.ReadLine(), String).Split(CType(",", Char))
+            data = myStreamReader.ReadLine().Split(","c)
             rowsArray = Me.TransSimDataSet.Tables("tblSoilType").Select("USCS=" & data(0).Replace("""", "'"))
             newModel.GroundwaterIndex = CType(rowsArray(0).Item("ID"), Integer)
-            newModel.GroundwaterV = CType(data(1).Replace(CType("""", String), ""), Double)
-            newModel.GroundwaterFoc = CType(data(2).Replace(CType("""", String), ""), Double)
-            newModel.GroundwaterKd = CType(data(3).Replace(CType("""", String), ""), Double)
-            newModel.GroundwaterMixZone = CType(data(4).Replace(CType("""", String), ""), Double)
-            newModel.GroundwaterWk = CType(data(5).Replace(CType("""", String), ""), Double)
+            newModel.GroundwaterV = CType(data(1).Replace("""", ""), Double)
+            newModel.GroundwaterFoc = CType(data(2).Replace("""", ""), Double)
+            newModel.GroundwaterKd = CType(data(3).Replace("""", ""), Double)
+            newModel.GroundwaterMixZone = CType(data(4).Replace("""", ""), Double)
+            newModel.GroundwaterWk = CType(data(5).Replace("""", ""), Double)
             newModel.InitializeContamination(CType(myStreamReader.ReadLine, Integer))
             myProgressBar.Value = 2
             For i As Integer = 0 To newModel.NumberOfContaminations - 1
-                data = CType(myStreamReader.ReadLine(), String).Split(CType(",", Char))
-                newModel.ContaminationFrom(i) = CType(data(0).Replace(CType("""", String), ""), Double)
-                newModel.ContaminationTo(i) = CType(data(1).Replace(CType("""", String), ""), Double)
-                newModel.ContaminationType(i) = CType(data(2).Replace(CType("""", String), ""), Integer)
-                newModel.ContaminationConcentration(i) = CType(data(3).Replace(CType("""", String), ""), Double)
+                data = myStreamReader.ReadLine().Split(","c)
+                newModel.ContaminationFrom(i) = CType(data(0).Replace("""", ""), Double)
+                newModel.ContaminationTo(i) = CType(data(1).Replace("""", ""), Double)
+                newModel.ContaminationType(i) = CType(data(2).Replace("""", ""), Integer)
+                newModel.ContaminationConcentration(i) = CType(data(3).Replace("""", ""), Double)
             Next i
             myProgressBar.Value = 3
             Dim strLanguage As String = "Deutsch"
@@ -212,20 +207,20 @@ Partial Public Class frmMain
             Else
                 newModel.ContaminantIndex = CType(rowsArray(0).Item("ID"), Integer)
             End If
-            data = CType(myStreamReader.ReadLine(), String).Split(CType(",", Char))
+            data = myStreamReader.ReadLine().Split(","c)
             ' These two fields are converted without stripping quotes, unlike the other numeric
             ' fields.
             newModel.ContaminationArea = CType(data(0), Double)
             newModel.ContaminationPrecipitation = CType(data(1), Double)
-            data = CType(myStreamReader.ReadLine(), String).Split(CType(",", Char))
-            newModel.Precipitation = CType(data(0).Replace(CType("""", String), ""), Double)
-            newModel.Infiltration = CType(data(1).Replace(CType("""", String), ""), Double)
-            data = CType(myStreamReader.ReadLine(), String).Split(CType(",", Char))
-            newModel.ScenarioTime = CType(data(0).Replace(CType("""", String), ""), Double)
-            newModel.ScenarioType = CType(data(1).Replace(CType("""", String), ""), Integer)
-            newModel.ScenarioXobs = CType(data(2).Replace(CType("""", String), ""), Double)
-            newModel.ScenarioYobs = CType(data(3).Replace(CType("""", String), ""), Double)
-            newModel.ScenarioZobs = CType(data(4).Replace(CType("""", String), ""), Double)
+            data = myStreamReader.ReadLine().Split(","c)
+            newModel.Precipitation = CType(data(0).Replace("""", ""), Double)
+            newModel.Infiltration = CType(data(1).Replace("""", ""), Double)
+            data = myStreamReader.ReadLine().Split(","c)
+            newModel.ScenarioTime = CType(data(0).Replace("""", ""), Double)
+            newModel.ScenarioType = CType(data(1).Replace("""", ""), Integer)
+            newModel.ScenarioXobs = CType(data(2).Replace("""", ""), Double)
+            newModel.ScenarioYobs = CType(data(3).Replace("""", ""), Double)
+            newModel.ScenarioZobs = CType(data(4).Replace("""", ""), Double)
             ' Only "#FALSE#" (export writes a space before it) gives False; any other value,
             ' "#TRUE#" included, gives True.
             If Trim(data(5).Replace("""", "")) = "#FALSE#" Then
@@ -234,23 +229,22 @@ Partial Public Class frmMain
                 newModel.ScenarioPrecision = True
             End If
             myProgressBar.Value = 4
-            data = CType(myStreamReader.ReadLine(), String).Split(CType(",", Char))
+            data = myStreamReader.ReadLine().Split(","c)
             ' Five fields that start with a number mark the current preferential-flow line; a
             ' description line with commas in it is not one.
             If data.GetUpperBound(0) = 4 AndAlso IsNumeric(data(0)) Then 'model with preferential flow current variant
                 newModel.ScenarioPreferentialFlux = True
-                newModel.ScenarioPFInfiltration = CType(data(0).Replace(CType("""", String), ""), Double)
-                newModel.ScenarioPFSoil = CType(data(1).Replace(CType("""", String), ""), Double)
+                newModel.ScenarioPFInfiltration = CType(data(0).Replace("""", ""), Double)
+                newModel.ScenarioPFSoil = CType(data(1).Replace("""", ""), Double)
                 rowsArray = Me.TransSimDataSet.Tables("tblSoilType").Select("USCS=" & data(2).Replace("""", "'"))
                 newModel.ScenarioPFLayerType = CType(rowsArray(0).Item("ID"), Integer)
-                newModel.ScenarioPFFluxFoc = CType(data(3).Replace(CType("""", String), ""), Double)
-                newModel.ScenarioPFFluxKd = CType(data(4).Replace(CType("""", String), ""), Double)
+                newModel.ScenarioPFFluxFoc = CType(data(3).Replace("""", ""), Double)
+                newModel.ScenarioPFFluxKd = CType(data(4).Replace("""", ""), Double)
             Else 'model with preferential flow older variant or without preferential flow
                 ' Any other line holds a single value: a diffusion flag, or, when export wrote no
                 ' flag line (scenario type 0 without preferential flux), the first line of the
                 ' description.
-                Dim boolVal As String = data(0)
-                Select Case boolVal
+                Select Case data(0)
                     Case "#TRUE#"
                         newModel.DiffusionUpwards = True
                     Case "#FALSE#"

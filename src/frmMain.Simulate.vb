@@ -7,7 +7,7 @@ Partial Public Class frmMain
     ''' </summary>
     Public Sub GetParameters(ByRef myModel As TransSimModel, ByVal IDModel As Integer)
 
-        Dim myID As Integer = 0
+        Dim myIndex As Integer = 0
 
         With myModel
             ' General
@@ -18,28 +18,28 @@ Partial Public Class frmMain
             ' Rows come sorted ascending by LayerDepth, so slot 0 holds the smallest depth and the
             ' slot order follows depth.
             For Each myRow As DataRow In dRows
-                .LayerSoilType(myID) = CInt(myRow("IDSoilType"))
-                .LayerDepth(myID) = CDbl(myRow("LayerDepth"))
+                .LayerSoilType(myIndex) = CInt(myRow("IDSoilType"))
+                .LayerDepth(myIndex) = CDbl(myRow("LayerDepth"))
                 ' LayerFoc kann DBNull sein
                 If IsDBNull(myRow("LayerFoc")) Then
-                    .LayerFoc(myID) = 0
+                    .LayerFoc(myIndex) = 0
                 Else
-                    .LayerFoc(myID) = CDbl(myRow("LayerFoc"))
+                    .LayerFoc(myIndex) = CDbl(myRow("LayerFoc"))
                 End If
                 ' LayerKd kann DBNull sein
                 If IsDBNull(myRow("LayerKd")) Then
-                    .LayerKd(myID) = 0
+                    .LayerKd(myIndex) = 0
                 Else
-                    .LayerKd(myID) = CDbl(myRow("LayerKd"))
+                    .LayerKd(myIndex) = CDbl(myRow("LayerKd"))
                 End If
                 ' LayerK kann DBNull sein
                 If IsDBNull(myRow("LayerK")) Then
-                    .LayerK(myID) = 0
+                    .LayerK(myIndex) = 0
                 Else
-                    .LayerK(myID) = CDbl(myRow("LayerK"))
+                    .LayerK(myIndex) = CDbl(myRow("LayerK"))
                 End If
 
-                myID += 1
+                myIndex += 1
             Next
             ' Groundwater
             dRows = TransSimDataSet.Tables("tblGroundwater").Select("ID=" & IDModel)
@@ -77,7 +77,7 @@ Partial Public Class frmMain
             Next
 
             ' Contamination
-            myID = 0
+            myIndex = 0
             Dim strLanguage As String = "Deutsch"
             ' Picks the tblPollutant column that holds names in the UI language; every culture
             ' other than "fr" falls back to the German column. myUICult must have at least two
@@ -104,11 +104,11 @@ Partial Public Class frmMain
             ' upward.
             dRows = TransSimDataSet.Tables("tblContaminationLayers").Select("IDModel=" & IDModel, "ContFrom")
             For Each myRow As DataRow In dRows
-                .ContaminationFrom(myID) = CDbl(myRow("ContFrom"))
-                .ContaminationTo(myID) = CDbl(myRow("ContTo"))
-                .ContaminationConcentration(myID) = CDbl(myRow("ContConcValue"))
-                .ContaminationType(myID) = CInt(myRow("IDConCType"))
-                myID += 1
+                .ContaminationFrom(myIndex) = CDbl(myRow("ContFrom"))
+                .ContaminationTo(myIndex) = CDbl(myRow("ContTo"))
+                .ContaminationConcentration(myIndex) = CDbl(myRow("ContConcValue"))
+                .ContaminationType(myIndex) = CInt(myRow("IDConCType"))
+                myIndex += 1
             Next
 
             ' Scenario parameters
