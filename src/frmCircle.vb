@@ -1,5 +1,4 @@
 Option Compare Text
-Imports System.Text
 Imports System.Globalization
 
 
@@ -80,7 +79,7 @@ Public Class frmCircle
 
     Public Function MyLongPath(ByVal sShortPath As String) As String
         'Short-Path des Apllicationverzeichnisses umwandeln in Long-Path
-        Dim sBuffer As String = New StringBuilder("".PadRight(260, Chr(0))).ToString
+        Dim sBuffer As String = New String(Chr(0), 260)
         ' GetLongPathName returns the path length, or 0 on failure. The path ends at the first NUL
         ' of the 260-character buffer. On failure an empty string is returned.
         If GetLongPathName(sShortPath, sBuffer, sBuffer.Length) > 0 Then
@@ -146,10 +145,9 @@ Public Class frmCircle
         ' loads its resources in the current UI culture.
         System.Threading.Thread.CurrentThread.CurrentUICulture = newCulture
         System.Threading.Thread.CurrentThread.CurrentCulture = newCulture
-        Dim new_form As New frmCircle With {
+        Return New frmCircle With {
             .Location = Me.Location
         }
-        Return new_form
     End Function
 
 

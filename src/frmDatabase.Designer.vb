@@ -795,8 +795,6 @@ Partial Class frmDatabase
     Friend WithEvents BindingNavigatorSeparator5 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents TblPollutantNameBindingSource As System.Windows.Forms.BindingSource
     Friend WithEvents TblPollutantNameTableAdapter As TransSim.TransSimDataSetTableAdapters.tblPollutantNameTableAdapter
-    Friend WithEvents IDSoilTypeDataGridViewTextBoxColumn As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents IDPollutantDataGridViewTextBoxColumn As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents btnHelp_Kd As System.Windows.Forms.Button
     Friend WithEvents btnHelp_Koc As System.Windows.Forms.Button
     Friend WithEvents btnHelp_KH As System.Windows.Forms.Button

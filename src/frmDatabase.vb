@@ -108,7 +108,7 @@ Public Class frmDatabase
             End If
         Next
 
-    End Sub 'Tab1Enter
+    End Sub 'tabPollutant_Enter
 
 
     Private Sub TabControl_DrawItem(ByVal sender As Object, ByVal e As System.Windows.Forms.DrawItemEventArgs) Handles DBTabControl.DrawItem
@@ -322,7 +322,7 @@ Public Class frmDatabase
                         End If
                     End If
                 Case Is = "colMunicipality", "colSite"
-                    If (CStr(e.FormattedValue).Length > 255) Then
+                    If (CStr(e.FormattedValue).Length > Me.TransSimDataSet.tblPrecipitation.Columns(dgvSites.Columns(e.ColumnIndex).DataPropertyName).MaxLength) Then
                         myErrProvider.SetError(dgvSites, myRM.GetString("strStringTooLong"))
                         validated = False
                     End If
@@ -336,11 +336,11 @@ Public Class frmDatabase
                 ' Mono's grid writes the list's current row when a cell refuses a value, which would write the new
                 ' row: the list holds no current row until the grid is done.
                 If CType(dgvSites.Rows(e.RowIndex).DataBoundItem, DataRowView).IsNew Then
-                    Dim myPosition As Reflection.FieldInfo = GetType(CurrencyManager).GetField("listposition", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                    Dim listPositionField As Reflection.FieldInfo = GetType(CurrencyManager).GetField("listposition", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
                     Dim myManager As CurrencyManager = tblPrecipitationBindingSource.CurrencyManager
-                    Dim myIndex As Object = myPosition.GetValue(myManager)
-                    myPosition.SetValue(myManager, -1)
-                    BeginInvoke(New MethodInvoker(Sub() myPosition.SetValue(myManager, myIndex)))
+                    Dim savedPosition As Object = listPositionField.GetValue(myManager)
+                    listPositionField.SetValue(myManager, -1)
+                    BeginInvoke(New MethodInvoker(Sub() listPositionField.SetValue(myManager, savedPosition)))
                 End If
             Else
                 dgvSites.CurrentCell.Style.BackColor = SystemColors.Window
