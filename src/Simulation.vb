@@ -1114,17 +1114,17 @@ L0:
             TempDepth = 1
         End If
 
-        Dim TemppDw, TemppDx As Double
+        Dim DispersivityTimesRate, Dispersivity As Double
 
         If TempDepth <= 2 Then
-            TemppDx = Exp(-4.933 + 3.811 * Log(TempDepth))
+            Dispersivity = Exp(-4.933 + 3.811 * Log(TempDepth))
         Else
-            TemppDx = Exp(-2.727 + 0.584 * Log(TempDepth))
+            Dispersivity = Exp(-2.727 + 0.584 * Log(TempDepth))
         End If
 
-        TemppDw = TemppDx * gFluxInfiltrationRate
+        DispersivityTimesRate = Dispersivity * gFluxInfiltrationRate
 
-        gFluxDx = gFluxDw_eff + TemppDw / gFluxPhi_w
+        gFluxDx = gFluxDw_eff + DispersivityTimesRate / gFluxPhi_w
 
         GrundwasserParametersFlux()
 
@@ -2504,22 +2504,22 @@ L0:
             TempDepth = 1
         End If
 
-        Dim TemppDw, TemppDx As Double
+        Dim DispersivityTimesRate, Dispersivity As Double
 
         ' The two branches meet near 2 m (≈ 0.10). For example, 1 m gives ≈ 0.0072 and 10 m gives
         ' ≈ 0.25.
         If TempDepth <= 2 Then
-            TemppDx = Exp(-4.933 + 3.811 * Log(TempDepth))
+            Dispersivity = Exp(-4.933 + 3.811 * Log(TempDepth))
         Else
-            TemppDx = Exp(-2.727 + 0.584 * Log(TempDepth))
+            Dispersivity = Exp(-2.727 + 0.584 * Log(TempDepth))
         End If
 
-        TemppDw = TemppDx * dblInfiltrationRate
+        DispersivityTimesRate = Dispersivity * dblInfiltrationRate
 
         For i = 0 To gNumberOfLayer - 1
             ' Dispersion is diffusion plus dispersivity times the pore-water velocity of each
             ' layer.
-            gDx(i) = dblDw_eff(i) + TemppDw / dblPhi_w(i)
+            gDx(i) = dblDw_eff(i) + DispersivityTimesRate / dblPhi_w(i)
         Next i
 L0:
     End Sub

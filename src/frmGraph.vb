@@ -626,11 +626,11 @@ Public Class frmGraph
     End Function
 
     Private Function PrintTextBox(ByVal myTextBox As TextBox, ByVal nTop As Integer, ByVal ev As System.Drawing.Printing.PrintPageEventArgs) As Integer
-        Dim strFormat As New System.Drawing.StringFormat
+        Dim myFormat As New System.Drawing.StringFormat
 
         ' Values are right-aligned in a gray box the size of the on-screen text box.
-        strFormat.Alignment = StringAlignment.Far
-        ev.Graphics.DrawString(myTextBox.Text, myTextBox.Font, Brushes.Black, New RectangleF(ev.MarginBounds.Left + myTextBox.Left, nTop, myTextBox.Width, ev.Graphics.MeasureString(myTextBox.Text, myTextBox.Font, ev.MarginBounds.Width / 2).Height), strFormat)
+        myFormat.Alignment = StringAlignment.Far
+        ev.Graphics.DrawString(myTextBox.Text, myTextBox.Font, Brushes.Black, New RectangleF(ev.MarginBounds.Left + myTextBox.Left, nTop, myTextBox.Width, ev.Graphics.MeasureString(myTextBox.Text, myTextBox.Font, ev.MarginBounds.Width / 2).Height), myFormat)
         ev.Graphics.DrawRectangle(Pens.Gray, ev.MarginBounds.Left + myTextBox.Left, nTop, myTextBox.Width, myTextBox.Height)
         Return myTextBox.Height
     End Function
