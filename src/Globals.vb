@@ -254,7 +254,7 @@ Public Module Globals
     ''' </summary>
     Public Sub SettleNewRow(ByVal dgv As DataGridView, ByVal rowIndex As Integer, ByVal ParamArray givenColumns() As String)
         Dim myList As BindingSource = TryCast(dgv.DataSource, BindingSource)
-        If monoNewRowEditing Is Nothing OrElse myList Is Nothing OrElse dgv.Rows(rowIndex).DataBoundItem IsNot Nothing Then Exit Sub
+        If monoNewRowEditing Is Nothing OrElse myList Is Nothing OrElse rowIndex <> dgv.NewRowIndex OrElse dgv.Rows(rowIndex).DataBoundItem IsNot Nothing Then Exit Sub
         Dim i As Integer = NewListRowIndex(myList)
         If i >= 0 AndAlso Untouched(CType(myList(i), DataRowView), givenColumns) Then
             dgv.CurrentCell = dgv(dgv.CurrentCell.ColumnIndex, i)

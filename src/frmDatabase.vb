@@ -65,14 +65,23 @@ Public Class frmDatabase
         ' Saves only after OK, read from the DialogResult that the OK button sets: Mono closes a modal form
         ' as soon as the button sets it, before cmdOK_Click sets Tag. Cancel or a close without either
         ' button leaves no OK. A row still being typed is left and written first: it takes its ID on leaving and
-        ' counts as a change once written; a new row nothing was typed into is dropped.
+        ' counts as a change once written; a row nothing was typed into is dropped, also when Mono's grid wrote it
+        ' on leaving it. A value its cell refuses keeps the grid in that cell: the value, which is not written, is
+        ' given up, so that the grid keeps no current cell on a row dropped here.
         If Me.DialogResult = DialogResult.OK Then
             sitesSettled = True
             For Each dgv As DataGridView In {dgvPollutant, dgvSoiltype, dgvSites}
                 dgv.CurrentCell = Nothing
+                If dgv.CurrentCell IsNot Nothing Then
+                    dgv.CancelEdit()
+                    dgv.CurrentCell = Nothing
+                End If
                 Dim myList As BindingSource = CType(dgv.DataSource, BindingSource)
                 Dim i As Integer = NewListRowIndex(myList)
                 If i >= 0 AndAlso Untouched(CType(myList(i), DataRowView), "ID") Then CType(myList(i), DataRowView).CancelEdit() Else myList.EndEdit()
+                For Each myRow As DataRowView In CType(myList.List, DataView).Cast(Of DataRowView).Where(Function(r) r.Row.RowState = DataRowState.Added AndAlso Untouched(r, "ID")).ToList()
+                    myRow.Delete()
+                Next
             Next
         End If
         If (TransSimDataSet.HasChanges And Me.DialogResult = DialogResult.OK) Then
@@ -334,13 +343,14 @@ Public Class frmDatabase
                 dgvSites.CurrentCell.Style.BackColor = Color.Tomato
                 e.Cancel = True
                 ' Mono's grid writes the list's current row when a cell refuses a value, which would write the new
-                ' row: the list holds no current row until the grid is done.
+                ' row: the list holds no current row until the grid is done, then the same one, or the last when the new
+                ' row has been dropped meanwhile.
                 If CType(dgvSites.Rows(e.RowIndex).DataBoundItem, DataRowView).IsNew Then
                     Dim listPositionField As Reflection.FieldInfo = GetType(CurrencyManager).GetField("listposition", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
                     Dim myManager As CurrencyManager = tblPrecipitationBindingSource.CurrencyManager
                     Dim savedPosition As Object = listPositionField.GetValue(myManager)
                     listPositionField.SetValue(myManager, -1)
-                    BeginInvoke(New MethodInvoker(Sub() listPositionField.SetValue(myManager, savedPosition)))
+                    BeginInvoke(New MethodInvoker(Sub() listPositionField.SetValue(myManager, Math.Min(CInt(savedPosition), myManager.Count - 1))))
                 End If
             Else
                 dgvSites.CurrentCell.Style.BackColor = SystemColors.Window

@@ -19,7 +19,11 @@ Public Class DatabaseDialogTests
     Private Shared Sub PressDelete(ByVal grid As DataGridView, ByVal row As Integer)
         grid.CurrentCell = grid.Rows(row).Cells(1)
         grid.Rows(row).Selected = True
-        GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(grid, {New KeyEventArgs(Keys.Delete)})
+        PressKey(grid, Keys.Delete)
+    End Sub
+
+    Private Shared Sub PressKey(ByVal grid As DataGridView, ByVal key As Keys)
+        GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(grid, {New KeyEventArgs(key)})
         Pump()
     End Sub
 
@@ -164,6 +168,50 @@ Public Class DatabaseDialogTests
         Call New tblSoilTypeTableAdapter().Fill(stored)
         Assert.Equal(0.3, stored.FindByID(1).POROSITY)
         TestDatabase.CloseQuietly(dialog)
+    End Sub
+
+    <Fact>
+    Public Sub RowsNothingWasTypedIntoAreDroppedOnOK_AndTheDialogOpensAgainWithAllItsRows()
+        Dim main As frmMain = TestDatabase.OpenMainWindow()
+        Try
+            Dim asked As List(Of String) = Nothing
+            Dim rowsSeenAgain As Integer() = Nothing
+            Dim timer As New Timer With {.Interval = 100}
+            AddHandler timer.Tick, Sub()
+                                       Dim dialog As frmDatabase = Application.OpenForms.OfType(Of frmDatabase).FirstOrDefault()
+                                       If dialog Is Nothing OrElse Not dialog.Visible Then Return
+                                       timer.Stop()
+                                       If asked Is Nothing Then
+                                           ' Keys take the current cell to the pollutants' new-row line and back.
+                                           dialog.dgvPollutant.CurrentCell = dialog.dgvPollutant.Rows(0).Cells(1)
+                                           Pump()
+                                           PressKey(dialog.dgvPollutant, Keys.Control Or Keys.End)
+                                           PressKey(dialog.dgvPollutant, Keys.Control Or Keys.Home)
+                                           ' The sites' new-row line is edited without a keystroke; its empty postcode is refused.
+                                           dialog.DBTabControl.SelectedTab = dialog.tabPrecipitation
+                                           Pump()
+                                           dialog.dgvSites.CurrentCell = dialog.dgvSites.Rows(dialog.dgvSites.NewRowIndex).Cells("colPostcode")
+                                           Pump()
+                                           dialog.dgvSites.BeginEdit(True)
+                                           dialog.dgvSites.CurrentCell = dialog.dgvSites.Rows(1).Cells("colPostcode")
+                                           Pump()
+                                           asked = TestDatabase.AnswerMessageBoxes(DialogResult.Yes)
+                                       Else
+                                           rowsSeenAgain = {dialog.dgvPollutant.Rows.Count, dialog.dgvSites.Rows.Count}
+                                       End If
+                                       dialog.cmdOK.PerformClick()
+                                   End Sub
+            For i As Integer = 1 To 2
+                timer.Start()
+                main.DatenbankToolStripMenuItem.PerformClick()
+                Pump()
+            Next
+            Assert.Empty(asked)
+            Assert.Empty(OwnPollutants("Deutsch"))
+            Assert.Equal({61, 13}, rowsSeenAgain)
+        Finally
+            TestDatabase.CloseQuietly(main)
+        End Try
     End Sub
 
     <Theory>

@@ -63,6 +63,34 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
+    Public Sub DeletingAnOwnModelWithSeveralLayersLeavesTheModelsThatRemain()
+        ' Example 2 as a model file, with its five layers and five contaminated layers.
+        Dim file As String = Path.Combine(Path.GetTempPath(), "cb " & Guid.NewGuid().ToString("N") & ".trs")
+        IO.File.WriteAllLines(file, {"5", """ML"", 2, 0.008, 0, 0", """ML"", 3, 0.006, 0, 0", """GM"", 6, 0.004, 0, 0", """GM"", 8, 0.002, 0, 0",
+                                     """GP"", 12, 0.002, 0, 0", """GW"", 2.9, 0.001, 0, 5, 0", "5", "1, 1.5, 0, 400", "1.5, 2, 0, 350", "2, 3, 0, 220",
+                                     "3, 4, 0, 40", "4, 5.5, 0, 20", """Chlorbenzol""", "200, 0", "1200, 0.2", "100, 0, 25, 0, 2.5, #FALSE#", "cb"})
+        TransSim.Globals.myFileToLoad = file
+        Dim main As frmMain = Nothing
+        Try
+            main = TestDatabase.OpenMainWindow()
+            main.NeuesModellToolStripMenuItem.PerformClick()
+            main.myTreeView.SelectedNode = main.myTreeView.Nodes(0).Nodes(1).Nodes(0)
+            TestDatabase.Pump()
+            Assert.Equal(5, main.dgvSoil.Rows.Count - 1)
+            Dim asked As List(Of String) = TestDatabase.AnswerMessageBoxes(DialogResult.Yes)
+            main.ModellLöschenToolStripMenuItem.PerformClick()
+            TestDatabase.Pump()
+            Assert.Single(asked)
+            Assert.Equal({"Neues Modell"}, main.myTreeView.Nodes(0).Nodes(1).Nodes.Cast(Of TreeNode).Select(Function(n) n.Text).ToArray())
+            Assert.Equal("Neues Modell", main.ModelNameTextBox.Text)
+        Finally
+            TransSim.Globals.myFileToLoad = String.Empty
+            If main IsNot Nothing Then TestDatabase.CloseQuietly(main)
+            IO.File.Delete(file)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub GradientFollowsVelocityAndSoilType()
         Dim main As frmMain = TestDatabase.OpenMainWindow()
         Try
